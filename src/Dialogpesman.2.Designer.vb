@@ -1,0 +1,4 @@
+Partial Class Dialogpesman
+    Inherits System.Windows.Forms.Form
+
+End Class

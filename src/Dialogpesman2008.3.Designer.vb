@@ -1,0 +1,4 @@
+Partial Class Dialogpesman2008
+    Inherits System.Windows.Forms.Form
+
+End Class
