@@ -9,6 +9,11 @@ Module Modulecommon
     Public Const MOD_ALT As Short = 1
     Public Const MOD_CONTROL As Short = 2
     Public Const MOD_SHIFT As Short = 4
+    Public Const MOD_NULL As Short = 0
+    Public Const VK_F2 As Short = &H71
+    Public Const VK_F3 As Short = &H72
+    Public Const VK_F4 As Short = &H73
+    Public Const VK_F5 As Short = &H74
     Public preWinProc As Integer
     Public uVirtKey1 As Integer
     Public uVirtKey2 As Integer

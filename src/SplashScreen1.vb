@@ -16,7 +16,7 @@ Public NotInheritable Class SplashScreen1
             ' Id 0 is the one passed to RegisterHotKey on load. Any other hotkey id falls through
             ' to the base handler.
             If m.WParam.ToInt32() = 0 Then
-                If tempInt.lWord = &H40000 And tempInt.hword = 115 Then
+                If tempInt.lWord = MOD_NULL And tempInt.hword = VK_F4 Then
                     ' End stops the whole process at once, so F4 also closes every editor form
                     ' opened from this menu.
                     Me.Close()
