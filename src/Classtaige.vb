@@ -237,13 +237,13 @@ Public Class StrListAttribute
                 ' This list is present whatever game is chosen.
                 theListColl.Add("Country", New String() {"China", "USA", "Germany"})
                 Select Case Modulecommon.game_choice
-                    Case "nobu11"
+                    Case "taige4"
                         Dim u_name(728) As String
                         Dim i As Int32
-                        ' Needs at least 650 entries in Formtaige.general.man; each entry reads as
+                        ' Needs at least 650 entries in Formtaige.a.man; each entry reads as
                         ' the index, a tab, then the full name.
                         For i = 0 To 649
-                            u_name(i) = i & vbTab & Formtaige.general.man(i).fullname
+                            u_name(i) = i & vbTab & Formtaige.a.man(i).fullname
                         Next i
                         ' Indexes 650 to 728 have no name and show only the number, giving 729
                         ' choices in all.

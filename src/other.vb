@@ -227,3 +227,48 @@ Public Class otherpatch_contribution
         End Set
     End Property
 End Class
+<System.ComponentModel.DisplayName("02 生育")> _
+<System.ComponentModel.Description("")> _
+<TypeConverter(GetType(SpellingOptionsConverter))> _
+Public Class otherpatch_bear
+    <System.ComponentModel.DisplayName("00 不生孩子武将")> _
+    <System.ComponentModel.Description("")> _
+           Public Property u_nobearman() As UInt32
+        Get
+            Return Formnobu11pk.a.otherpatch.nobearman
+        End Get
+        Set(ByVal value As UInt32)
+            Formnobu11pk.a.otherpatch.nobearman = value
+        End Set
+    End Property
+    <System.ComponentModel.DisplayName("01 生孩子概率")> _
+    <System.ComponentModel.Description("")> _
+           Public Property u_bearprobability() As UInt32
+        Get
+            Return Formnobu11pk.a.otherpatch.bearprobability
+        End Get
+        Set(ByVal value As UInt32)
+            Formnobu11pk.a.otherpatch.bearprobability = value
+        End Set
+    End Property
+    <System.ComponentModel.DisplayName("02 生孩子最小年龄")> _
+    <System.ComponentModel.Description("")> _
+           Public Property u_bearminage() As UInt32
+        Get
+            Return Formnobu11pk.a.otherpatch.bearminage
+        End Get
+        Set(ByVal value As UInt32)
+            Formnobu11pk.a.otherpatch.bearminage = value
+        End Set
+    End Property
+    <System.ComponentModel.DisplayName("03 生孩子最大年龄")> _
+    <System.ComponentModel.Description("")> _
+           Public Property u_bearmaxage() As UInt32
+        Get
+            Return Formnobu11pk.a.otherpatch.bearmaxage
+        End Get
+        Set(ByVal value As UInt32)
+            Formnobu11pk.a.otherpatch.bearmaxage = value
+        End Set
+    End Property
+End Class
