@@ -36,7 +36,7 @@ Public Module Ui
                      End Try
                      done.Set()
                  End Sub)
-        If Not done.Wait(TimeSpan.FromMinutes(3)) Then Throw New TimeoutException("UI thread hung")
+        If Not done.Wait(TimeSpan.FromMinutes(2)) Then Throw New TimeoutException("UI thread hung")
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
     End Sub
 
@@ -94,9 +94,12 @@ Public Module Ui
                 seen.Add(f)
                 If f.GetType().Name = "MessageBoxForm" Then
                     Messages.Add(String.Join(" ", All(f).Select(Function(c) c.Text)) & " " & f.Text)
-                    Find(Of Button)(f).OrderBy(Function(b) b.Left).First().PerformClick()
+                    Dim first = Find(Of Button)(f).OrderBy(Function(b) b.Left).First()
+                    f.BeginInvoke(New MethodInvoker(AddressOf first.PerformClick))
                 ElseIf answers.Count > 0 Then
-                    answers.Dequeue().Invoke(f)
+                    ' Answered after this tick returns, so a dialog that the answer opens is seen too.
+                    Dim answer = answers.Dequeue()
+                    f.BeginInvoke(New MethodInvoker(Sub() answer(f)))
                 Else
                     f.DialogResult = DialogResult.Cancel
                 End If
