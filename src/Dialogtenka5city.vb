@@ -55,6 +55,11 @@ Public Class Dialogtenka5city
         Next
         ComboBoxhost.Items.Add(65535)
 
+        ' 水域 is one byte in memory.
+        For m As Short = 0 To 255
+            ComboBoxsea.Items.Add(m)
+        Next
+
         ' Only 0 to 64 have a country entry. Any other value, such as 255, is shown as the bare
         ' number and matches the trailing item only when equal to it.
         If Formtenka5.a.modifiedcity.belongtocountry < 65 Then
@@ -80,9 +85,10 @@ Public Class Dialogtenka5city
         Else
             ComboBoxhost.Text = Formtenka5.a.modifiedcity.host
         End If
+        ComboBoxsea.Text = Formtenka5.a.modifiedcity.sea
 
         ' These resets must come after the Text assignments above. Setting Text to a listed item
-        ' selects it and raises SelectedIndexChanged, which would otherwise flag four fields
+        ' selects it and raises SelectedIndexChanged, which would otherwise flag five fields
         ' nobody changed.
         Formtenka5.a.city_name_b = False
         Formtenka5.a.city_belongtocountry_b = False
@@ -124,6 +130,11 @@ Public Class Dialogtenka5city
     Private Sub ComboBoxhost_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxhost.SelectedIndexChanged
         Formtenka5.a.modifiedcity.host = Val(Strings.Left(ComboBoxhost.Text, 5))
         Formtenka5.a.city_host_b = True
+    End Sub
+
+    Private Sub ComboBoxsea_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxsea.SelectedIndexChanged
+        Formtenka5.a.modifiedcity.sea = Val(ComboBoxsea.Text)
+        Formtenka5.a.city_sea_b = True
     End Sub
 
     Private Sub ComboBoxbelongtocountry_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxbelongtocountry.SelectedIndexChanged

@@ -4,6 +4,11 @@
 ''' </summary>
 Public Class Formtenka5
     Public a As New Classtenka5
+    Friend ReadOnly Property tenka5() As Classtenka5
+        Get
+            Return a
+        End Get
+    End Property
     Public a_nation As New classtenka5_nation
     Public a_city As New classtenka5_city
     Public a_mangroup As New classtenka5_mangroup
@@ -411,7 +416,7 @@ Public Class Formtenka5
             '   所属城 offset + 36 << 2 表示无城 
             '   忠 1
             '   登场 offset + 62 << 2      出生 offset +60 <<2
-            '   衰老 offset + 71  此值没有意义，常见的是等于60 + 春什么的-14 死亡时固定为0
+            '   衰老 offset + 72  此值没有意义，常见的是等于60 + 春什么的-14 死亡时固定为0
             '   带兵数 2
             '   带兵上限 2
 
@@ -455,16 +460,16 @@ Public Class Formtenka5
                     Case 0, 1, 2
                         Select Case a.man(i).lastname.IndexOf(vbNullChar) - 1
                             Case 0, 1, 2
-                                a.man(i).fullname = Left(a.man(i).firstname, a.man(i).firstname.IndexOf(vbNullChar)) & Left(a.man(i).lastname, a.man(i).lastname.IndexOf(vbNullChar))
+                                a.man(i).fullname = Strings.Left(a.man(i).firstname, a.man(i).firstname.IndexOf(vbNullChar)) & Strings.Left(a.man(i).lastname, a.man(i).lastname.IndexOf(vbNullChar))
 
                             Case Else
-                                a.man(i).fullname = Left(a.man(i).firstname, a.man(i).firstname.IndexOf(vbNullChar)) & a.man(i).lastname
+                                a.man(i).fullname = Strings.Left(a.man(i).firstname, a.man(i).firstname.IndexOf(vbNullChar)) & a.man(i).lastname
 
                         End Select
                     Case Else
                         Select Case a.man(i).lastname.IndexOf(vbNullChar) - 1
                             Case 0, 1, 2
-                                a.man(i).fullname = a.man(i).firstname & Left(a.man(i).lastname, a.man(i).lastname.IndexOf(vbNullChar))
+                                a.man(i).fullname = a.man(i).firstname & Strings.Left(a.man(i).lastname, a.man(i).lastname.IndexOf(vbNullChar))
 
                             Case Else
                                 a.man(i).fullname = a.man(i).firstname & a.man(i).lastname
@@ -491,7 +496,7 @@ Public Class Formtenka5
                 ReadProcessMemory(a.phandle, startaddr_man + 60 + 204 * i, a.man(i).birthyear, 2, 0)
                 ReadProcessMemory(a.phandle, startaddr_man + 62 + 204 * i, a.man(i).appearyear, 2, 0)
                 ReadProcessMemory(a.phandle, startaddr_man + 71 + 204 * i, a.man(i).dieage, 1, 0)
-                ReadProcessMemory(a.phandle, startaddr_man + 71 + 204 * i, a.man(i).oldage, 1, 0)
+                ReadProcessMemory(a.phandle, startaddr_man + 72 + 204 * i, a.man(i).oldage, 1, 0)
                 ReadProcessMemory(a.phandle, startaddr_man + 78 + 204 * i, a.man(i).quantityofsoldiers, 2, 0)
                 ReadProcessMemory(a.phandle, startaddr_man + 80 + 204 * i, a.man(i).maxquantityofsoldiers, 2, 0)
 
@@ -588,6 +593,7 @@ Public Class Formtenka5
                 ReadProcessMemory(a.phandle, startaddr_city + 68 + 276 * i, a.city(i).maxmine, 4, 0)
                 ReadProcessMemory(a.phandle, startaddr_city + 80 + 276 * i, a.city(i).peace, 1, 0)
                 ReadProcessMemory(a.phandle, startaddr_city + 108 + 276 * i, a.city(i).farmersoldier, 2, 0)
+                ReadProcessMemory(a.phandle, startaddr_city + 110 + 276 * i, a.city(i).maxfarmersoldier, 2, 0)
             Next
 
             '===========================================================country
@@ -679,7 +685,7 @@ Public Class Formtenka5
                 WriteProcessMemory(a.phandle, startaddr_man + 60 + 204 * i, a.man(i).birthyear, 2, 0)
                 WriteProcessMemory(a.phandle, startaddr_man + 62 + 204 * i, a.man(i).appearyear, 2, 0)
                 WriteProcessMemory(a.phandle, startaddr_man + 71 + 204 * i, a.man(i).dieage, 1, 0)
-                WriteProcessMemory(a.phandle, startaddr_man + 71 + 204 * i, a.man(i).oldage, 1, 0)
+                WriteProcessMemory(a.phandle, startaddr_man + 72 + 204 * i, a.man(i).oldage, 1, 0)
                 WriteProcessMemory(a.phandle, startaddr_man + 78 + 204 * i, a.man(i).quantityofsoldiers, 2, 0)
                 WriteProcessMemory(a.phandle, startaddr_man + 80 + 204 * i, a.man(i).maxquantityofsoldiers, 2, 0)
 
@@ -792,6 +798,7 @@ Public Class Formtenka5
                 WriteProcessMemory(a.phandle, startaddr_city + 68 + 276 * j, a.city(j).maxmine, 4, 0)
                 WriteProcessMemory(a.phandle, startaddr_city + 80 + 276 * j, a.city(j).peace, 1, 0)
                 WriteProcessMemory(a.phandle, startaddr_city + 108 + 276 * j, a.city(j).farmersoldier, 2, 0)
+                WriteProcessMemory(a.phandle, startaddr_city + 110 + 276 * j, a.city(j).maxfarmersoldier, 2, 0)
             Next
             a.writetype.city = 0
         End If
@@ -1321,14 +1328,14 @@ Public Class Formtenka5
                     Case 0, 1, 2
                         Select Case a.man(a.userow(i)).lastname.IndexOf(vbNullChar) - 1
                             Case 0, 1, 2
-                                a.man(a.userow(i)).fullname = Left(a.man(a.userow(i)).firstname, a.man(a.userow(i)).firstname.IndexOf(vbNullChar)) & Left(a.man(a.userow(i)).lastname, a.man(a.userow(i)).lastname.IndexOf(vbNullChar))
+                                a.man(a.userow(i)).fullname = Strings.Left(a.man(a.userow(i)).firstname, a.man(a.userow(i)).firstname.IndexOf(vbNullChar)) & Strings.Left(a.man(a.userow(i)).lastname, a.man(a.userow(i)).lastname.IndexOf(vbNullChar))
                             Case Else
-                                a.man(a.userow(i)).fullname = Left(a.man(a.userow(i)).firstname, a.man(a.userow(i)).firstname.IndexOf(vbNullChar)) & a.man(a.userow(i)).lastname
+                                a.man(a.userow(i)).fullname = Strings.Left(a.man(a.userow(i)).firstname, a.man(a.userow(i)).firstname.IndexOf(vbNullChar)) & a.man(a.userow(i)).lastname
                         End Select
                     Case Else
                         Select Case a.man(a.userow(i)).lastname.IndexOf(vbNullChar) - 1
                             Case 0, 1, 2
-                                a.man(a.userow(i)).fullname = a.man(a.userow(i)).firstname & Left(a.man(a.userow(i)).lastname, a.man(a.userow(i)).lastname.IndexOf(vbNullChar))
+                                a.man(a.userow(i)).fullname = a.man(a.userow(i)).firstname & Strings.Left(a.man(a.userow(i)).lastname, a.man(a.userow(i)).lastname.IndexOf(vbNullChar))
                             Case Else
                                 a.man(a.userow(i)).fullname = a.man(a.userow(i)).firstname & a.man(a.userow(i)).lastname
                         End Select
