@@ -31,7 +31,10 @@ Public Module Ui
                          failure = ex
                      Finally
                          For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                             f.Dispose()
+                             Try
+                                 f.Dispose()
+                             Catch ex As ObjectDisposedException
+                             End Try
                          Next
                      End Try
                      done.Set()
