@@ -1,0 +1,184 @@
+' Formtenka5 (game_choice "tenka5", vertion "1"): memory read and write on the stand-in game,
+' process dialog, the six lists and their edit dialogs, language and help.
+Public Class Formtenka5Tests
+    ' Base addresses of vertion "1" (Formtenka5's 内存读取).
+    Const GENERAL = &H70512E, MAN = &H7CB910, CITY = &H6D23C0, NATION = &H72DA18, MANGROUP = &H7A6750, COUNTRY = &H6AAC70
+
+    Private Shared ReadOnly Property Form As bellera.Formtenka5
+        Get
+            Return bellera.My.MyProject.Forms.Formtenka5
+        End Get
+    End Property
+
+    ' The process name the editor looks for, as shipped in res\SystemSoft Alpha\tenka5\game.txt.
+    Private Shared ReadOnly Property GameTxt As String
+        Get
+            Return IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "res", "SystemSoft Alpha", "tenka5", "game.txt")
+        End Get
+    End Property
+
+    Private Shared Function Jis(ByVal s As String) As Byte()
+        Return Text.Encoding.GetEncoding(932).GetBytes(s)
+    End Function
+
+    ' A game image with a few known records in every table.
+    Private Shared Function StartGame(Optional ByVal name As String = Nothing) As GameHost
+        Dim g As New GameHost(If(name, IO.File.ReadAllText(GameTxt)))
+        g.Write(GENERAL, {3, 0}) : g.Write(GENERAL + 636026, {&H18, 6}) : g.Write(GENERAL + 636030, {5})
+        Dim m = MAN + 204 * 5
+        g.Write(m + 12, Jis("織田")) : g.Write(m + 21, Jis("信長"))
+        g.Write(m + 31, {3}) : g.Write(m + 32, {2, 0}) : g.Write(m + 36, {7, 0}) : g.Write(m + 38, {&HFF, &HFF})
+        g.Write(m + 53, {95}) : g.Write(m + 71, {60}) : g.Write(m + 72, {50}) : g.Write(m + 80, {&H10, &H27})
+        Dim n = NATION + 4248 * 3
+        g.Write(n + 1, Jis("織田家")) : g.Write(n + 12, {5, 0}) : g.Write(n + 20, BitConverter.GetBytes(12345UI)) : g.Write(n + 3971, {9})
+        g.Write(MANGROUP + 144 * 2 + 3, Jis("蜂須賀")) : g.Write(MANGROUP + 144 * 2 + 34, {3, 0})
+        Dim c = CITY + 276 * 7
+        g.Write(c + 2, Jis("清洲")) : g.Write(c + 11, {4}) : g.Write(c + 22, {3}) : g.Write(c + 26, {5, 0})
+        g.Write(c + 54, {2}) : g.Write(c + 108, {&HE8, 3}) : g.Write(c + 110, {&HD2, 4})
+        g.Write(COUNTRY + 58 * 4 + 1, Jis("尾張")) : g.Write(COUNTRY + 58 * 4 + 29, {80}) : g.Write(COUNTRY + 58 * 4 + 30, {3})
+        Return g
+    End Function
+
+    Private Shared Sub Read()
+        game_choice = "tenka5" : vertion = "1"
+        Form.Show()
+        Form.内存读取ToolStripMenuItem.PerformClick()
+        Assert.True(Form.a.readtenka5)
+    End Sub
+
+    ' Shows a list through its 修改 menu item. Mono's ListView lays itself out again on every added
+    ' subitem (3000 officers take a minute), so the test holds the drawing while the list fills.
+    Private Shared Sub View(ByVal menu As ToolStripMenuItem)
+        Form.ListViewtenka5.BeginUpdate()
+        menu.PerformClick()
+        Form.ListViewtenka5.EndUpdate()
+    End Sub
+
+    Private Shared Function Row(ByVal i As Integer) As String()
+        Return Form.ListViewtenka5.Items(i).SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text.TrimEnd(ChrW(0))).ToArray()
+    End Function
+
+    Private Shared Sub SelectRows(ByVal ParamArray rows As Integer())
+        Form.ListViewtenka5.SelectedItems.Clear()
+        For Each r In rows
+            Form.ListViewtenka5.Items(r).Selected = True
+        Next
+    End Sub
+
+    ' Right-click edit on the selected rows, change the dialog, OK, and let Timertenka5 apply it.
+    Private Shared Sub Edit(ByVal menu As ToolStripMenuItem, ByVal dialog As Func(Of Form), ByVal edits As Action(Of Form))
+        menu.PerformClick()
+        Assert.False(Form.Enabled)
+        Dim d = dialog()
+        edits(d)
+        CType(d.Controls.Find("OK_Button", True)(0), Button).PerformClick()
+        Assert.True(Ui.WaitFor(Function() Not Form.Timertenka5.Enabled))
+        Assert.True(Form.Enabled)
+    End Sub
+
+    ' Sets a grid row as the user does (the grid raises PropertyValueChanged).
+    Private Shared Sub SetRow(ByVal d As Form, ByVal label As String, ByVal value As Object)
+        Dim grid = CType(d.Controls.Find("PropertyGrid1", True)(0), PropertyGrid)
+        Dim root = grid.SelectedGridItem
+        Do While root.Parent IsNot Nothing
+            root = root.Parent
+        Loop
+        Dim all As New List(Of GridItem)
+        Dim walk As Action(Of GridItem) = Sub(g)
+                                              all.Add(g)
+                                              For Each c As GridItem In g.GridItems
+                                                  walk(c)
+                                              Next
+                                          End Sub
+        walk(root)
+        Dim item = all.First(Function(g) g.Label = label)
+        Dim args = New Object() {value, Nothing}
+        Assert.True(CBool(item.GetType().GetMethod("SetValue", New Type() {GetType(Object), GetType(String).MakeByRefType()}).Invoke(item, args)), CStr(args(1)))
+    End Sub
+
+    ' Issue 3's chain: the stand-in game named as game.txt says is found through the WMI stand-in
+    ' and read through the kernel32 stand-in at the addresses 内存读取 uses. Old age comes from +72
+    ' (not the lifespan's +71) and the maximum of farmer-soldiers from +110.
+    <Fact>
+    Public Sub MemoryRead_FindsTheGameAndReadsEveryTable()
+        Using g = StartGame()
+            Ui.Run(Sub()
+                       Read()
+                       Assert.Equal({3UI, 1560UI, 5UI}, {Form.a.general.controlnation, Form.a.general.nowyear, Form.a.general.nowmonth})
+                       Assert.Equal({3000, 102, 1000, 600, 65}, {Form.a.man.Length, Form.a.nation.Length, Form.a.mangroup.Length, Form.a.city.Length, Form.a.country.Length})
+                       Assert.Equal("織田信長", Form.a.man(5).fullname)
+                       Assert.Equal({95UI, 60UI, 50UI, 10000UI}, {Form.a.man(5).force, Form.a.man(5).dieage, Form.a.man(5).oldage, Form.a.man(5).maxquantityofsoldiers})
+                       Assert.Equal({5UI, 12345UI, 9UI}, {Form.a.nation(3).host, Form.a.nation(3).money, Form.a.nation(3).cp})
+                       Assert.Equal({80UI, 3UI}, {Form.a.country(4).soldierquality, Form.a.country(4).belongtonation})
+                       View(Form.武将信息ToolStripMenuItem)
+                       Assert.Equal(3000, Form.ListViewtenka5.Items.Count)
+                       Assert.Equal({"5", "織田", "信長", "織田家", "蜂須賀", "0", "0", "清洲", ""}, Row(5).Take(9))
+                       Assert.Equal({"95", "0", "0", "0", "0", "0", "0", "60", "50", "0", "10000", "", ""}, Row(5).Skip(11))
+                       View(Form.城市信息ToolStripMenuItem)
+                       Assert.Equal({"7", "清洲", "尾張", "0", "0", "0", "織田家", "", "織田信長"}, Row(7).Take(9))
+                       Assert.Equal({"2", "0", "0", "0", "1000", "1234"}, Row(7).Skip(16).Take(6))
+                   End Sub)
+        End Using
+    End Sub
+
+    ' Each edit dialog's OK lets Timertenka5 apply the change to the selected row and mark the table
+    ' (writetype 1); 内存写入 writes every marked table back into the game.
+    <Fact>
+    Public Sub EditsInEveryDialog_AreWrittenBackByMemoryWrite()
+        Using g = StartGame()
+            Ui.Run(Sub()
+                       Read()
+                       View(Form.全局信息ToolStripMenuItem)
+                       Edit(Form.全局修改ToolStripMenuItem, Function() bellera.My.MyProject.Forms.Dialogtenka5general,
+                            Sub(d) bellera.My.MyProject.Forms.Dialogtenka5general.TextBoxnowyear.Text = "1570")
+                       Assert.Equal({"1570", "5", "織田家"}, Row(0).Take(3))
+                       View(Form.武将信息ToolStripMenuItem)
+                       SelectRows(5)
+                       Edit(Form.武将修改ToolStripMenuItem, Function() bellera.My.MyProject.Forms.Dialogtenka5man,
+                            Sub(d)
+                                SetRow(d, "05 武", 99UI)
+                                SetRow(d, "12 衰老年龄", 55UI)
+                            End Sub)
+                       Assert.Equal({"99", "0"}, Row(5).Skip(11).Take(2))
+                       Assert.Equal({"60", "55"}, Row(5).Skip(18).Take(2))
+                       View(Form.势力信息ToolStripMenuItem)
+                       SelectRows(3)
+                       Edit(Form.势力修改ToolStripMenuItem, Function() bellera.My.MyProject.Forms.Dialogtenka5nation, Sub(d) SetRow(d, "02 资金", 54321UI))
+                       Assert.Equal("54321", Row(3)(7))
+                       View(Form.豪族信息ToolStripMenuItem)
+                       SelectRows(2)
+                       Edit(Form.豪族修改ToolStripMenuItem, Function() bellera.My.MyProject.Forms.Dialogtenka5mangroup, Sub(d) SetRow(d, "00 地位", 4UI))
+                       Assert.Equal({"2", "4", "蜂須賀"}, Row(2).Take(3))
+                       View(Form.城市信息ToolStripMenuItem)
+                       SelectRows(7)
+                       Edit(Form.城市修改ToolStripMenuItem, Function() bellera.My.MyProject.Forms.Dialogtenka5city,
+                            Sub(d)
+                                Assert.Equal("2", bellera.My.MyProject.Forms.Dialogtenka5city.ComboBoxsea.Text)
+                                bellera.My.MyProject.Forms.Dialogtenka5city.ComboBoxsea.SelectedIndex = 3
+                                SetRow(d, "15 最大农兵", 2000UI)
+                            End Sub)
+                       Assert.Equal({"3", "0", "0", "0", "1000", "2000"}, Row(7).Skip(16).Take(6))
+                       View(Form.国信息ToolStripMenuItem)
+                       SelectRows(4)
+                       Edit(Form.国修改ToolStripMenuItem, Function() bellera.My.MyProject.Forms.Dialogtenka5country,
+                            Sub(d)
+                                SetRow(d, "00 兵质", 90UI)
+                                SetRow(d, "01 国名", "美濃")
+                            End Sub)
+                       Assert.Equal({"4", "美濃", "織田家", "90"}, Row(4).Take(4))
+                       Form.内存写入ToolStripMenuItem.PerformClick()
+                       Assert.False(Form.a.readtenka5)
+                   End Sub)
+            Assert.Equal({&H22, 6}, g.Read(GENERAL + 636026, 2))
+            Dim m = MAN + 204 * 5
+            Assert.Equal(Jis("織田").Concat({0, 0, 0, 0}), g.Read(m + 12, 8))
+            Assert.Equal({99, 60, 55}, {g.Read(m + 53, 1)(0), g.Read(m + 71, 1)(0), g.Read(m + 72, 1)(0)})
+            Assert.Equal(54321UI, g.ReadUInt32(NATION + 4248 * 3 + 20))
+            Assert.Equal(4, g.Read(MANGROUP + 144 * 2 + 2, 1)(0))
+            Dim c = CITY + 276 * 7
+            Assert.Equal({3, 0}, g.Read(c + 54, 2))
+            Assert.Equal({&HE8, 3, &HD0, 7}, g.Read(c + 108, 4))
+            Assert.Equal(Jis("美濃").Concat({0, 0, 90, 3}), g.Read(COUNTRY + 58 * 4 + 1, 6).Concat(g.Read(COUNTRY + 58 * 4 + 29, 2)))
+        End Using
+    End Sub
+End Class
