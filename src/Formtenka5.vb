@@ -89,7 +89,7 @@ Public Class Formtenka5
         ' read.
         a.language = "chinese-gbk"
     End Sub
-    Private Sub SetF_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+    Private Sub SetF_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.FormClosed
 
         UnregisterHotKey(Me.Handle, 1)
         UnregisterHotKey(Me.Handle, 2)

@@ -54,6 +54,11 @@ Public Class Formtenka5Tests
         Form.ListViewtenka5.EndUpdate()
     End Sub
 
+    ' What the user's mouse does: a header click, the pointer entering a menu.
+    Private Shared Sub Raise(ByVal target As Object, ByVal method As String, ByVal args As EventArgs)
+        target.GetType().GetMethod(method, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(target, {args})
+    End Sub
+
     Private Shared Function Row(ByVal i As Integer) As String()
         Return Form.ListViewtenka5.Items(i).SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text.TrimEnd(ChrW(0))).ToArray()
     End Function
@@ -180,5 +185,90 @@ Public Class Formtenka5Tests
             Assert.Equal({&HE8, 3, &HD0, 7}, g.Read(c + 108, 4))
             Assert.Equal(Jis("美濃").Concat({0, 0, 90, 3}), g.Read(COUNTRY + 58 * 4 + 1, 6).Concat(g.Read(COUNTRY + 58 * 4 + 29, 2)))
         End Using
+    End Sub
+
+    ' Numeric columns sort by value (zero-padded copies), each click turning the order; 全选 then a
+    ' nation edit reaches every row. Closing the editor shows the start menu again.
+    <Fact>
+    Public Sub Lists_SortNumericColumnsSelectAllAndEditEverySelectedRow()
+        Using g = StartGame()
+            g.WriteUInt32(NATION + 4248 * 10 + 20, 900) : g.WriteUInt32(NATION + 4248 * 11 + 20, 100000)
+            Ui.Run(Sub()
+                       Read()
+                       For Each v In {Tuple.Create(Form.全局信息ToolStripMenuItem, "general", 3, 1), Tuple.Create(Form.武将信息ToolStripMenuItem, "man", 22, 3000),
+                                      Tuple.Create(Form.豪族信息ToolStripMenuItem, "mangroup", 6, 1000), Tuple.Create(Form.城市信息ToolStripMenuItem, "city", 22, 600),
+                                      Tuple.Create(Form.国信息ToolStripMenuItem, "country", 4, 65), Tuple.Create(Form.势力信息ToolStripMenuItem, "nation", 10, 102)}
+                           View(v.Item1)
+                           Assert.Equal({v.Item2, CStr(v.Item3), CStr(v.Item4)}, {Form.a.modifytype, CStr(Form.ListViewtenka5.Columns.Count), CStr(Form.ListViewtenka5.Items.Count)})
+                       Next
+                       Raise(Form.ListViewtenka5, "OnColumnClick", New ColumnClickEventArgs(7))
+                       Assert.Equal({"10", "3", "11"}, Enumerable.Range(99, 3).Select(Function(i) Row(i)(0)))
+                       Raise(Form.ListViewtenka5, "OnColumnClick", New ColumnClickEventArgs(7))
+                       Assert.Equal({"11", "3", "10"}, Enumerable.Range(0, 3).Select(Function(i) Row(i)(0)))
+                       Form.全选ToolStripMenuItem.PerformClick()
+                       Assert.Equal(102, Form.ListViewtenka5.SelectedItems.Count)
+                       Edit(Form.势力修改ToolStripMenuItem, Function() bellera.My.MyProject.Forms.Dialogtenka5nation, Sub(d) SetRow(d, "04 CP", 7UI))
+                       Assert.All(Enumerable.Range(0, 102), Sub(i) Assert.Equal("7", Row(i)(9)))
+                       Assert.All(Form.a.nation, Sub(n) Assert.Equal(7UI, n.cp))
+                       Assert.Equal(12345UI, Form.a.nation(3).money)
+                       Form.Close()
+                       Assert.True(bellera.My.MyProject.Forms.SplashScreen1.Visible)
+                   End Sub)
+        End Using
+    End Sub
+
+    ' 游戏进程 lists the running processes; OK stores the choice in game.txt (UTF-16) and in a, and
+    ' the next read finds the game under that name. 内存写入 is offered only after a read.
+    <Fact>
+    Public Sub GameProcess_ListsProcessesAndOkSavesGameTxt()
+        Dim shipped = IO.File.ReadAllBytes(GameTxt)
+        Try
+            Using g = StartGame("tenka5other")
+                Ui.Run(Sub()
+                           game_choice = "tenka5" : vertion = "1"
+                           Form.Show()
+                           Raise(Form.文件ToolStripMenuItem, "OnMouseEnter", EventArgs.Empty)
+                           Assert.False(Form.内存写入ToolStripMenuItem.Enabled)
+                           Form.游戏进程ToolStripMenuItem.PerformClick()
+                           Assert.False(Form.Enabled)
+                           Dim d = bellera.My.MyProject.Forms.Dialogprocess_tenka5
+                           Assert.Equal("tenka5.exe", d.ComboBox1.Text)
+                           Assert.Contains("tenka5other", d.ComboBox1.Items.Cast(Of Object).Select(Function(o) CStr(o)))
+                           d.ComboBox1.Text = "tenka5other"
+                           d.OK_Button.PerformClick()
+                           Assert.True(Form.Enabled)
+                           Assert.Equal("tenka5other", Form.a.process_of_game)
+                           Form.内存读取ToolStripMenuItem.PerformClick()
+                           Assert.Equal(1560UI, Form.a.general.nowyear)
+                           Raise(Form.文件ToolStripMenuItem, "OnMouseEnter", EventArgs.Empty)
+                           Assert.True(Form.内存写入ToolStripMenuItem.Enabled)
+                       End Sub)
+            End Using
+            Assert.Equal(New Byte() {&HFF, &HFE}.Concat(Text.Encoding.Unicode.GetBytes("tenka5other")), IO.File.ReadAllBytes(GameTxt))
+        Finally
+            IO.File.WriteAllBytes(GameTxt, shipped)
+        End Try
+    End Sub
+
+    ' 语言选择 shows the current choice checked; each choice sets a.language for the next read.
+    ' The help texts 帮助 opens ship beside the program.
+    <Fact>
+    Public Sub Language_ChecksFollowTheChoice_AndHelpTextsShip()
+        Ui.Run(Sub()
+                   game_choice = "tenka5"
+                   Form.Show()
+                   Form.语言选择ToolStripMenuItem.PerformClick()
+                   Assert.Equal({True, False}, {Form.简体中文GBKToolStripMenuItem.Checked, Form.繁体中文BIG5ToolStripMenuItem.Checked})
+                   Form.繁体中文BIG5ToolStripMenuItem.PerformClick()
+                   Assert.Equal("chinese-big5", Form.a.language)
+                   Form.简体中文GBKToolStripMenuItem.Checked = True
+                   Form.语言选择ToolStripMenuItem.PerformClick()
+                   Assert.Equal({False, True}, {Form.简体中文GBKToolStripMenuItem.Checked, Form.繁体中文BIG5ToolStripMenuItem.Checked})
+                   Form.简体中文GBKToolStripMenuItem.PerformClick()
+                   Assert.Equal("chinese-gbk", Form.a.language)
+               End Sub)
+        For Each f In {"about.txt", "history.txt", IO.Path.Combine("readme", "SystemSoft Alpha", "tenka5", "readme.txt")}
+            Assert.True(IO.File.Exists(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, f)), f)
+        Next
     End Sub
 End Class
