@@ -2,6 +2,118 @@ Partial Public Class Dialogpesman
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
+    ''' Fills the dialog from the first selected player (userow2(0): numbers of 5000 and above are
+    ''' newman, as in Timerpesman_Tick), then clears the change flags that filling raised.
+    ''' </summary>
+    Private Sub Dialogpesman_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.Text = game_choice
+        Dim m As Classpes.man1
+        If Formpes.a.userow2(0) > 4999 Then m = Formpes.a.newman(Formpes.a.userow2(0) - 5000) Else m = Formpes.a.oldman(Formpes.a.userow2(0))
+        For ii As Int16 = 0 To 255
+            If Formpes.a.language = "English" Then ComboBoxcountry.Items.Add(CStr(ii) & " " & vbTab & Formpes.a.nameofcountry_en(ii)) Else ComboBoxcountry.Items.Add(CStr(ii) & " " & vbTab & Formpes.a.nameofcountry_cn(ii))
+        Next ii
+        TextBoxman.Text = m.name
+        TextBoxbackname.Text = m.backname
+        TextBoxattack.Text = m.attack
+        TextBoxdefence.Text = m.defence
+        TextBoxbalance.Text = m.balance
+        TextBoxstamina.Text = m.stamina
+        TextBoxtopspeed.Text = m.topspeed
+        TextBoxacceleration.Text = m.acceleration
+        TextBoxresponse.Text = m.response
+        TextBoxagility.Text = m.agility
+        TextBoxdribble_accuracy.Text = m.dribble_accuracy
+        TextBoxdribble_speed.Text = m.dribble_speed
+        TextBoxshort_pass_accuracy.Text = m.short_pass_accuracy
+        TextBoxshort_pass_speed.Text = m.short_pass_speed
+        TextBoxlong_pass_accuracy.Text = m.long_pass_accuracy
+        TextBoxlong_pass_speed.Text = m.long_pass_speed
+        TextBoxshot_accuracy.Text = m.shot_accuracy
+        TextBoxshot_power.Text = m.shot_power
+        TextBoxshot_technique.Text = m.shot_technique
+        TextBoxfree_kick_accuracy.Text = m.free_kick_accuracy
+        TextBoxcurling.Text = m.curling
+        TextBoxheader.Text = m.header
+        TextBoxjump.Text = m.jump
+        TextBoxteam_work_ability.Text = m.team_work_ability
+        TextBoxtechnique.Text = m.technique
+        TextBoxaggression.Text = m.aggression
+        TextBoxmentality.Text = m.mentality
+        TextBoxgoal_keeping_skill.Text = m.goal_keeping_skill
+        TextBoxgrow.Text = m.grow
+        TextBoxheight.Text = m.height
+        TextBoxage.Text = m.age
+        ComboBoxfitness.SelectedIndex = 0
+        ComboBoxcountry.SelectedIndex = m.country
+        ' Positions 0-11 and abilities 0-13 are checked when their stat's "1" byte is above 128.
+        CheckedListBoxposition.SetItemChecked(0, m.attack1 > 128)
+        CheckedListBoxposition.SetItemChecked(1, m.defence1 > 128)
+        CheckedListBoxposition.SetItemChecked(2, m.balance1 > 128)
+        CheckedListBoxposition.SetItemChecked(3, m.stamina1 > 128)
+        CheckedListBoxposition.SetItemChecked(4, m.topspeed1 > 128)
+        CheckedListBoxposition.SetItemChecked(5, m.acceleration1 > 128)
+        CheckedListBoxposition.SetItemChecked(6, m.response1 > 128)
+        CheckedListBoxposition.SetItemChecked(7, m.agility1 > 128)
+        CheckedListBoxposition.SetItemChecked(8, m.dribble_accuracy1 > 128)
+        CheckedListBoxposition.SetItemChecked(9, m.dribble_speed1 > 128)
+        CheckedListBoxposition.SetItemChecked(10, m.short_pass_accuracy1 > 128)
+        CheckedListBoxposition.SetItemChecked(11, m.short_pass_speed1 > 128)
+        CheckedListBoxspecialability.SetItemChecked(0, m.shot_accuracy1 > 128)
+        CheckedListBoxspecialability.SetItemChecked(1, m.shot_power1 > 128)
+        CheckedListBoxspecialability.SetItemChecked(2, m.shot_technique1 > 128)
+        CheckedListBoxspecialability.SetItemChecked(3, m.free_kick_accuracy1 > 128)
+        CheckedListBoxspecialability.SetItemChecked(4, m.curling1 > 128)
+        CheckedListBoxspecialability.SetItemChecked(5, m.header1 > 128)
+        CheckedListBoxspecialability.SetItemChecked(6, m.jump1 > 128)
+        CheckedListBoxspecialability.SetItemChecked(7, m.team_work_ability1 > 128)
+        CheckedListBoxspecialability.SetItemChecked(8, m.technique1 > 128)
+        CheckedListBoxspecialability.SetItemChecked(9, m.aggression1 > 128)
+        CheckedListBoxspecialability.SetItemChecked(10, m.mentality1 > 128)
+        CheckedListBoxspecialability.SetItemChecked(11, m.goal_keeping_skill1 > 128)
+        CheckedListBoxspecialability.SetItemChecked(12, m.long_pass_speed1 > 128)
+        CheckedListBoxspecialability.SetItemChecked(13, m.long_pass_accuracy1 > 128)
+        For ii3 As Int16 = 0 To 7
+            CheckedListBoxspecialability.SetItemChecked(14 + ii3, (m.specialability1 And (2 ^ ii3)) <> 0)
+        Next ii3
+        CheckedListBoxspecialability.SetItemChecked(22, m.specialability2 >= 128)
+        Formpes.a.man_name_b = False
+        Formpes.a.man_backname_b = False
+        Formpes.a.man_attack_b = False
+        Formpes.a.man_defence_b = False
+        Formpes.a.man_balance_b = False
+        Formpes.a.man_stamina_b = False
+        Formpes.a.man_topspeed_b = False
+        Formpes.a.man_acceleration_b = False
+        Formpes.a.man_response_b = False
+        Formpes.a.man_agility_b = False
+        Formpes.a.man_dribble_accuracy_b = False
+        Formpes.a.man_dribble_speed_b = False
+        Formpes.a.man_short_pass_accuracy_b = False
+        Formpes.a.man_short_pass_speed_b = False
+        Formpes.a.man_long_pass_accuracy_b = False
+        Formpes.a.man_long_pass_speed_b = False
+        Formpes.a.man_shot_accuracy_b = False
+        Formpes.a.man_shot_power_b = False
+        Formpes.a.man_shot_technique_b = False
+        Formpes.a.man_free_kick_accuracy_b = False
+        Formpes.a.man_curling_b = False
+        Formpes.a.man_header_b = False
+        Formpes.a.man_jump_b = False
+        Formpes.a.man_team_work_ability_b = False
+        Formpes.a.man_technique_b = False
+        Formpes.a.man_aggression_b = False
+        Formpes.a.man_mentality_b = False
+        Formpes.a.man_goal_keeping_skill_b = False
+        Formpes.a.man_fitness_b = False
+        Formpes.a.man_grow_b = False
+        Formpes.a.man_height_b = False
+        Formpes.a.man_country_b = False
+        Formpes.a.man_age_b = False
+        Formpes.a.man_position_b = False
+        Formpes.a.man_specialability_b = False
+    End Sub
+
+    ''' <summary>
     ''' Each flagged field is rebuilt from its base value, so unticking clears the flag rather than
     ''' leaving an earlier one in place. The +128 sets the top bit only while the base is below 128:
     ''' attack 75 ticked gives 203, unticked gives 75.

@@ -74,10 +74,10 @@ Partial Public Class Formpes
 	End Sub
 
 	Private Sub Formpes_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' The process handle is closed before editInfo is cleared, because clearing it first would
+        ' The process handle is closed before a is cleared, because clearing it first would
         ' lose the handle.
-        CloseHandle(editInfo.phandle)
-        editInfo = Nothing
+        CloseHandle(a.phandle)
+        a = Nothing
         SplashScreen1.Show()
     End Sub
 End Class

@@ -9,7 +9,7 @@ Partial Public Class Formpes
     Private Sub Formpes_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The language always starts as Chinese, whatever the menu captions say. The language menu
         ' handler reads this value to decide which item gets the check mark.
-        language = "Chinese"
+        a.language = "Chinese"
         Select Case game_choice
             ' These are exact, case-sensitive string matches. Any other game_choice, including a
             ' different spelling of these three, falls to Case Else and hides the PES2008 EXE and
@@ -33,7 +33,7 @@ Partial Public Class Formpes
         ' gives the program folder plus \res\KONAMI\pes6\game.txt. The file is decoded as UTF-16
         ' (Encoding.Unicode), so a file saved in ANSI or UTF-8 gives the wrong text. A missing
         ' file throws here, before the grid is set up.
-        process_of_game = My.Computer.FileSystem.ReadAllText(My.Application.Info.DirectoryPath & "\res\KONAMI\" & game_choice & "\game.txt", System.Text.Encoding.Unicode)
+        a.process_of_game = My.Computer.FileSystem.ReadAllText(My.Application.Info.DirectoryPath & "\res\KONAMI\" & game_choice & "\game.txt", System.Text.Encoding.Unicode)
 
         ' Lets the user drag the header height. It is not sized automatically to the header text.
         DataGridViewpes.ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.EnableResizing
@@ -516,7 +516,7 @@ Partial Public Class Formpes
     Private Sub DataGridViewpes_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DataGridViewpes.MouseDown
         ' modifytype is compared as an exact string, so a different case or spelling matches no
         ' branch.
-        Select Case modifytype
+        Select Case a.modifytype
             Case "hideman"
                 DataGridViewpes.ContextMenuStrip = ContextMenuStriphideman
             Case "club"
@@ -531,7 +531,7 @@ Partial Public Class Formpes
     ''' stays unavailable until readpes is True.
     ''' </summary>
     Private Sub 文件ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 文件ToolStripMenuItem.Click
-        If Not readpes Then
+        If Not a.readpes Then
             内存写入ToolStripMenuItem.Enabled = False
         Else
             内存写入ToolStripMenuItem.Enabled = True
@@ -544,7 +544,7 @@ Partial Public Class Formpes
     ''' elsewhere. Any value other than "Chinese" or "English" leaves both marks as they were.
     ''' </summary>
     Private Sub 语言选择ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles 语言选择ToolStripMenuItem.Click
-        Select Case language
+        Select Case a.language
             Case "Chinese"
                 ChineseToolStripMenuItem.Checked = True
                 EnglishToolStripMenuItem.Checked = False
@@ -560,7 +560,7 @@ Partial Public Class Formpes
     Private Sub ChineseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChineseToolStripMenuItem.Click
         ChineseToolStripMenuItem.Checked = True
         EnglishToolStripMenuItem.Checked = False
-        language = "Chinese"
+        a.language = "Chinese"
         文件ToolStripMenuItem.Text = "文件"
         内存读取ToolStripMenuItem.Text = "内存读取"
         内存写入ToolStripMenuItem.Text = "内存写入"

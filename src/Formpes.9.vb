@@ -306,7 +306,7 @@ Partial Public Class Formpes
         My.Computer.FileSystem.WriteAllBytes(OpenFileDialog1.FileName, pes2008exefile_byte, False)
         ' The message title is game_choice, so it names the version that was written. Any language
         ' other than "Chinese" gets the English text.
-        If language = "Chinese" Then
+        If a.language = "Chinese" Then
             MsgBox("保存成功！", , game_choice)
         Else
             MsgBox("Saving is OK!", , game_choice)

@@ -7,7 +7,7 @@ Partial Class Dialogpesman
     ''' </summary>
     Private Sub TextBoxman_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxman.TextChanged
         '给定是否存档参数
-        Formpes2008save.a.saveman_b.man_name_b = True
+        Formpes.a.man_name_b = True
 
     End Sub
 
@@ -470,13 +470,13 @@ Partial Class Dialogpesman
         Formpes.a.modifiedman.aggression = Val(Me.TextBoxaggression.Text) Mod 128
         Formpes.a.man_aggression_b = True
 
-        Formpes2008save.a.modifiedman.mentality = Val(Me.TextBoxmentality.Text) Mod 128
-        Formpes2008save.a.saveman_b.man_mentality_b = True
+        Formpes.a.modifiedman.mentality = Val(Me.TextBoxmentality.Text) Mod 128
+        Formpes.a.man_mentality_b = True
 
 
 
-        Formpes2008save.a.modifiedman.goal_keeping_skill = Val(Me.TextBoxgoal_keeping_skill.Text) Mod 128
-        Formpes2008save.a.saveman_b.man_goal_keeping_skill_b = True
+        Formpes.a.modifiedman.goal_keeping_skill = Val(Me.TextBoxgoal_keeping_skill.Text) Mod 128
+        Formpes.a.man_goal_keeping_skill_b = True
 
 
     End Sub
@@ -487,6 +487,6 @@ Partial Class Dialogpesman
     Private Sub TextBoxbackname_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxbackname.TextChanged
         '给定是否存档参数
 
-        Formpes2008save.a.saveman_b.man_backname_b = True
+        Formpes.a.man_backname_b = True
     End Sub
 End Class

@@ -10,8 +10,8 @@ Partial Public Class formpesman
         For i = 0 To DataGridViewpesman.SelectedRows.Count - 1
             ' Stores the first-cell value of each selected row, in SelectedRows order rather than
             ' grid order, for use by the ability dialogs.
-            Formpes.mem.userow2(i) = DataGridViewpesman.Rows(DataGridViewpesman.SelectedRows(i).Index).Cells(0).Value
-            Formpes.mem.userow2_count = DataGridViewpesman.SelectedRows.Count
+            Formpes.a.userow2(i) = DataGridViewpesman.Rows(DataGridViewpesman.SelectedRows(i).Index).Cells(0).Value
+            Formpes.a.userow2_count = DataGridViewpesman.SelectedRows.Count
 
         Next
     End Sub

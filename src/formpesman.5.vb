@@ -12,7 +12,7 @@ Partial Public Class formpesman
         ' load_man_byte already holds is written to that edition's folder.
         Select Case game_choice
             Case "pes5", "pes6", "we2007"
-                With formpes.pes2013
+                With formpes.a
                     .load_man_count = .userow2_count
                     ' ReDim takes an upper bound, so the buffer holds count * 128 + 1 bytes, and
                     ' every byte is written out. Bytes not set below keep their zero value: 35 to
@@ -107,7 +107,7 @@ Partial Public Class formpesman
                 End With
 
             Case "pes2008 v1.0", "pes2008 v1.1", "pes2008 v1.2"
-                With formpes.pes2013
+                With formpes.a
                     ' The record count follows userow2_count, and each userow2 value is used
                     ' directly as an oldman index. This layout has no separate newman range.
                     .load_man_count = .userow2_count
@@ -181,7 +181,7 @@ Partial Public Class formpesman
         ' The old file is deleted before the new bytes are written, so a failing write leaves no
         ' file behind. DeleteFile throws if the file is missing, and then nothing is written.
         My.Computer.FileSystem.DeleteFile(My.Application.Info.DirectoryPath & "\res\KONAMI\" & game_choice & "\MLability.res")
-        My.Computer.FileSystem.WriteAllBytes(My.Application.Info.DirectoryPath & "\res\KONAMI\" & game_choice & "\MLability.res", formpes.pes2013.load_man_byte, False)
+        My.Computer.FileSystem.WriteAllBytes(My.Application.Info.DirectoryPath & "\res\KONAMI\" & game_choice & "\MLability.res", formpes.a.load_man_byte, False)
     End Sub
 
 
