@@ -28,8 +28,8 @@ Partial Public Class Dialogpesman2008
     End Sub
 
     Private Sub ComboBoxwfaccuracy_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxwfaccuracy.SelectedIndexChanged
-        Formpes.a.modifiedman.fitness = Val(Me.ComboBoxfitness.Text) + 1
-        Formpes.a.modifiedman.weak_foot_accuracy = Val(Me.ComboBoxwfaccuracy.Text) + 1
+        Formpes.a.modifiedman.fitness = Val(Me.ComboBoxfitness.Text)
+        Formpes.a.modifiedman.weak_foot_accuracy = Val(Me.ComboBoxwfaccuracy.Text)
         Formpes.a.man_fitness_b = True
         Formpes.a.man_weak_foot_accuracy_b = True
     End Sub

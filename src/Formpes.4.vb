@@ -69,6 +69,44 @@ Partial Public Class Formpes
             Next
         End If
     End Sub
+    ''' <summary>
+    ''' Applies an edit that Dialogclub, Dialogclub_member or Dialogother staged (writetype 2):
+    ''' the flagged fields of the staged record go into the selected records, the list is filled
+    ''' again from them, and the group is marked for 内存写入 (writetype 1).
+    ''' </summary>
+    Private Sub Timerpes_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timerpes.Tick
+        If a.writetype.club = 2 Then
+            For i As Integer = 0 To a.userow_count - 1
+                If a.club_mlmoney_b Then a.club(a.userow(i)).mlmoney = a.modifiedclub.mlmoney
+                If a.club_transfer_b Then a.club(a.userow(i)).numberoftransfer = a.modifiedclub.numberoftransfer
+            Next
+            a.writetype.club = 1
+            球队信息ToolStripMenuItem_Click(Nothing, Nothing)
+        End If
+        If a.writetype.club_member = 2 Then
+            With a.club(a.userow(0))
+                For i As Integer = 0 To a.userow1_count - 1
+                    Dim j As Integer = a.userow1(i)
+                    If a.club_id_b Then .id(j) = a.modifiedclub.id(0)
+                    ' The dialog edits the state's low 4 bits (nameofstate); the high bits stay.
+                    If a.club_state_b Then .state(j) = .state(j) - .nameofstate(j) + a.modifiedclub.state(0) : .nameofstate(j) = a.modifiedclub.state(0)
+                    If a.club_tire_b Then .tire(j) = a.modifiedclub.tire(0)
+                    If a.club_physicalforce_b Then .physicalforce(j) = a.modifiedclub.physicalforce(0)
+                    If a.club_compact_b Then .compact(j) = a.modifiedclub.compact(0)
+                    If a.club_wage_b Then .wage(j) = a.modifiedclub.wage(0)
+                Next
+            End With
+            a.writetype.club_member = 1
+            成员修改ToolStripMenuItem_Click(Nothing, Nothing)
+        End If
+        If a.writetype.rude = 2 Then
+            If a.rude_maxnumberofsubstitution_b Then a.rude.maxnumberofsubstitution = a.modifiedrude.maxnumberofsubstitution
+            If a.rude_wholetraining_b Then a.rude.wholetraining = a.modifiedrude.wholetraining
+            If a.rude_singletraining_b Then a.rude.singletraining = a.modifiedrude.singletraining
+            a.writetype.rude = 1
+        End If
+        Timerpes.Enabled = False
+    End Sub
 #End Region
 
 End Class

@@ -1210,4 +1210,104 @@ Partial Public Class Formpes
         End Select
     End Sub
 
+    ''' <summary>
+    ''' Writes back every group an edit has staged (writetype 1) at the addresses 内存读取 reads
+    ''' them from, then clears its mark.
+    ''' </summary>
+    Private Sub 内存写入ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles 内存写入ToolStripMenuItem.Click
+        Dim v8 As Boolean = game_choice.StartsWith("pes2008")
+        Dim subst, whole, single1, money, transfer, member As Integer
+        Select Case game_choice
+            Case "pes6"
+                subst = 7043246 : whole = 6878995 : single1 = 6879316 : money = 63761820 : transfer = 63754776 : member = 63762252
+            Case "we2007"
+                subst = 7043150 : whole = 6879011 : single1 = 6879332 : money = 63739932 : transfer = 63732888 : member = 63740364
+            Case "pes2008 v1.0"
+                whole = 9388501 : single1 = 9388069
+            Case "pes2008 v1.1"
+                whole = 9382917 : single1 = 9382485
+            Case "pes2008 v1.2"
+                whole = 9427221 : single1 = 9426789
+            Case Else
+                Exit Sub
+        End Select
+        If v8 Then money = a.addr_pes2008 + 27420 : transfer = a.addr_pes2008 + 524288 + 53350 : member = a.addr_pes2008 + 28028
+        ' pes2008 club records are 1476 bytes with 24-byte member slots, 4-byte ids and the member
+        ' fields 2 bytes further on; the others 1236 and 22, with 2-byte ids.
+        Dim stride As Integer = If(v8, 1476, 1236), slot As Integer = If(v8, 24, 22), o As Integer = If(v8, 2, 0)
+        If a.writetype.rude = 1 Then
+            If Not v8 Then WriteProcessMemory(a.phandle, subst, a.rude.maxnumberofsubstitution, 1, 0)
+            WriteProcessMemory(a.phandle, whole, a.rude.wholetraining, 1, 0)
+            WriteProcessMemory(a.phandle, single1, a.rude.singletraining, 1, 0)
+            a.writetype.rude = 0
+        End If
+        If a.writetype.club = 1 Then
+            For i As Integer = 0 To If(v8, 99, 79)
+                WriteProcessMemory(a.phandle, money + stride * i, a.club(i).mlmoney, 4, 0)
+                WriteProcessMemory(a.phandle, transfer + i, a.club(i).numberoftransfer, 1, 0)
+            Next
+            a.writetype.club = 0
+        End If
+        If a.writetype.club_member = 1 Then
+            For i As Integer = 0 To If(v8, 99, 79)
+                For j As Integer = 0 To 31
+                    Dim m As Integer = member + stride * i + slot * j
+                    WriteProcessMemory(a.phandle, m, a.club(i).id(j), If(v8, 4, 2), 0)
+                    WriteProcessMemory(a.phandle, m + 12 + o, a.club(i).state(j), 1, 0)
+                    WriteProcessMemory(a.phandle, m + 13 + o, a.club(i).physicalforce(j), 1, 0)
+                    WriteProcessMemory(a.phandle, m + 14 + o, a.club(i).tire(j), 1, 0)
+                    WriteProcessMemory(a.phandle, m + 17 + o, a.club(i).compact(j), 1, 0)
+                    WriteProcessMemory(a.phandle, m + 18 + o, a.club(i).wage(j), 2, 0)
+                Next
+            Next
+            a.writetype.club_member = 0
+        End If
+        If a.writetype.pesman = 1 Then
+            If v8 Then
+                ' Base 4 bytes into each 168-byte record, so the ability bytes sit at the same
+                ' offsets as in the 72-byte records of pes6/we2007; country and age come later.
+                For i As Integer = 0 To 5159
+                    writeman(a.oldman(i), a.addr_pes2008_oldman + 4 + 168 * i, True, 164)
+                    writebytes(a.addr_pes2008_oldman + 8 + 168 * i, a.oldman(i).name_byte, 54)
+                    writebytes(a.addr_pes2008_oldman + 54 + 168 * i, a.oldman(i).backname_byte, 16)
+                Next
+            Else
+                For i As Integer = 0 To a.noofoldman - 1
+                    writeman(a.oldman(i), a.addr_pesman_ability + 72 * i, game_choice = "we2007", 132)
+                Next
+                For i As Integer = 0 To a.noofnewman - 1
+                    writeman(a.newman(i), a.addr_pesman_ability + 359928 + 72 * i, game_choice = "we2007", 132)
+                Next
+            End If
+            a.writetype.pesman = 0
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' One player's raw bytes: the 26 ratings from +74, the two packed bytes at +100/+101 (in
+    ''' the other order when swap), special abilities, grow, height, then country and age at c.
+    ''' </summary>
+    Private Sub writeman(ByVal m As Classpes.man1, ByVal b As Integer, ByVal swap As Boolean, ByVal c As Integer)
+        Dim f() As UInt32 = {m.attack1, m.defence1, m.balance1, m.stamina1, m.topspeed1, m.acceleration1, m.response1, m.agility1, m.dribble_accuracy1, m.dribble_speed1, m.short_pass_accuracy1, m.short_pass_speed1, m.long_pass_accuracy1, m.long_pass_speed1, m.shot_accuracy1, m.shot_power1, m.shot_technique1, m.free_kick_accuracy1, m.curling1, m.header1, m.jump1, m.team_work_ability1, m.technique1, m.aggression1, m.mentality1, m.goal_keeping_skill1}
+        For k As Integer = 0 To 25
+            WriteProcessMemory(a.phandle, b + 74 + k, f(k), 1, 0)
+        Next
+        WriteProcessMemory(a.phandle, b + If(swap, 101, 100), m.fitness_weak_foot_accuracy1, 1, 0)
+        WriteProcessMemory(a.phandle, b + If(swap, 100, 101), m.weak_foot_frequency_consistancy1, 1, 0)
+        WriteProcessMemory(a.phandle, b + 102, m.specialability1, 1, 0)
+        WriteProcessMemory(a.phandle, b + 104, m.specialability2, 1, 0)
+        WriteProcessMemory(a.phandle, b + 106, m.grow, 1, 0)
+        WriteProcessMemory(a.phandle, b + 108, m.height1, 1, 0)
+        WriteProcessMemory(a.phandle, b + c, m.country, 1, 0)
+        WriteProcessMemory(a.phandle, b + c + 1, m.age1, 1, 0)
+    End Sub
+
+    ''' <summary>
+    ''' A name field of n bytes: the text's bytes, then zeros.
+    ''' </summary>
+    Private Sub writebytes(ByVal b As Integer, ByVal bytes() As Byte, ByVal n As Integer)
+        For k As Integer = 0 To n - 1
+            WriteProcessMemory(a.phandle, b + k, If(k < bytes.Length, bytes(k), 0), 1, 0)
+        Next
+    End Sub
 End Class

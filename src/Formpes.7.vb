@@ -290,17 +290,17 @@ Partial Public Class Formpes
     Private Sub 进入训练ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 进入训练ToolStripMenuItem.Click
         Select Case game_choice
             Case "pes5", "pes6", "we2007"
+                ' The league date's two adjacent bytes, where 内存读取 reads them for each game.
+                Dim d As Integer = If(game_choice = "pes6", 63584820, If(game_choice = "we2007", 63562932, &H3ADF4B8))
                 If 进入训练ToolStripMenuItem.Checked Then
-                    ' The fixed addresses &H3ADF4B7 and &H3ADF4B8 are adjacent bytes shared by
-                    ' pes5, pes6 and we2007. mldate01 pairs with the lower address and mldate02
-                    ' with the higher one.
-                    ReadProcessMemory(a.phandle, &H3ADF4B8, a.rude.mldate02, 1, 0)
-                    ReadProcessMemory(a.phandle, &H3ADF4B7, a.rude.mldate01, 1, 0)
-                    WriteProcessMemory(a.phandle, &H3ADF4B8, &H26, 1, 0)
-                    WriteProcessMemory(a.phandle, &H3ADF4B7, &H25, 1, 0)
+                    ' mldate01 pairs with the lower address and mldate02 with the higher one.
+                    ReadProcessMemory(a.phandle, d, a.rude.mldate02, 1, 0)
+                    ReadProcessMemory(a.phandle, d - 1, a.rude.mldate01, 1, 0)
+                    WriteProcessMemory(a.phandle, d, &H26, 1, 0)
+                    WriteProcessMemory(a.phandle, d - 1, &H25, 1, 0)
                 Else
-                    WriteProcessMemory(a.phandle, &H3ADF4B8, a.rude.mldate02, 1, 0)
-                    WriteProcessMemory(a.phandle, &H3ADF4B7, a.rude.mldate01, 1, 0)
+                    WriteProcessMemory(a.phandle, d, a.rude.mldate02, 1, 0)
+                    WriteProcessMemory(a.phandle, d - 1, a.rude.mldate01, 1, 0)
                 End If
             Case "pes2008 v1.0"
                 If 进入训练ToolStripMenuItem.Checked Then
