@@ -66,8 +66,9 @@ Partial Public Class Formpes
         RegisterHotKey(Me.Handle, 3, 0, VK_F5)
     End Sub
 
-	Private Sub SetF_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
-		' These ids must be the same ones registered in SetF_Load.
+	Private Sub SetF_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.FormClosed
+		' These ids must be the same ones registered in SetF_Load. On FormClosed the window still has
+		' its handle; once disposed, reading Handle would make a new window (or throw).
 		UnregisterHotKey(Me.Handle, 1)
 		UnregisterHotKey(Me.Handle, 2)
 		UnregisterHotKey(Me.Handle, 3)
