@@ -33,6 +33,8 @@ int WriteProcessMemory(int handle, int address, void *buffer, int size, int done
 
 int CloseHandle(int handle)
 {
+    if (handle <= 0)
+        return 0;
     return close(handle) == 0;
 }
 
