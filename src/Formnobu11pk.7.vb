@@ -256,7 +256,7 @@ Partial Public Class Formnobu11pk
             For i = 0 To (a.userow_count - 1)
                 ' Val reads the ID shown in column 0, and subtracting 77 gives the nation index,
                 ' so rows map correctly in any display order.
-                a.userow(i) = Val(ListView1.SelectedItems(i).SubItems(0).Text) - 77
+                a.userow(i) = Val(ListView1.SelectedItems(CInt(i)).SubItems(0).Text) - 77
             Next i
         End If
         Dialognobu11pk_nation.Show()
@@ -318,7 +318,7 @@ Partial Public Class Formnobu11pk
             a.userow_count = ListView1.SelectedItems.Count
             For i = 0 To (a.userow_count - 1)
                 ' Subtracting 277 turns the shown city ID into the index into a.city.
-                a.userow(i) = Val(ListView1.SelectedItems(i).SubItems(0).Text) - 277
+                a.userow(i) = Val(ListView1.SelectedItems(CInt(i)).SubItems(0).Text) - 277
             Next i
         End If
         Dialognobu11pk_city.Show()

@@ -18,4 +18,12 @@ Partial Public Class Formnobu11pk
         Me.Enabled = False
     End Sub
 
+    Private Sub 攻方最大ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 攻方最大ToolStripMenuItem.Click
+        WriteProcessMemory(a.phandle, a.startaddr_marale_attack, 100, 4, 0)
+    End Sub
+
+    Private Sub 守方最大ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 守方最大ToolStripMenuItem.Click
+        WriteProcessMemory(a.phandle, a.startaddr_marale_defence, 100, 4, 0)
+    End Sub
+
 End Class

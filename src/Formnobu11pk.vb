@@ -18,6 +18,24 @@ Partial Public Class Formnobu11pk
     Public a_patch As New classnobu11pk_patch
     Public a_save_newmen As New classsave_newmen
     ''' <summary>
+    ''' Other names under which the read code, the process picker and the building grid reach a.
+    ''' </summary>
+    Friend ReadOnly Property nobu() As Classnobu11pk
+        Get
+            Return a
+        End Get
+    End Property
+    Friend ReadOnly Property app() As Classnobu11pk
+        Get
+            Return a
+        End Get
+    End Property
+    Friend ReadOnly Property current() As Classnobu11pk
+        Get
+            Return a
+        End Get
+    End Property
+    ''' <summary>
     ''' One dialog of each kind serves the whole form, so any property set on it (FileName, Filter,
     ''' directory) carries over to its next use.
     ''' </summary>

@@ -4,6 +4,166 @@ Imports System.Windows.Forms
 
 Partial Public Class Formnobu11pk
     Inherits System.Windows.Forms.Form
+    ' Timer1_Tick reads the fields and codecs of a by their bare names; these point them at a.
+    Friend ReadOnly Property writetype() As Classnobu11pk.writetype1
+        Get
+            Return a.writetype
+        End Get
+    End Property
+    Friend ReadOnly Property userow() As UInt32()
+        Get
+            Return a.userow
+        End Get
+    End Property
+    Friend ReadOnly Property userow_count() As UInt32
+        Get
+            Return a.userow_count
+        End Get
+    End Property
+    Friend ReadOnly Property general_b() As Classnobu11pk.general_b1
+        Get
+            Return a.general_b
+        End Get
+    End Property
+    Friend ReadOnly Property modifiedgeneral() As Classnobu11pk.general1
+        Get
+            Return a.modifiedgeneral
+        End Get
+    End Property
+    Friend ReadOnly Property nation() As Classnobu11pk.nation1()
+        Get
+            Return a.nation
+        End Get
+    End Property
+    Friend ReadOnly Property nation_b() As Classnobu11pk.nation_b1
+        Get
+            Return a.nation_b
+        End Get
+    End Property
+    Friend ReadOnly Property modifiednation() As Classnobu11pk.nation1
+        Get
+            Return a.modifiednation
+        End Get
+    End Property
+    Friend ReadOnly Property city() As Classnobu11pk.city1()
+        Get
+            Return a.city
+        End Get
+    End Property
+    Friend ReadOnly Property city_b() As Classnobu11pk.city_b1
+        Get
+            Return a.city_b
+        End Get
+    End Property
+    Friend ReadOnly Property modifiedcity() As Classnobu11pk.city1
+        Get
+            Return a.modifiedcity
+        End Get
+    End Property
+    Friend ReadOnly Property man() As Classnobu11pk.man1()
+        Get
+            Return a.man
+        End Get
+    End Property
+    Friend ReadOnly Property man_b() As Classnobu11pk.man_b1
+        Get
+            Return a.man_b
+        End Get
+    End Property
+    Friend ReadOnly Property modifiedman() As Classnobu11pk.man1
+        Get
+            Return a.modifiedman
+        End Get
+    End Property
+    Friend ReadOnly Property treasure() As Classnobu11pk.treasure1()
+        Get
+            Return a.treasure
+        End Get
+    End Property
+    Friend ReadOnly Property treasure_b() As Classnobu11pk.treasure_b1
+        Get
+            Return a.treasure_b
+        End Get
+    End Property
+    Friend ReadOnly Property modifiedtreasure() As Classnobu11pk.treasure1
+        Get
+            Return a.modifiedtreasure
+        End Get
+    End Property
+    Friend ReadOnly Property officialtitle() As Classnobu11pk.officialtitle1()
+        Get
+            Return a.officialtitle
+        End Get
+    End Property
+    Friend ReadOnly Property modifiedofficialtitle() As Classnobu11pk.officialtitle1
+        Get
+            Return a.modifiedofficialtitle
+        End Get
+    End Property
+    Friend ReadOnly Property militaryrank() As Classnobu11pk.militaryrank1()
+        Get
+            Return a.militaryrank
+        End Get
+    End Property
+    Friend ReadOnly Property modifiedmilitaryrank() As Classnobu11pk.militaryrank1
+        Get
+            Return a.modifiedmilitaryrank
+        End Get
+    End Property
+    Friend ReadOnly Property byname() As Classnobu11pk.byname1()
+        Get
+            Return a.byname
+        End Get
+    End Property
+    Friend ReadOnly Property building() As Classnobu11pk.building1()
+        Get
+            Return a.building
+        End Get
+    End Property
+    Friend ReadOnly Property modifiedbuilding() As Classnobu11pk.building1
+        Get
+            Return a.modifiedbuilding
+        End Get
+    End Property
+    Friend ReadOnly Property save_newmen() As Classnobu11pk.save_newmen1()
+        Get
+            Return a.save_newmen
+        End Get
+    End Property
+    Friend ReadOnly Property save_newmen_b() As Classnobu11pk.save_newmen_b1
+        Get
+            Return a.save_newmen_b
+        End Get
+    End Property
+    Friend ReadOnly Property modifiedsave_newmen() As Classnobu11pk.save_newmen1
+        Get
+            Return a.modifiedsave_newmen
+        End Get
+    End Property
+    Private Function true2false_1byte_man(ByVal n As UInt32) As UInt32
+        Return a.true2false_1byte_man(n)
+    End Function
+    Private Function true2false_1byte_publicsecurity(ByVal n As UInt32) As UInt32
+        Return a.true2false_1byte_publicsecurity(n)
+    End Function
+    Private Function true2false_1byte_treasure(ByVal n As UInt32) As UInt32
+        Return a.true2false_1byte_treasure(n)
+    End Function
+    Private Function true2false_1byte_byname(ByVal n As UInt32) As UInt32
+        Return a.true2false_1byte_byname(n)
+    End Function
+    Private Function true2false_1byte_building(ByVal n As UInt32) As UInt32
+        Return a.true2false_1byte_building(n)
+    End Function
+    Private Function true2false_2byte_birthyear(ByVal n As UInt32) As UInt32
+        Return a.true2false_2byte_birthyear(n)
+    End Function
+    Private Function true2false_2byte_nowyear(ByVal n As UInt32) As UInt32
+        Return a.true2false_2byte_nowyear(n)
+    End Function
+    Private Function true2false_4byte_money(ByVal n As UInt32) As UInt32
+        Return a.true2false_4byte_money(n)
+    End Function
 
     ''' <summary>
     ''' Applies pending edits to every selected row, both in the list text and in the in-memory
@@ -37,15 +197,15 @@ Partial Public Class Formnobu11pk
         If writetype.general = 2 Then
             If general_b.nowyear_b = True Then
                 ListView1.SelectedItems(0).SubItems(0).Text = modifiedgeneral.nowyear
-                general.nowyear = modifiedgeneral.nowyear
+                a.general.nowyear = modifiedgeneral.nowyear
                 ' Each stored field has a companion with suffix 1 that is recomputed from the
                 ' value just set, so the two agree after every tick.
-                general.nowyear1 = true2false_2byte_nowyear(general.nowyear)
+                a.general.nowyear1 = true2false_2byte_nowyear(a.general.nowyear)
             End If
             If general_b.nowseason_b = True Then
                 ListView1.SelectedItems(0).SubItems(1).Text = modifiedgeneral.nowseason
-                general.nowseason = modifiedgeneral.nowseason
-                general.nowseason1 = true2false_1byte_byname(general.nowseason)
+                a.general.nowseason = modifiedgeneral.nowseason
+                a.general.nowseason1 = true2false_1byte_byname(a.general.nowseason)
             End If
             If general_b.nownation_b = True Then
                 nowNation = modifiedgeneral.nownation
@@ -59,8 +219,8 @@ Partial Public Class Formnobu11pk
                 Else
                     ListView1.SelectedItems(0).SubItems(2).Text = ""
                 End If
-                general.nownation = modifiedgeneral.nownation
-                general.nownation1 = true2false_2byte_nowyear(general.nownation)
+                a.general.nownation = modifiedgeneral.nownation
+                a.general.nownation1 = true2false_2byte_nowyear(a.general.nownation)
             End If
             If general_b.controlnation_b = True Then
                 controlNation = modifiedgeneral.controlnation
@@ -69,8 +229,8 @@ Partial Public Class Formnobu11pk
                 Else
                     ListView1.SelectedItems(0).SubItems(3).Text = ""
                 End If
-                general.controlnation = modifiedgeneral.controlnation
-                general.controlnation1 = true2false_2byte_nowyear(general.controlnation)
+                a.general.controlnation = modifiedgeneral.controlnation
+                a.general.controlnation1 = true2false_2byte_nowyear(a.general.controlnation)
             End If
             If general_b.jiangjunnation_b = True Then
                 jiangjunNation = modifiedgeneral.jiangjunnation
@@ -79,8 +239,8 @@ Partial Public Class Formnobu11pk
                 Else
                     ListView1.SelectedItems(0).SubItems(4).Text = ""
                 End If
-                general.jiangjunnation = modifiedgeneral.jiangjunnation
-                general.jiangjunnation1 = true2false_2byte_nowyear(general.jiangjunnation)
+                a.general.jiangjunnation = modifiedgeneral.jiangjunnation
+                a.general.jiangjunnation1 = true2false_2byte_nowyear(a.general.jiangjunnation)
             End If
             If general_b.chaodination_b = True Then
                 chaodiNation = modifiedgeneral.chaodination
@@ -89,13 +249,13 @@ Partial Public Class Formnobu11pk
                 Else
                     ListView1.SelectedItems(0).SubItems(5).Text = ""
                 End If
-                general.chaodination = modifiedgeneral.chaodination
-                general.chaodination1 = true2false_2byte_nowyear(general.chaodination)
+                a.general.chaodination = modifiedgeneral.chaodination
+                a.general.chaodination1 = true2false_2byte_nowyear(a.general.chaodination)
             End If
             If general_b.chaodiseason_b = True Then
                 ListView1.SelectedItems(0).SubItems(6).Text = modifiedgeneral.chaodiseason
-                general.chaodiseason = modifiedgeneral.chaodiseason
-                general.chaodiseason1 = true2false_1byte_byname(general.chaodiseason)
+                a.general.chaodiseason = modifiedgeneral.chaodiseason
+                a.general.chaodiseason1 = true2false_1byte_byname(a.general.chaodiseason)
             End If
             If general_b.fodination_b = True Then
                 fodiNation = modifiedgeneral.fodination
@@ -104,18 +264,18 @@ Partial Public Class Formnobu11pk
                 Else
                     ListView1.SelectedItems(0).SubItems(7).Text = ""
                 End If
-                general.fodination = modifiedgeneral.fodination
-                general.fodination1 = true2false_2byte_nowyear(general.fodination)
+                a.general.fodination = modifiedgeneral.fodination
+                a.general.fodination1 = true2false_2byte_nowyear(a.general.fodination)
             End If
             If general_b.fodiseason_b = True Then
                 ListView1.SelectedItems(0).SubItems(8).Text = modifiedgeneral.fodiseason
-                general.fodiseason = modifiedgeneral.fodiseason
-                general.fodiseason1 = true2false_1byte_byname(general.fodiseason)
+                a.general.fodiseason = modifiedgeneral.fodiseason
+                a.general.fodiseason1 = true2false_1byte_byname(a.general.fodiseason)
             End If
 
             ' Setting 1 marks the general edit as applied; later ticks skip this block until it is
             ' set to 2 again.
-            writetype.general = 1
+            a.writetype.general = 1
         End If
 
         If writetype.nation = 2 Then
@@ -238,7 +398,7 @@ Partial Public Class Formnobu11pk
                     Next
                 End If
             Next
-            writetype.nation = 1
+            a.writetype.nation = 1
         End If
 
         If writetype.city = 2 Then
@@ -248,7 +408,7 @@ Partial Public Class Formnobu11pk
                     city(userow(cityRow)).name = modifiedcity.name
                     ' In chinese-gbk mode the text is first turned into Traditional Chinese
                     ' characters with StrConv, then taken as UTF-16 bytes.
-                    Select Case language
+                    Select Case a.language
                         Case "chinese-gbk"
                             city(userow(cityRow)).name_byte = System.Text.Encoding.Unicode.GetBytes(StrConv(city(userow(cityRow)).name, vbTraditionalChinese))
                         Case Else
@@ -293,7 +453,7 @@ Partial Public Class Formnobu11pk
                         ListView1.SelectedItems(cityRow).SubItems(2).Text = ""
                     End If
                     city(userow(cityRow)).belongtonation = modifiedcity.belongtonation
-                    city(userow(cityRow)).belongtonation1 = true2false_2byte_citybelongtonation(city(userow(cityRow)).belongtonation)
+                    city(userow(cityRow)).belongtonation1 = a.true2false_2byte_citybelongtonation(city(userow(cityRow)).belongtonation)
                 End If
                 ' A city's host uses the officer range 577..2592 and the offset 577.
                 If city_b.host_b = True Then
@@ -304,12 +464,12 @@ Partial Public Class Formnobu11pk
                         ListView1.SelectedItems(cityRow).SubItems(3).Text = ""
                     End If
                     city(userow(cityRow)).host = modifiedcity.host
-                    city(userow(cityRow)).host1 = true2false_2byte_citybelongtonation(city(userow(cityRow)).host)
+                    city(userow(cityRow)).host1 = a.true2false_2byte_citybelongtonation(city(userow(cityRow)).host)
                 End If
                 If city_b.command_b = True Then
                     ListView1.SelectedItems(cityRow).SubItems(4).Text = modifiedcity.command
                     city(userow(cityRow)).command = modifiedcity.command
-                    city(userow(cityRow)).command1 = true2false_1byte_command(city(userow(cityRow)).command)
+                    city(userow(cityRow)).command1 = a.true2false_1byte_command(city(userow(cityRow)).command)
                 End If
                 If city_b.money_b = True Then
                     ListView1.SelectedItems(cityRow).SubItems(5).Text = modifiedcity.money
@@ -339,7 +499,7 @@ Partial Public Class Formnobu11pk
                 If city_b.soldier_b = True Then
                     ListView1.SelectedItems(cityRow).SubItems(10).Text = modifiedcity.soldier
                     city(userow(cityRow)).soldier = modifiedcity.soldier
-                    city(userow(cityRow)).soldier1 = true2false_4byte_soldiers(city(userow(cityRow)).soldier)
+                    city(userow(cityRow)).soldier1 = a.true2false_4byte_soldiers(city(userow(cityRow)).soldier)
                 End If
                 If city_b.peace_b = True Then
                     ListView1.SelectedItems(cityRow).SubItems(11).Text = modifiedcity.peace
@@ -415,7 +575,7 @@ Partial Public Class Formnobu11pk
                     city(userow(cityRow)).area_japonicsoldier1 = true2false_1byte_publicsecurity(city(userow(cityRow)).area_japonicsoldier)
                 End If
             Next
-            writetype.city = 1
+            a.writetype.city = 1
         End If
         ' Officer rows use the same id ranges and offsets as above: officers 577..2592, nations
         ' 77..176, cities 277..376.
@@ -429,7 +589,7 @@ Partial Public Class Formnobu11pk
                 If man_b.firstname_b = True Then
                     ListView1.SelectedItems(manRow).SubItems(2).Text = modifiedman.firstname
                     man(userow(manRow)).firstname = modifiedman.firstname
-                    Select Case language
+                    Select Case a.language
                         Case "chinese-gbk"
                             man(userow(manRow)).firstname_byte = System.Text.Encoding.Unicode.GetBytes(StrConv(man(userow(manRow)).firstname, vbTraditionalChinese))
                         Case Else
@@ -469,7 +629,7 @@ Partial Public Class Formnobu11pk
                 If man_b.lastname_b = True Then
                     ListView1.SelectedItems(manRow).SubItems(3).Text = modifiedman.lastname
                     man(userow(manRow)).lastname = modifiedman.lastname
-                    Select Case language
+                    Select Case a.language
                         Case "chinese-gbk"
                             man(userow(manRow)).lastname_byte = System.Text.Encoding.Unicode.GetBytes(StrConv(man(userow(manRow)).lastname, vbTraditionalChinese))
                         Case Else
@@ -669,7 +829,7 @@ Partial Public Class Formnobu11pk
                     If manCity >= 277 AndAlso manCity <= 376 Then
                         ' The display text comes from the cityname array with the 277 offset, not
                         ' from city(...).name.
-                        ListView1.SelectedItems(manRow).SubItems(31).Text = cityname(modifiedman.belongtocity - 277)
+                        ListView1.SelectedItems(manRow).SubItems(31).Text = a.cityname(modifiedman.belongtocity - 277)
                     Else
                         ListView1.SelectedItems(manRow).SubItems(31).Text = ""
                     End If
@@ -758,7 +918,7 @@ Partial Public Class Formnobu11pk
 
                 End If
             Next
-            writetype.man = 1
+            a.writetype.man = 1
         End If
 
 
@@ -833,14 +993,14 @@ Partial Public Class Formnobu11pk
                         ListView1.Items(ListView1.SelectedItems(treasureRow).Index).SubItems(7).Text = ""
                     End If
                     treasure(userow(treasureRow)).hold = modifiedtreasure.hold
-                    treasure(userow(treasureRow)).hold1 = true2false_2byte_treasure(treasure(userow(treasureRow)).hold)
+                    treasure(userow(treasureRow)).hold1 = a.true2false_2byte_treasure(treasure(userow(treasureRow)).hold)
                 End If
             Next
-            writetype.treasure = 1
+            a.writetype.treasure = 1
         End If
         If writetype.officialtitle = 2 Then
             For titleRow = 0 To userow_count - 1
-                If officialtitle_b.name_b = True Then
+                If a.officialtitle_b.name_b = True Then
                     ListView1.Items(ListView1.SelectedItems(titleRow).Index).SubItems(1).Text = modifiedofficialtitle.name
                     officialtitle(userow(titleRow)).name = modifiedofficialtitle.name
                     officialtitle(userow(titleRow)).name_byte = System.Text.Encoding.Unicode.GetBytes(officialtitle(userow(titleRow)).name)
@@ -854,14 +1014,14 @@ Partial Public Class Formnobu11pk
                     ' fill it, and 15 bytes or more leave it all padding.
                     If officialtitle(userow(titleRow)).name0_byte.Length > 0 And officialtitle(userow(titleRow)).name0_byte.Length < 14 Then
                         For titleNameCopyIndex = 0 To officialtitle(userow(titleRow)).name0_byte.Length - 1
-                            officialtitle(userow(titleRow)).name1_byte(titleNameCopyIndex) = true2false_1byte_officialtitle(officialtitle(userow(titleRow)).name0_byte(titleNameCopyIndex))
+                            officialtitle(userow(titleRow)).name1_byte(titleNameCopyIndex) = a.true2false_1byte_officialtitle(officialtitle(userow(titleRow)).name0_byte(titleNameCopyIndex))
                         Next
                         For titleNamePadIndex = officialtitle(userow(titleRow)).name0_byte.Length To 13
                             officialtitle(userow(titleRow)).name1_byte(titleNamePadIndex) = &H36
                         Next
                     ElseIf officialtitle(userow(titleRow)).name0_byte.Length = 14 Then
                         For titleNameFullIndex = 0 To 13
-                            officialtitle(userow(titleRow)).name1_byte(titleNameFullIndex) = true2false_1byte_officialtitle(officialtitle(userow(titleRow)).name0_byte(titleNameFullIndex))
+                            officialtitle(userow(titleRow)).name1_byte(titleNameFullIndex) = a.true2false_1byte_officialtitle(officialtitle(userow(titleRow)).name0_byte(titleNameFullIndex))
                         Next
                     Else
                         For titleNameBlankIndex = 0 To 13
@@ -869,12 +1029,12 @@ Partial Public Class Formnobu11pk
                         Next
                     End If
                 End If
-                If officialtitle_b.rank_b = True Then
+                If a.officialtitle_b.rank_b = True Then
                     ListView1.Items(ListView1.SelectedItems(titleRow).Index).SubItems(2).Text = modifiedofficialtitle.rank
                     officialtitle(userow(titleRow)).rank = modifiedofficialtitle.rank
-                    officialtitle(userow(titleRow)).rank1 = true2false_1byte_officialtitle(officialtitle(userow(titleRow)).rank)
+                    officialtitle(userow(titleRow)).rank1 = a.true2false_1byte_officialtitle(officialtitle(userow(titleRow)).rank)
                 End If
-                If officialtitle_b.hold_b = True Then
+                If a.officialtitle_b.hold_b = True Then
                     titleHold = modifiedofficialtitle.hold
                     ' Title holders use the same nation-or-officer ranges as treasure holders.
                     If titleHold >= 77 AndAlso titleHold <= 176 Then
@@ -885,15 +1045,15 @@ Partial Public Class Formnobu11pk
                         ListView1.Items(ListView1.SelectedItems(titleRow).Index).SubItems(3).Text = ""
                     End If
                     officialtitle(userow(titleRow)).hold = modifiedofficialtitle.hold
-                    officialtitle(userow(titleRow)).hold1 = true2false_2byte_officialtitle(officialtitle(userow(titleRow)).hold)
+                    officialtitle(userow(titleRow)).hold1 = a.true2false_2byte_officialtitle(officialtitle(userow(titleRow)).hold)
                 End If
             Next
-            writetype.officialtitle = 1
+            a.writetype.officialtitle = 1
         End If
 
         If writetype.militaryrank = 2 Then
             For rankRow = 0 To userow_count - 1
-                If militaryrank_b.name_b = True Then
+                If a.militaryrank_b.name_b = True Then
                     ListView1.Items(ListView1.SelectedItems(rankRow).Index).SubItems(1).Text = modifiedmilitaryrank.name
                     militaryrank(userow(rankRow)).name = modifiedmilitaryrank.name
                     militaryrank(userow(rankRow)).name_byte = System.Text.Encoding.Unicode.GetBytes(militaryrank(userow(rankRow)).name)
@@ -907,14 +1067,14 @@ Partial Public Class Formnobu11pk
                     ' names.
                     If militaryrank(userow(rankRow)).name0_byte.Length > 0 And militaryrank(userow(rankRow)).name0_byte.Length < 12 Then
                         For rankNameCopyIndex = 0 To militaryrank(userow(rankRow)).name0_byte.Length - 1
-                            militaryrank(userow(rankRow)).name1_byte(rankNameCopyIndex) = true2false_1byte_militaryrank(militaryrank(userow(rankRow)).name0_byte(rankNameCopyIndex))
+                            militaryrank(userow(rankRow)).name1_byte(rankNameCopyIndex) = a.true2false_1byte_militaryrank(militaryrank(userow(rankRow)).name0_byte(rankNameCopyIndex))
                         Next
                         For rankNamePadIndex = militaryrank(userow(rankRow)).name0_byte.Length To 11
                             militaryrank(userow(rankRow)).name1_byte(rankNamePadIndex) = &H36
                         Next
                     ElseIf militaryrank(userow(rankRow)).name0_byte.Length = 12 Then
                         For rankNameFullIndex = 0 To 11
-                            militaryrank(userow(rankRow)).name1_byte(rankNameFullIndex) = true2false_1byte_militaryrank(militaryrank(userow(rankRow)).name0_byte(rankNameFullIndex))
+                            militaryrank(userow(rankRow)).name1_byte(rankNameFullIndex) = a.true2false_1byte_militaryrank(militaryrank(userow(rankRow)).name0_byte(rankNameFullIndex))
                         Next
                     Else
                         For rankNameBlankIndex = 0 To 11
@@ -922,12 +1082,12 @@ Partial Public Class Formnobu11pk
                         Next
                     End If
                 End If
-                If militaryrank_b.rank_b = True Then
+                If a.militaryrank_b.rank_b = True Then
                     ListView1.Items(ListView1.SelectedItems(rankRow).Index).SubItems(2).Text = modifiedmilitaryrank.rank
                     militaryrank(userow(rankRow)).rank = modifiedmilitaryrank.rank
-                    militaryrank(userow(rankRow)).rank1 = true2false_1byte_militaryrank(militaryrank(userow(rankRow)).rank)
+                    militaryrank(userow(rankRow)).rank1 = a.true2false_1byte_militaryrank(militaryrank(userow(rankRow)).rank)
                 End If
-                If militaryrank_b.hold_b = True Then
+                If a.militaryrank_b.hold_b = True Then
                     rankHold = modifiedmilitaryrank.hold
                     ' Rank holders use the same nation-or-officer ranges as treasure holders.
                     If rankHold >= 77 AndAlso rankHold <= 176 Then
@@ -938,20 +1098,20 @@ Partial Public Class Formnobu11pk
                         ListView1.Items(ListView1.SelectedItems(rankRow).Index).SubItems(3).Text = ""
                     End If
                     militaryrank(userow(rankRow)).hold = modifiedmilitaryrank.hold
-                    militaryrank(userow(rankRow)).hold1 = true2false_2byte_militaryrank(militaryrank(userow(rankRow)).hold)
+                    militaryrank(userow(rankRow)).hold1 = a.true2false_2byte_militaryrank(militaryrank(userow(rankRow)).hold)
                 End If
             Next
-            writetype.militaryrank = 1
+            a.writetype.militaryrank = 1
         End If
 
         If writetype.byname = 2 Then
             ' byname_b is a single flag for the whole record. When it is False, nothing changes,
             ' but writetype.byname is still reset to 1 below.
-            If byname_b = True Then
+            If a.byname_b = True Then
                 For bynameRow = 0 To userow_count - 1
-                    ListView1.Items(ListView1.SelectedItems(bynameRow).Index).SubItems(1).Text = modifiedbyname.byname
-                    byname(userow(bynameRow)).byname = modifiedbyname.byname
-                    Select Case language
+                    ListView1.Items(ListView1.SelectedItems(bynameRow).Index).SubItems(1).Text = a.modifiedbyname.byname
+                    byname(userow(bynameRow)).byname = a.modifiedbyname.byname
+                    Select Case a.language
                         Case "chinese-gbk"
                             byname(userow(bynameRow)).byname_byte = System.Text.Encoding.Unicode.GetBytes(StrConv(byname(userow(bynameRow)).byname, vbTraditionalChinese))
                         Case Else
@@ -984,15 +1144,15 @@ Partial Public Class Formnobu11pk
                 Next
             End If
 
-            writetype.byname = 1
+            a.writetype.byname = 1
         End If
 
         If writetype.building = 2 Then
             For buildingRow = 0 To userow_count - 1
-                If building_b.name_b = True Then
+                If a.building_b.name_b = True Then
                     ListView1.Items(ListView1.SelectedItems(buildingRow).Index).SubItems(1).Text = modifiedbuilding.name
                     building(userow(buildingRow)).name = modifiedbuilding.name
-                    Select Case language
+                    Select Case a.language
                         Case "chinese-gbk"
                             building(userow(buildingRow)).name_byte = System.Text.Encoding.Unicode.GetBytes(StrConv(building(userow(buildingRow)).name, vbTraditionalChinese))
                         Case Else
@@ -1023,18 +1183,18 @@ Partial Public Class Formnobu11pk
                         Next
                     End If
                 End If
-                If building_b.build_b = True Then
+                If a.building_b.build_b = True Then
                     ListView1.Items(ListView1.SelectedItems(buildingRow).Index).SubItems(2).Text = modifiedbuilding.build
                     building(userow(buildingRow)).build = modifiedbuilding.build
                     building(userow(buildingRow)).build1 = true2false_1byte_building(building(userow(buildingRow)).build)
                 End If
-                If building_b.solidity_b = True Then
+                If a.building_b.solidity_b = True Then
                     ListView1.Items(ListView1.SelectedItems(buildingRow).Index).SubItems(3).Text = modifiedbuilding.solidity
                     building(userow(buildingRow)).solidity = modifiedbuilding.solidity
                     building(userow(buildingRow)).solidity1 = true2false_1byte_building(building(userow(buildingRow)).solidity)
                 End If
             Next
-            writetype.building = 1
+            a.writetype.building = 1
         End If
 
         ' New officer entries arrive with their byte arrays already built, so values and bytes are
@@ -1066,7 +1226,7 @@ Partial Public Class Formnobu11pk
                 If save_newmen_b.appearstate_b = True Then
                     ' The cell shows a display name looked up from the code, while the code itself
                     ' is what gets stored.
-                    ListView1.Items(ListView1.SelectedItems(newmenRow).Index).SubItems(2).Text = save_newmen_appearstate_name(modifiedsave_newmen.appearstate)
+                    ListView1.Items(ListView1.SelectedItems(newmenRow).Index).SubItems(2).Text = a.save_newmen_appearstate_name(modifiedsave_newmen.appearstate)
                     save_newmen(userow(newmenRow)).appearstate = modifiedsave_newmen.appearstate
                 End If
                 If save_newmen_b.politics_b = True Then
@@ -1100,31 +1260,31 @@ Partial Public Class Formnobu11pk
                 If save_newmen_b.sex_b = True Then
                     ' sex1 and sex2 share one flag. They are shown in columns 10 and 11 and stored
                     ' together.
-                    ListView1.Items(ListView1.SelectedItems(newmenRow).Index).SubItems(10).Text = save_newmen_sex_name(modifiedsave_newmen.sex1)
-                    ListView1.Items(ListView1.SelectedItems(newmenRow).Index).SubItems(11).Text = save_newmen_shiguan_name(modifiedsave_newmen.sex2)
+                    ListView1.Items(ListView1.SelectedItems(newmenRow).Index).SubItems(10).Text = a.save_newmen_sex_name(modifiedsave_newmen.sex1)
+                    ListView1.Items(ListView1.SelectedItems(newmenRow).Index).SubItems(11).Text = a.save_newmen_shiguan_name(modifiedsave_newmen.sex2)
                     save_newmen(userow(newmenRow)).sex1 = modifiedsave_newmen.sex1
                     save_newmen(userow(newmenRow)).sex2 = modifiedsave_newmen.sex2
                 End If
                 If save_newmen_b.background_b = True Then
-                    ListView1.Items(ListView1.SelectedItems(newmenRow).Index).SubItems(12).Text = save_newmen_background_name(modifiedsave_newmen.background)
+                    ListView1.Items(ListView1.SelectedItems(newmenRow).Index).SubItems(12).Text = a.save_newmen_background_name(modifiedsave_newmen.background)
                     save_newmen(userow(newmenRow)).background = modifiedsave_newmen.background
                 End If
                 If save_newmen_b.belief_b = True Then
-                    ListView1.Items(ListView1.SelectedItems(newmenRow).Index).SubItems(13).Text = save_newmen_belief_name(modifiedsave_newmen.belief)
+                    ListView1.Items(ListView1.SelectedItems(newmenRow).Index).SubItems(13).Text = a.save_newmen_belief_name(modifiedsave_newmen.belief)
                     save_newmen(userow(newmenRow)).belief = modifiedsave_newmen.belief
                 End If
                 If save_newmen_b.acrobatics_b = True Then
                     ' The three acrobatics slots share one flag, so all three are replaced even if
                     ' only one was changed.
-                    ListView1.Items(ListView1.SelectedItems(newmenRow).Index).SubItems(14).Text = save_newmen_acrobatics_name(modifiedsave_newmen.acrobatics1)
-                    ListView1.Items(ListView1.SelectedItems(newmenRow).Index).SubItems(15).Text = save_newmen_acrobatics_name(modifiedsave_newmen.acrobatics2)
-                    ListView1.Items(ListView1.SelectedItems(newmenRow).Index).SubItems(16).Text = save_newmen_acrobatics_name(modifiedsave_newmen.acrobatics3)
+                    ListView1.Items(ListView1.SelectedItems(newmenRow).Index).SubItems(14).Text = a.save_newmen_acrobatics_name(modifiedsave_newmen.acrobatics1)
+                    ListView1.Items(ListView1.SelectedItems(newmenRow).Index).SubItems(15).Text = a.save_newmen_acrobatics_name(modifiedsave_newmen.acrobatics2)
+                    ListView1.Items(ListView1.SelectedItems(newmenRow).Index).SubItems(16).Text = a.save_newmen_acrobatics_name(modifiedsave_newmen.acrobatics3)
                     save_newmen(userow(newmenRow)).acrobatics1 = modifiedsave_newmen.acrobatics1
                     save_newmen(userow(newmenRow)).acrobatics2 = modifiedsave_newmen.acrobatics2
                     save_newmen(userow(newmenRow)).acrobatics3 = modifiedsave_newmen.acrobatics3
                 End If
                 If save_newmen_b.belongtocity_b = True Then
-                    ListView1.Items(ListView1.SelectedItems(newmenRow).Index).SubItems(17).Text = cityname(modifiedsave_newmen.belongtocity - 177)
+                    ListView1.Items(ListView1.SelectedItems(newmenRow).Index).SubItems(17).Text = a.cityname(modifiedsave_newmen.belongtocity - 177)
                     save_newmen(userow(newmenRow)).belongtocity = modifiedsave_newmen.belongtocity
                 End If
                 If save_newmen_b.justice_b = True Then
@@ -1132,7 +1292,7 @@ Partial Public Class Formnobu11pk
                     save_newmen(userow(newmenRow)).justice = modifiedsave_newmen.justice
                 End If
             Next
-            writetype.save_newmen = 1
+            a.writetype.save_newmen = 1
         End If
 
         ' Turning the timer off means each enable applies the pending edits once. If any step
