@@ -277,7 +277,7 @@ Private Sub PropertyGrid1_PropertyValueChanged(ByVal s As System.Object, ByVal e
             ' This flag is for "13 相性". The related person id, dipositionman, is flagged by its
             ' own combo box handler.
             Formnobu11pk.a.man_b.diposition_b = True
-        Case "14 义理"
+        Case "14 情义"
             Formnobu11pk.a.man_b.justice_b = True
         Case "15 忠诚"
             Formnobu11pk.a.man_b.honor_b = True

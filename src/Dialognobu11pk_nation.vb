@@ -202,7 +202,7 @@ Public Class Dialognobu11pk_nation
     If ListView1.SelectedItems.Count > 0 Then
       TextBoxamity.Text = Formnobu11pk.a.modifiednation.amity(ListView1.SelectedItems(0).Index)
       TextBoxleague.Text = Formnobu11pk.a.modifiednation.league(ListView1.SelectedItems(0).Index)
-      TextBoxmarriage.Text = Formnobu11pk.a.modifiednation.marriage(ListView1.SelectedItems(0).Index)
+      TextBoxmarriage.Text = Formnobu11pk.a.modifiednation.marriage1(ListView1.SelectedItems(0).Index)
     End If
   End Sub
 

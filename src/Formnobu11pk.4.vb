@@ -44,7 +44,7 @@ Partial Public Class Formnobu11pk
         nobu.writetype.general = 0
         nobu.writetype.man = 0
         nobu.writetype.city = 0
-        nobu.writetype.country = 0
+        nobu.writetype.nation = 0
         nobu.writetype.treasure = 0
         nobu.writetype.officialtitle = 0
         nobu.writetype.militaryrank = 0
@@ -203,6 +203,7 @@ Partial Public Class Formnobu11pk
 
             ReadProcessMemory(nobu.phandle, nobu.startaddr_city + 4 + 1648 * h, nobu.city(h).belongtonation1, 2, 0) '内存读取城市隶属国家
             nobu.city(h).belongtonation = nobu.false2true_2byte_citybelongtonation(nobu.city(h).belongtonation1)
+            nobu.city(h).name = nobu.cityname(h)
 
             ReadProcessMemory(nobu.phandle, nobu.startaddr_city + 6 + 1648 * h, nobu.city(h).host1, 2, 0) '内存读取城市守将
             nobu.city(h).host = nobu.false2true_2byte_citybelongtonation(nobu.city(h).host1)
@@ -373,8 +374,8 @@ Partial Public Class Formnobu11pk
 
             ReadProcessMemory(nobu.phandle, nobu.startaddr_man + 56 + 180 * i, nobu.man(i).background1, 1, 0) '背景
             nobu.man(i).background = nobu.false2true_1byte_man(nobu.man(i).background1)
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + 56 + 180 * i, nobu.man(i).background1, 1, 0) '背景
-            nobu.man(i).background = nobu.false2true_1byte_man(nobu.man(i).background1)
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + 57 + 180 * i, nobu.man(i).belief1, 1, 0) '信仰
+            nobu.man(i).belief = nobu.false2true_1byte_man(nobu.man(i).belief1)
 
 
             ' The four abilities sit at offsets 58 to 61 in the order politics, orders, educate,
@@ -415,10 +416,9 @@ Partial Public Class Formnobu11pk
             ReadProcessMemory(nobu.phandle, nobu.startaddr_man + 73 + 180 * i, nobu.man(i).byname_id1, 1, 0) '读取个人姓名ID
             nobu.man(i).byname_id = nobu.false2true_1byte_man(nobu.man(i).byname_id1)
 
-            ' Both reads start at offset 84: one byte goes into numberofacrobatics1 and two bytes
-            ' into headportrait1. The same memory byte is therefore the first byte of both.
+            ' The skill count is the byte at offset 84; the portrait is two bytes at 88.
             ReadProcessMemory(nobu.phandle, nobu.startaddr_man + 84 + 180 * i, nobu.man(i).numberofacrobatics1, 1, 0) '读取头像数
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + 84 + 180 * i, nobu.man(i).headportrait1, 2, 0) '读取头像
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + 88 + 180 * i, nobu.man(i).headportrait1, 2, 0) '读取头像
             nobu.man(i).headportrait = nobu.false2true_2byte_birthyear(nobu.man(i).headportrait1)
 
             ReadProcessMemory(nobu.phandle, nobu.startaddr_man + 90 + 180 * i, nobu.man(i).birthyear1, 2, 0) '读取出生年

@@ -155,8 +155,8 @@ Partial Public Class Formnobu11pk
                 Next
                 'Background
                 WriteProcessMemory(a.phandle, a.startaddr_man + 56 + 180 * i, a.man(i).background1, 1, 0)
-                ' Same offset, value and length as the line above, so the result does not change.
-                WriteProcessMemory(a.phandle, a.startaddr_man + 56 + 180 * i, a.man(i).background1, 1, 0)
+                'Belief
+                WriteProcessMemory(a.phandle, a.startaddr_man + 57 + 180 * i, a.man(i).belief1, 1, 0)
                 'Politics
                 WriteProcessMemory(a.phandle, a.startaddr_man + 58 + 180 * i, a.man(i).politics1, 1, 0)
                 'Orders
@@ -186,7 +186,7 @@ Partial Public Class Formnobu11pk
                 'bynameID
                 WriteProcessMemory(a.phandle, a.startaddr_man + 73 + 180 * i, a.man(i).byname_id1, 1, 0)
                 'HeadPortrait
-                WriteProcessMemory(a.phandle, a.startaddr_man + 84 + 180 * i, a.man(i).headportrait1, 2, 0)
+                WriteProcessMemory(a.phandle, a.startaddr_man + 88 + 180 * i, a.man(i).headportrait1, 2, 0)
                 'BirthYear
                 WriteProcessMemory(a.phandle, a.startaddr_man + 90 + 180 * i, a.man(i).birthyear1, 2, 0)
                 'AdultYear
@@ -257,10 +257,10 @@ Partial Public Class Formnobu11pk
         ' officialtitle-------------------------------------------------------------
         If a.writetype.officialtitle = 1 Then
             Dim i, ii As Int16
-            ' 350 records of 56 bytes: a 2-byte holder at 0, a 12-byte name at 2, and the rank at
+            ' 350 records of 56 bytes: a 2-byte holder at 0, a 14-byte name at 2, and the rank at
             ' 44.
             For i = 0 To 349
-                For ii = 0 To 11
+                For ii = 0 To 13
                     WriteProcessMemory(a.phandle, a.startaddr_officialtitle + 2 + 56 * i + ii, a.officialtitle(i).name1_byte(ii), 1, 0)
                 Next
                 'rank

@@ -325,4 +325,201 @@ Partial Public Class Formnobu11pk
         Me.Enabled = False
     End Sub
 
+    Private Sub 武将信息ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles 武将信息ToolStripMenuItem.Click
+        a.modifytype = "man"
+        ListView1.Clear()
+        For Each t As String In New String() {"序号", "列传", "姓", "名", "出身", "信仰", "政治", "统率", "教养", "智力", "政治经验", "统率经验", "教养经验", "智力经验", "相性", "相性武将", "情义", "忠诚", "身份阶级", "异名", "特技数", "头像", "生年", "成年", "死年", "血族", "功绩", "养父", "父亲", "配偶", "所属势力", "所在城", "敌对大名", "投靠对象", "独立势力", "敌对势力", "亲近武将", "厌恶武将", "登场状态", "性别"}
+            ListView1.Columns.Add(t, 60)
+        Next
+        ListView1.BeginUpdate()
+        For i = 0 To 2015
+            ' Column 0 carries the officer ID, which 武将修改 converts back with ID - 577.
+            ListView1.Items.Add(i + 577)
+            With ListView1.Items(i).SubItems
+                .Add(a.man(i).history)
+                .Add(a.man(i).firstname)
+                .Add(a.man(i).lastname)
+                .Add(a.man(i).background)
+                .Add(a.man(i).belief)
+                .Add(a.man(i).politics)
+                .Add(a.man(i).orders)
+                .Add(a.man(i).educate)
+                .Add(a.man(i).intelligence)
+                .Add(a.man(i).experienceofpolitics)
+                .Add(a.man(i).experienceoforders)
+                .Add(a.man(i).experienceofeducate)
+                .Add(a.man(i).experienceofintelligence)
+                .Add(a.man(i).diposition)
+                .Add(manname(a.man(i).dipositionman))
+                .Add(a.man(i).justice)
+                .Add(a.man(i).honor)
+                .Add(a.man(i).capacity)
+                .Add(a.byname(a.man(i).byname_id).byname)
+                .Add(a.false2true_1byte_man(a.man(i).numberofacrobatics1))
+                .Add(a.man(i).headportrait)
+                .Add(a.man(i).birthyear)
+                .Add(a.man(i).adultyear)
+                .Add(a.man(i).dieyear)
+                .Add(a.man(i).race)
+                .Add(a.man(i).contributions)
+                .Add(manname(a.man(i).fosterfather))
+                .Add(manname(a.man(i).father))
+                .Add(manname(a.man(i).wife))
+                .Add(nationname(a.man(i).belongtonation))
+                If a.man(i).belongtocity >= 277 And a.man(i).belongtocity <= 376 Then
+                    .Add(a.cityname(a.man(i).belongtocity - 277))
+                Else
+                    .Add("")
+                End If
+                .Add(manname(a.man(i).hostileking))
+                .Add(manname(a.man(i).gotoking))
+                .Add(nationname(a.man(i).gangupnation))
+                .Add(nationname(a.man(i).hostilenation))
+                .Add(manname(a.man(i).friends))
+                .Add(manname(a.man(i).enemy))
+                .Add(a.man(i).appearstate1)
+                .Add(IIf(a.man(i).sex1 Mod 4 = 0, "女", "男"))
+                .Add("")
+                .Add("")
+            End With
+        Next i
+        ListView1.EndUpdate()
+    End Sub
+
+    ''' <summary>
+    ''' The name of officer ID 577 to 2592 (manname) or of clan ID 77 to 176 (nationname); any other
+    ''' ID gives "".
+    ''' </summary>
+    Private Function manname(ByVal id As UInt32) As String
+        If id >= 577 And id <= 2592 Then Return a.man(id - 577).fullname
+        Return ""
+    End Function
+    Private Function nationname(ByVal id As UInt32) As String
+        If id >= 77 And id <= 176 Then Return a.nation(id - 77).name
+        Return ""
+    End Function
+
+    Private Sub 家宝信息ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles 家宝信息ToolStripMenuItem.Click
+        a.modifytype = "treasure"
+        ListView1.Clear()
+        For Each t As String In New String() {"序号", "家宝", "种类", "等级", "图像", "产地", "登场", "持有者"}
+            ListView1.Columns.Add(t, 80)
+        Next
+        For i = 0 To 629
+            ' Column 0 carries the 1-based row number; 家宝修改 takes 1 off it.
+            ListView1.Items.Add(i + 1)
+            With ListView1.Items(i).SubItems
+                .Add(a.treasure(i).name)
+                .Add(a.treasure(i).kind)
+                .Add(a.treasure(i).rank)
+                .Add(a.treasure(i).picture)
+                .Add(a.treasure(i).fromarea)
+                .Add(a.treasure(i).appear)
+                .Add(nationname(a.treasure(i).hold) + manname(a.treasure(i).hold))
+                .Add("")
+                .Add("")
+            End With
+        Next i
+    End Sub
+
+    Private Sub 官位信息ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles 官位信息ToolStripMenuItem.Click
+        a.modifytype = "officialtitle"
+        ListView1.Clear()
+        For Each t As String In New String() {"序号", "官位", "等级", "持有者"}
+            ListView1.Columns.Add(t, 100)
+        Next
+        For i = 0 To 349
+            ListView1.Items.Add(i + 1)
+            With ListView1.Items(i).SubItems
+                .Add(a.officialtitle(i).name)
+                .Add(a.officialtitle(i).rank)
+                .Add(nationname(a.officialtitle(i).hold) + manname(a.officialtitle(i).hold))
+                .Add("")
+                .Add("")
+            End With
+        Next i
+    End Sub
+
+    Private Sub 役职信息ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles 役职信息ToolStripMenuItem.Click
+        a.modifytype = "militaryrank"
+        ListView1.Clear()
+        For Each t As String In New String() {"序号", "役职", "等级", "持有者"}
+            ListView1.Columns.Add(t, 100)
+        Next
+        For i = 0 To 74
+            ListView1.Items.Add(i + 1)
+            With ListView1.Items(i).SubItems
+                .Add(a.militaryrank(i).name)
+                .Add(a.militaryrank(i).rank)
+                .Add(nationname(a.militaryrank(i).hold) + manname(a.militaryrank(i).hold))
+                .Add("")
+                .Add("")
+            End With
+        Next i
+    End Sub
+
+    Private Sub 异名信息ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles 异名信息ToolStripMenuItem.Click
+        a.modifytype = "byname"
+        ListView1.Clear()
+        ListView1.Columns.Add("序号", 60)
+        ListView1.Columns.Add("异名", 150)
+        For i = 0 To 254
+            ' Column 0 carries the nickname ID that an officer's 异名 refers to.
+            ListView1.Items.Add(i)
+            ListView1.Items(i).SubItems.Add(a.byname(i).byname)
+            ListView1.Items(i).SubItems.Add("")
+            ListView1.Items(i).SubItems.Add("")
+        Next i
+    End Sub
+
+    Private Sub 建筑信息ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles 建筑信息ToolStripMenuItem.Click
+        a.modifytype = "building"
+        ListView1.Clear()
+        For Each t As String In New String() {"序号", "建筑", "生产", "耐久"}
+            ListView1.Columns.Add(t, 100)
+        Next
+        For i = 0 To 75
+            ' Column 0 carries the 1-based row number; 建筑修改 takes 1 off it.
+            ListView1.Items.Add(i + 1)
+            With ListView1.Items(i).SubItems
+                .Add(a.building(i).name)
+                .Add(a.building(i).build)
+                .Add(a.building(i).solidity)
+                .Add("")
+                .Add("")
+            End With
+        Next i
+    End Sub
+
+    Private Sub 全选ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles 全选ToolStripMenuItem.Click
+        For i = 0 To ListView1.Items.Count - 1
+            ListView1.Items(i).Selected = True
+        Next
+    End Sub
+
+    Private Sub 语言选择ToolStripMenuItem_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles 语言选择ToolStripMenuItem.MouseEnter
+        简体中文GBKToolStripMenuItem.Checked = (a.language = "chinese-gbk")
+        繁体中文BIG5ToolStripMenuItem.Checked = (a.language = "chinese-big5")
+    End Sub
+    Private Sub 简体中文GBKToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles 简体中文GBKToolStripMenuItem.Click
+        简体中文GBKToolStripMenuItem.Checked = True
+        繁体中文BIG5ToolStripMenuItem.Checked = False
+        a.language = "chinese-gbk"
+    End Sub
+    Private Sub 繁体中文BIG5ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles 繁体中文BIG5ToolStripMenuItem.Click
+        简体中文GBKToolStripMenuItem.Checked = False
+        繁体中文BIG5ToolStripMenuItem.Checked = True
+        a.language = "chinese-big5"
+    End Sub
+
+    Private Sub 关于ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 关于ToolStripMenuItem.Click
+        System.Diagnostics.Process.Start(My.Application.Info.DirectoryPath & "\about.txt")
+    End Sub
+    Private Sub 使用说明ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 使用说明ToolStripMenuItem.Click
+        System.Diagnostics.Process.Start(My.Application.Info.DirectoryPath & "\readme\KOEI\" & game_choice & "\readme.txt")
+    End Sub
+    Private Sub 更新历史ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 更新历史ToolStripMenuItem.Click
+        System.Diagnostics.Process.Start(My.Application.Info.DirectoryPath & "\history.txt")
+    End Sub
+
 End Class

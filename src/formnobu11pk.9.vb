@@ -287,9 +287,9 @@ Partial Public Class Formnobu11pk
                     ' gives man(0), 2592 gives man(2015). Any other id shows an empty cell and is
                     ' still stored.
                     If nationHost >= 577 AndAlso nationHost <= 2592 Then
-                        ListView1.SelectedItems(nationRow).SubItems(1).Text = man(modifiednation.host - 577).fullname
+                        ListView1.SelectedItems(nationRow).SubItems(2).Text = man(modifiednation.host - 577).fullname
                     Else
-                        ListView1.SelectedItems(nationRow).SubItems(1).Text = ""
+                        ListView1.SelectedItems(nationRow).SubItems(2).Text = ""
                     End If
                     nation(userow(nationRow)).host = modifiednation.host
                     nation(userow(nationRow)).host1 = true2false_2byte_birthyear(nation(userow(nationRow)).host)
@@ -859,7 +859,7 @@ Partial Public Class Formnobu11pk
                 If man_b.gangupnation_b = True Then
                     gangupNation = modifiedman.gangupnation
                     If gangupNation >= 77 AndAlso gangupNation <= 176 Then
-                        ListView1.SelectedItems(manRow).SubItems(34).Text = man(modifiedman.gangupnation - 77).fullname
+                        ListView1.SelectedItems(manRow).SubItems(34).Text = nation(modifiedman.gangupnation - 77).name
                     Else
                         ListView1.SelectedItems(manRow).SubItems(34).Text = ""
                     End If
@@ -869,7 +869,7 @@ Partial Public Class Formnobu11pk
                 If man_b.hostilenation_b = True Then
                     hostileNation = modifiedman.hostilenation
                     If hostileNation >= 77 AndAlso hostileNation <= 176 Then
-                        ListView1.SelectedItems(manRow).SubItems(35).Text = man(modifiedman.hostilenation - 77).fullname
+                        ListView1.SelectedItems(manRow).SubItems(35).Text = nation(modifiedman.hostilenation - 77).name
                     Else
                         ListView1.SelectedItems(manRow).SubItems(35).Text = ""
                     End If
