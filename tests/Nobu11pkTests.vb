@@ -37,8 +37,8 @@ Public Class Nobu11pkTests
 
     ''' <summary>
     ''' Ui.Run, closing the editor at the end: its Disposed handler reads Handle, which Mono refuses
-    ''' once the window is gone unless the form was closed first. Mono's stand-in user32 is also
-    ''' looked up as libuser32.so, which the build copies only as libUser32.so.
+    ''' once the window is gone unless the form was closed first. The stand-in user32 is looked up
+    ''' as libuser32.so, which the build copies only as libUser32.so.
     ''' </summary>
     Private Sub Run(ByVal body As Action)
         Dim dir = AppDomain.CurrentDomain.BaseDirectory
@@ -48,6 +48,9 @@ Public Class Nobu11pkTests
                        body()
                    Finally
                        For Each f In Application.OpenForms.OfType(Of Formnobu11pk).ToList()
+                           ' Closing calls CloseHandle(a.phandle); with no game opened that is 0,
+                           ' which the stand-in would take for stdin.
+                           If f.a.phandle = 0 Then f.a.phandle = -1
                            f.Close()
                        Next
                    End Try
