@@ -241,7 +241,7 @@ Partial Public Class Formnobu11pk
         Me.a.save_newmen_acrobatics_name(18) = "鼓舞"
 
     End Sub
-    Private Sub SetF_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+    Private Sub SetF_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
 
         ' Release the same ids 1 to 6 registered in SetF_Load, so the keys are freed for other
         ' programs.

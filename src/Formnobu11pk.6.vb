@@ -185,6 +185,7 @@ Partial Public Class Formnobu11pk
             ListView1.Columns.Add("特技三", 80)
             ListView1.Columns.Add("所在地", 80)
             ListView1.Columns.Add("情义", 50)
+            ListView1.BeginUpdate()
             For i = 0 To &H3B5
                 ListView1.Items.Add(CStr(i))
                 ListView1.Items(i).SubItems.Add(a.save_newmen(i).fullname)
@@ -255,6 +256,7 @@ Partial Public Class Formnobu11pk
                 ListView1.Items(i).SubItems.Add("")
                 ListView1.Items(i).SubItems.Add("")
             Next
+            ListView1.EndUpdate()
         End If
 
     End Sub

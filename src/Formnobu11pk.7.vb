@@ -405,6 +405,7 @@ Partial Public Class Formnobu11pk
         For Each t As String In New String() {"序号", "家宝", "种类", "等级", "图像", "产地", "登场", "持有者"}
             ListView1.Columns.Add(t, 80)
         Next
+        ListView1.BeginUpdate()
         For i = 0 To 629
             ' Column 0 carries the 1-based row number; 家宝修改 takes 1 off it.
             ListView1.Items.Add(i + 1)
@@ -420,6 +421,7 @@ Partial Public Class Formnobu11pk
                 .Add("")
             End With
         Next i
+        ListView1.EndUpdate()
     End Sub
 
     Private Sub 官位信息ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles 官位信息ToolStripMenuItem.Click
@@ -428,6 +430,7 @@ Partial Public Class Formnobu11pk
         For Each t As String In New String() {"序号", "官位", "等级", "持有者"}
             ListView1.Columns.Add(t, 100)
         Next
+        ListView1.BeginUpdate()
         For i = 0 To 349
             ListView1.Items.Add(i + 1)
             With ListView1.Items(i).SubItems
@@ -438,6 +441,7 @@ Partial Public Class Formnobu11pk
                 .Add("")
             End With
         Next i
+        ListView1.EndUpdate()
     End Sub
 
     Private Sub 役职信息ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles 役职信息ToolStripMenuItem.Click
@@ -446,6 +450,7 @@ Partial Public Class Formnobu11pk
         For Each t As String In New String() {"序号", "役职", "等级", "持有者"}
             ListView1.Columns.Add(t, 100)
         Next
+        ListView1.BeginUpdate()
         For i = 0 To 74
             ListView1.Items.Add(i + 1)
             With ListView1.Items(i).SubItems
@@ -456,6 +461,7 @@ Partial Public Class Formnobu11pk
                 .Add("")
             End With
         Next i
+        ListView1.EndUpdate()
     End Sub
 
     Private Sub 异名信息ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles 异名信息ToolStripMenuItem.Click
@@ -463,6 +469,7 @@ Partial Public Class Formnobu11pk
         ListView1.Clear()
         ListView1.Columns.Add("序号", 60)
         ListView1.Columns.Add("异名", 150)
+        ListView1.BeginUpdate()
         For i = 0 To 254
             ' Column 0 carries the nickname ID that an officer's 异名 refers to.
             ListView1.Items.Add(i)
@@ -470,6 +477,7 @@ Partial Public Class Formnobu11pk
             ListView1.Items(i).SubItems.Add("")
             ListView1.Items(i).SubItems.Add("")
         Next i
+        ListView1.EndUpdate()
     End Sub
 
     Private Sub 建筑信息ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles 建筑信息ToolStripMenuItem.Click
@@ -478,6 +486,7 @@ Partial Public Class Formnobu11pk
         For Each t As String In New String() {"序号", "建筑", "生产", "耐久"}
             ListView1.Columns.Add(t, 100)
         Next
+        ListView1.BeginUpdate()
         For i = 0 To 75
             ' Column 0 carries the 1-based row number; 建筑修改 takes 1 off it.
             ListView1.Items.Add(i + 1)
@@ -489,6 +498,7 @@ Partial Public Class Formnobu11pk
                 .Add("")
             End With
         Next i
+        ListView1.EndUpdate()
     End Sub
 
     Private Sub 全选ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles 全选ToolStripMenuItem.Click

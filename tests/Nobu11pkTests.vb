@@ -36,25 +36,13 @@ Public Class Nobu11pkTests
     End Sub
 
     ''' <summary>
-    ''' Ui.Run, closing the editor at the end: its Disposed handler reads Handle, which Mono refuses
-    ''' once the window is gone unless the form was closed first. The stand-in user32 is looked up
-    ''' as libuser32.so, which the build copies only as libUser32.so.
+    ''' Ui.Run. The stand-in user32 is looked up as libuser32.so, which the build copies only as
+    ''' libUser32.so.
     ''' </summary>
     Private Sub Run(ByVal body As Action)
         Dim dir = AppDomain.CurrentDomain.BaseDirectory
         If Not File.Exists(Path.Combine(dir, "libuser32.so")) Then File.Copy(Path.Combine(dir, "libUser32.so"), Path.Combine(dir, "libuser32.so"))
-        Ui.Run(Sub()
-                   Try
-                       body()
-                   Finally
-                       For Each f In Application.OpenForms.OfType(Of Formnobu11pk).ToList()
-                           ' Closing calls CloseHandle(a.phandle); with no game opened that is 0,
-                           ' which the stand-in would take for stdin.
-                           If f.a.phandle = 0 Then f.a.phandle = -1
-                           f.Close()
-                       Next
-                   End Try
-               End Sub)
+        Ui.Run(body)
     End Sub
 
     ''' <summary>Opens the editor and reads the stand-in game.</summary>
@@ -179,4 +167,140 @@ Public Class Nobu11pkTests
             Assert.Equal(c.true2false_2byte_nowyear(1575), Get2(g, GENERAL))
         End Using
     End Sub
+
+    Private Function Get1(ByVal g As GameHost, ByVal addr As Long) As UInteger
+        Return g.Read(addr, 1)(0)
+    End Function
+    ''' <summary>An ASCII name of n bytes, each byte through the table's one-byte codec.</summary>
+    Private Sub PutName(ByVal g As GameHost, ByVal addr As Long, ByVal text As String, ByVal n As Integer, ByVal codec As Func(Of UInteger, UInteger))
+        For j = 0 To n - 1
+            Put1(g, addr + j, codec(If(j < text.Length, AscW(text(j)), 0)))
+        Next
+    End Sub
+    Private Shared Sub Raise(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
+        Dim m = target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance)
+        m.Invoke(target, {e})
+    End Sub
+
+    <Fact>
+    Public Sub ProcessPickerSavesGameTxtAsUtf16()
+        Dim txt = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "res", "KOEI", "nobu11pk", "game.txt")
+        Dim keep = File.ReadAllBytes(txt)
+        Try
+            Using g As New GameHost("nobu11pk.exe")
+                Run(Sub()
+                        game_choice = "nobu11pk"
+                        Dim f = Forms.Formnobu11pk
+                        f.Show()
+                        f.游戏进程ToolStripMenuItem.PerformClick()
+                        Dim d = Forms.Dialognobu11pk_progress
+                        Assert.False(f.Enabled)
+                        Assert.Contains("nobu11pk.exe", d.ComboBox1.Items.Cast(Of Object).Select(Function(x) CStr(x)))
+                        d.ComboBox1.Text = "other.exe"
+                        d.OK_Button.PerformClick()
+                        Assert.True(f.Enabled)
+                        Assert.Equal("other.exe", f.a.process_of_game)
+                    End Sub)
+            End Using
+            Dim b = File.ReadAllBytes(txt)
+            Assert.Equal(New Byte() {&HFF, &HFE}, b.Take(2).ToArray())
+            Assert.Equal("other.exe", File.ReadAllText(txt))
+        Finally
+            File.WriteAllBytes(txt, keep)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub NewOfficerFileOpensListsAndSaves()
+        Dim src = Path.Combine(Path.GetTempPath(), "nobu11pk-" & Guid.NewGuid().ToString("N") & ".11Q")
+        Dim dst = src & ".out.11Q"
+        Dim b(268861) As Byte
+        Const R As Integer = 283 ' record 1
+        b(&H20 + R) = 1
+        b(&H40 + R) = AscW("A"c) : b(&H41 + R) = AscW("b"c)
+        b(&H5A + R) = AscW("C"c) : b(&H5B + R) = AscW("d"c)
+        b(&H118 + R) = 77
+        b(&H10A + R) = &H1E : b(&H10B + R) = 6
+        b(&H11F + R) = &HB2
+        b(&H126 + R) = 9
+        File.WriteAllBytes(src, b)
+        Try
+            Run(Sub()
+                    game_choice = "nobu11pk"
+                    Dim f = Forms.Formnobu11pk
+                    f.Show()
+                    f.繁体中文BIG5ToolStripMenuItem.PerformClick()
+                    Ui.ChooseFile(src)
+                    f.打开新武将存档ToolStripMenuItem.PerformClick()
+                    Assert.Equal(950, f.ListView1.Items.Count)
+                    Dim row = f.ListView1.Items(1)
+                    Assert.Equal("AbCd", row.SubItems(1).Text)
+                    Assert.Equal("登场", row.SubItems(2).Text)
+                    Assert.Equal("77", row.SubItems(3).Text)
+                    Assert.Equal("1566", row.SubItems(8).Text)
+                    Assert.Equal("观音寺城", row.SubItems(17).Text)
+                    Assert.Equal("9", row.SubItems(18).Text)
+                    Assert.True(f.保存新武将存档ToolStripMenuItem.Enabled)
+                    Ui.ChooseFile(dst)
+                    f.保存新武将存档ToolStripMenuItem.PerformClick()
+                End Sub)
+            Assert.Equal(b, File.ReadAllBytes(dst))
+        Finally
+            File.Delete(src)
+            File.Delete(dst)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub OtherListsShowTheirRecordsSortAndSelectAll()
+        Using g As New GameHost("nobu11pk.exe")
+            PutMan(g, 0, "Oda", "Nob")
+            PutName(g, TREASURE + 4, "Sword", 12, AddressOf c.true2false_1byte_treasure)
+            Put1(g, TREASURE + 54, c.true2false_1byte_treasure(5))
+            Put1(g, TREASURE + 100 + 54, c.true2false_1byte_treasure(2))
+            Put2(g, TREASURE + 60, c.true2false_2byte_treasure(577))
+            PutName(g, TITLE + 2, "Lord", 14, AddressOf c.true2false_1byte_officialtitle)
+            PutName(g, RANK + 2, "Kanrei", 12, AddressOf c.true2false_1byte_militaryrank)
+            PutName(g, BYNAME + 17, "Tiger", 16, AddressOf c.true2false_1byte_byname)
+            PutName(g, BUILDING + 4, "Keep", 10, AddressOf c.true2false_1byte_building)
+            Run(Sub()
+                    Dim f = Open()
+                    f.家宝信息ToolStripMenuItem.PerformClick()
+                    Assert.Equal(630, f.ListView1.Items.Count)
+                    Assert.Equal("Sword", f.ListView1.Items(0).SubItems(1).Text.TrimEnd(ChrW(0)))
+                    Assert.Equal("OdaNob", f.ListView1.Items(0).SubItems(7).Text)
+                    Raise(f.ListView1, "OnColumnClick", New ColumnClickEventArgs(2))
+                    Assert.Equal("2", f.ListView1.Items(0).Text)
+                    Assert.Equal("1", f.ListView1.Items(1).Text)
+                    f.全选ToolStripMenuItem.PerformClick()
+                    Assert.Equal(630, f.ListView1.SelectedItems.Count)
+                    f.官位信息ToolStripMenuItem.PerformClick()
+                    Assert.Equal("Lord", f.ListView1.Items(0).SubItems(1).Text.TrimEnd(ChrW(0)))
+                    f.役职信息ToolStripMenuItem.PerformClick()
+                    Assert.Equal("Kanrei", f.ListView1.Items(0).SubItems(1).Text.TrimEnd(ChrW(0)))
+                    f.异名信息ToolStripMenuItem.PerformClick()
+                    Assert.Equal("Tiger", f.ListView1.Items(1).SubItems(1).Text.TrimEnd(ChrW(0)))
+                    f.建筑信息ToolStripMenuItem.PerformClick()
+                    Assert.Equal("Keep", f.ListView1.Items(0).SubItems(1).Text.TrimEnd(ChrW(0)))
+                End Sub)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LanguageMenuSetsAndTicksTheLanguage()
+        Run(Sub()
+                game_choice = "nobu11pk"
+                Dim f = Forms.Formnobu11pk
+                f.Show()
+                f.繁体中文BIG5ToolStripMenuItem.PerformClick()
+                Assert.Equal("chinese-big5", f.a.language)
+                f.简体中文GBKToolStripMenuItem.PerformClick()
+                Assert.Equal("chinese-gbk", f.a.language)
+                f.a.language = "chinese-big5"
+                Raise(f.语言选择ToolStripMenuItem, "OnMouseEnter", EventArgs.Empty)
+                Assert.True(f.繁体中文BIG5ToolStripMenuItem.Checked)
+                Assert.False(f.简体中文GBKToolStripMenuItem.Checked)
+            End Sub)
+    End Sub
+
 End Class
