@@ -1,8 +1,8 @@
 Imports System.ComponentModel
 
 ''' <summary>
-''' Holds no state: every property reads and writes Formnobu11pk.current.modifiedbuilding, so
-''' current must be set before a grid shows this object.
+''' Holds no state: every property reads and writes Formnobu11pk.current.modifiedbuilding
+''' (current is the form's a).
 ''' </summary>
 Public Class classnobu11pk_building
     ''' <summary>

@@ -8,6 +8,11 @@ Public Class Nobu11pkTests
     Const MAN As Long = 8483184, TREASURE As Long = 9063628, TITLE As Long = 9130688, RANK As Long = 21603456
     Const BYNAME As Long = 21607138, BUILDING As Long = 21601324
     Private ReadOnly c As New Classnobu11pk
+    ''' <summary>
+    ''' The stand-in game's process name: not game.txt's, so that no other nobu11pk.exe running on
+    ''' the machine is found instead. The editor is pointed at it as 游戏进程 would.
+    ''' </summary>
+    Private Shared ReadOnly GAME As String = "nbk" & New Random().Next(100000, 999999) & ".exe"
     ''' <summary>The program's default form instances (of the UI thread).</summary>
     Private Shared ReadOnly Property Forms As Global.bellera.My.MyProject.MyForms
         Get
@@ -49,6 +54,7 @@ Public Class Nobu11pkTests
     Private Function Open() As Formnobu11pk
         game_choice = "nobu11pk"
         Forms.Formnobu11pk.Show()
+        Forms.Formnobu11pk.a.process_of_game = GAME
         ' Mono's StrConv has no simplified/traditional Chinese conversion, so the names stay as read.
         Forms.Formnobu11pk.繁体中文BIG5ToolStripMenuItem.PerformClick()
         Forms.Formnobu11pk.内存读取ToolStripMenuItem.PerformClick()
@@ -120,7 +126,7 @@ Public Class Nobu11pkTests
 
     <Fact>
     Public Sub ReadShowsTheListsAndGeneralEditIsWritten()
-        Using g As New GameHost("nobu11pk.exe")
+        Using g As New GameHost(GAME)
             Put2(g, GENERAL, c.true2false_2byte_nowyear(1560))
             PutMan(g, 0, "Oda", "Nob")
             Put1(g, MAN + 58, c.true2false_1byte_man(88))            ' politics
@@ -178,7 +184,7 @@ Public Class Nobu11pkTests
         Next
     End Sub
     Private Shared Sub Raise(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
-        Dim m = target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance)
+        Dim m = target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing)
         m.Invoke(target, {e})
     End Sub
 
@@ -187,7 +193,7 @@ Public Class Nobu11pkTests
         Dim txt = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "res", "KOEI", "nobu11pk", "game.txt")
         Dim keep = File.ReadAllBytes(txt)
         Try
-            Using g As New GameHost("nobu11pk.exe")
+            Using g As New GameHost(GAME)
                 Run(Sub()
                         game_choice = "nobu11pk"
                         Dim f = Forms.Formnobu11pk
@@ -195,7 +201,7 @@ Public Class Nobu11pkTests
                         f.游戏进程ToolStripMenuItem.PerformClick()
                         Dim d = Forms.Dialognobu11pk_progress
                         Assert.False(f.Enabled)
-                        Assert.Contains("nobu11pk.exe", d.ComboBox1.Items.Cast(Of Object).Select(Function(x) CStr(x)))
+                        Assert.Contains(GAME, d.ComboBox1.Items.Cast(Of Object).Select(Function(x) CStr(x)))
                         d.ComboBox1.Text = "other.exe"
                         d.OK_Button.PerformClick()
                         Assert.True(f.Enabled)
@@ -253,7 +259,7 @@ Public Class Nobu11pkTests
 
     <Fact>
     Public Sub OtherListsShowTheirRecordsSortAndSelectAll()
-        Using g As New GameHost("nobu11pk.exe")
+        Using g As New GameHost(GAME)
             PutMan(g, 0, "Oda", "Nob")
             PutName(g, TREASURE + 4, "Sword", 12, AddressOf c.true2false_1byte_treasure)
             Put1(g, TREASURE + 54, c.true2false_1byte_treasure(5))
@@ -301,6 +307,186 @@ Public Class Nobu11pkTests
                 Assert.True(f.繁体中文BIG5ToolStripMenuItem.Checked)
                 Assert.False(f.简体中文GBKToolStripMenuItem.Checked)
             End Sub)
+    End Sub
+
+
+    ''' <summary>Runs a right-click edit: Timer1 applies it, then 内存写入 writes it.</summary>
+    Private Sub Apply(ByVal f As Formnobu11pk, ByVal ok As Button, ByVal done As Func(Of Boolean))
+        ok.PerformClick()
+        Assert.True(Ui.WaitFor(done))
+        Assert.True(f.Enabled)
+        f.内存写入ToolStripMenuItem.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub ClanEditShowsMarriageAndWritesTheHead()
+        Using g As New GameHost(GAME)
+            PutMan(g, 1, "Ima", "Yos")
+            Put1(g, NATION + 11 + 4 * 1, 5)                         ' clan 77's marriage entry for clan 78
+            Run(Sub()
+                    Dim f = Open()
+                    f.势力信息ToolStripMenuItem.PerformClick()
+                    f.ListView1.Items(0).Selected = True
+                    f.势力修改ToolStripMenuItem.PerformClick()
+                    Dim d = Forms.Dialognobu11pk_nation
+                    d.TabControl1.SelectedTab = CType(d.ListView1.Parent, TabPage)
+                    d.ListView1.SelectedItems.Clear()
+                    d.ListView1.Items(1).Selected = True
+                    Assert.Equal("5", d.TextBoxmarriage.Text)
+                    d.ComboBoxhost.SelectedIndex = 1                      ' officer 578
+                    Apply(f, d.OK_Button, Function() f.a.writetype.nation = 1)
+                    Assert.Equal("ImaYos", f.ListView1.Items(0).SubItems(2).Text)
+                End Sub)
+            Assert.Equal(c.true2false_2byte_birthyear(578), Get2(g, NATION + 6))
+            Assert.Equal(5UI, Get1(g, NATION + 11 + 4 * 1))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CityEditWritesMoney()
+        Using g As New GameHost(GAME)
+            Run(Sub()
+                    Dim f = Open()
+                    f.城市信息ToolStripMenuItem.PerformClick()
+                    f.ListView1.Items(2).Selected = True
+                    f.城市修改ToolStripMenuItem.PerformClick()
+                    SetGrid(Forms.Dialognobu11pk_city.PropertyGrid1, "00 钱", 999UI)
+                    Apply(f, Forms.Dialognobu11pk_city.OK_Button, Function() f.a.writetype.city = 1)
+                    Assert.Equal("999", f.ListView1.Items(2).SubItems(5).Text)
+                End Sub)
+            Assert.Equal(c.true2false_4byte_money(999), g.ReadUInt32(CITY + 1648 * 2 + 8))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub OfficerEditWritesJusticeBeliefPortraitAndShowsTheOldClan()
+        Using g As New GameHost(GAME)
+            PutMan(g, 0, "Oda", "Nob")
+            Put2(g, NATION + 6, c.true2false_2byte_birthyear(577))
+            Run(Sub()
+                    Dim f = Open()
+                    f.武将信息ToolStripMenuItem.PerformClick()
+                    f.ListView1.Items(3).Selected = True
+                    f.武将修改ToolStripMenuItem.PerformClick()
+                    Dim d = Forms.Dialognobu11pk_man
+                    SetGrid(d.PropertyGrid1, "14 情义", 9UI)
+                    SetGrid(d.PropertyGrid1, "04 信仰", 2UI)
+                    SetGrid(d.PropertyGrid1, "17 头像代号", 500UI)
+                    d.ComboBoxgangupnation.SelectedIndex = 0              ' clan 77
+                    Apply(f, d.OK_Button, Function() f.a.writetype.man = 1)
+                    Dim row = f.ListView1.Items(3)
+                    Assert.Equal("9", row.SubItems(16).Text)
+                    Assert.Equal("OdaNob", row.SubItems(34).Text)
+                End Sub)
+            Dim r As Long = MAN + 180 * 3
+            Assert.Equal(c.true2false_1byte_man(9), Get1(g, r + 67))
+            Assert.Equal(c.true2false_1byte_man(2), Get1(g, r + 57))
+            Assert.Equal(c.true2false_2byte_birthyear(500), Get2(g, r + 88))
+            Assert.Equal(c.true2false_2byte_birthyear(77), Get2(g, r + 118))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub HeirloomEditWritesKindAndHolder()
+        Using g As New GameHost(GAME)
+            PutMan(g, 0, "Oda", "Nob")
+            Run(Sub()
+                    Dim f = Open()
+                    f.家宝信息ToolStripMenuItem.PerformClick()
+                    f.ListView1.Items(4).Selected = True
+                    f.家宝修改ToolStripMenuItem.PerformClick()
+                    Dim d = Forms.Dialognobu11pk_treasure
+                    SetGrid(d.PropertyGrid1, "00 种类", 7UI)
+                    d.ComboBoxhold.SelectedIndex = 100                    ' officer 577
+                    Apply(f, d.OK_Button, Function() f.a.writetype.treasure = 1)
+                    Assert.Equal("7", f.ListView1.Items(4).SubItems(2).Text)
+                    Assert.Equal("OdaNob", f.ListView1.Items(4).SubItems(7).Text)
+                End Sub)
+            Assert.Equal(c.true2false_1byte_treasure(7), Get1(g, TREASURE + 400 + 54))
+            Assert.Equal(c.true2false_2byte_treasure(577), Get2(g, TREASURE + 400 + 60))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TitleRankAndNicknameEditsAreWritten()
+        Using g As New GameHost(GAME)
+            Run(Sub()
+                    Dim f = Open()
+                    f.官位信息ToolStripMenuItem.PerformClick()
+                    f.ListView1.Items(1).Selected = True
+                    f.官位修改ToolStripMenuItem.PerformClick()
+                    SetGrid(Forms.Dialognobu11pk_officialtitle.PropertyGrid1, "01 官位", "ABCDEFGHIJKLM")
+                    Apply(f, Forms.Dialognobu11pk_officialtitle.OK_Button, Function() f.a.writetype.officialtitle = 1)
+                    f.役职信息ToolStripMenuItem.PerformClick()
+                    f.ListView1.Items(2).Selected = True
+                    f.役职修改ToolStripMenuItem.PerformClick()
+                    SetGrid(Forms.Dialognobu11pk_militaryrank.PropertyGrid1, "00 等级", 3UI)
+                    Apply(f, Forms.Dialognobu11pk_militaryrank.OK_Button, Function() f.a.writetype.militaryrank = 1)
+                    Assert.Equal("3", f.ListView1.Items(2).SubItems(2).Text)
+                    f.异名信息ToolStripMenuItem.PerformClick()
+                    f.ListView1.Items(3).Selected = True
+                    f.异名修改ToolStripMenuItem.PerformClick()
+                    Forms.Dialognobu11pk_byname.TextBoxbyname.Text = "Fox"
+                    Apply(f, Forms.Dialognobu11pk_byname.OK_Button, Function() f.a.writetype.byname = 1)
+                    Assert.Equal("Fox", f.ListView1.Items(3).SubItems(1).Text)
+                End Sub)
+            ' All 14 bytes of the title name: the 13th letter lands at byte 12.
+            Assert.Equal(c.true2false_1byte_officialtitle(AscW("M"c)), Get1(g, TITLE + 56 + 2 + 12))
+            Assert.Equal(c.true2false_1byte_militaryrank(3), Get1(g, RANK + 48 * 2 + 38))
+            Assert.Equal(c.true2false_1byte_byname(AscW("F"c)), Get1(g, BYNAME + 17 * 3))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub BuildingEditWritesSolidity()
+        Using g As New GameHost(GAME)
+            Run(Sub()
+                    Dim f = Open()
+                    f.建筑信息ToolStripMenuItem.PerformClick()
+                    f.ListView1.Items(5).Selected = True
+                    f.建筑修改ToolStripMenuItem.PerformClick()
+                    SetGrid(Forms.Dialognobu11pk_building.PropertyGrid1, "02 耐久", 50UI)
+                    Apply(f, Forms.Dialognobu11pk_building.OK_Button, Function() f.a.writetype.building = 1)
+                    Assert.Equal("50", f.ListView1.Items(5).SubItems(3).Text)
+                End Sub)
+            Assert.Equal(c.true2false_1byte_building(50), Get1(g, BUILDING + 28 * 5 + 22))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub OtherMenuSkillsMoraleCityCommandsAndPatchWindow()
+        Const ALLTEJI As Long = 8506359, MORALE As Long = 22061176
+        Using g As New GameHost(GAME)
+            Put1(g, CITY + 28, c.true2false_1byte_command(5))
+            Run(Sub()
+                    game_choice = "nobu11pk"
+                    Forms.Formnobu11pk.Show()
+                    Dim f = Forms.Formnobu11pk
+                    Raise(f.其他ToolStripMenuItem, "OnMouseEnter", EventArgs.Empty)
+                    Assert.False(f.内存补丁ToolStripMenuItem.Enabled)
+                    Open()
+                    Raise(f.其他ToolStripMenuItem, "OnMouseEnter", EventArgs.Empty)
+                    Assert.True(f.城市指令不减ToolStripMenuItem.Enabled)
+                    Assert.True(f.内存补丁ToolStripMenuItem.Enabled)
+                    f.武将信息ToolStripMenuItem.PerformClick()
+                    f.ListView1.Items(1).Selected = True
+                    f.全特技ToolStripMenuItem.PerformClick()
+                    f.攻方最大ToolStripMenuItem.PerformClick()
+                    f.守方最大ToolStripMenuItem.PerformClick()
+                    f.Timercommand.Interval = 50
+                    f.城市指令不减ToolStripMenuItem.PerformClick()
+                    Assert.True(f.城市指令不减ToolStripMenuItem.Checked)
+                    Put1(g, CITY + 28, c.true2false_1byte_command(2))
+                    Assert.True(Ui.WaitFor(Function() Get1(g, CITY + 28) = c.true2false_1byte_command(5)))
+                    Put1(g, CITY + 28, c.true2false_1byte_command(8))
+                    Assert.True(Ui.WaitFor(Function() f.a.city(0).command = 8))
+                    f.内存补丁ToolStripMenuItem.PerformClick()
+                    Assert.Contains(Application.OpenForms.Cast(Of Form), Function(x) x.Name = "Formnobu11pk_patch" AndAlso x.Visible)
+                End Sub)
+            Assert.Equal(New Byte() {&HFF, &HFF, 7, 0}, g.Read(ALLTEJI + 180, 4))
+            Assert.Equal(100UI, g.ReadUInt32(MORALE))
+            Assert.Equal(100UI, g.ReadUInt32(MORALE + 4))
+        End Using
     End Sub
 
 End Class
