@@ -1284,7 +1284,7 @@ Partial Public Class Formnobu11pk
                     save_newmen(userow(newmenRow)).acrobatics3 = modifiedsave_newmen.acrobatics3
                 End If
                 If save_newmen_b.belongtocity_b = True Then
-                    ListView1.Items(ListView1.SelectedItems(newmenRow).Index).SubItems(17).Text = a.cityname(modifiedsave_newmen.belongtocity - 177)
+                    ListView1.Items(ListView1.SelectedItems(newmenRow).Index).SubItems(17).Text = If(modifiedsave_newmen.belongtocity = &HFFFF, "", a.cityname(modifiedsave_newmen.belongtocity - 177))
                     save_newmen(userow(newmenRow)).belongtocity = modifiedsave_newmen.belongtocity
                 End If
                 If save_newmen_b.justice_b = True Then

@@ -40,23 +40,11 @@ Public Class Nobu11pkTests
         Next
     End Sub
 
-    ''' <summary>
-    ''' Ui.Run. The stand-in user32 is looked up as libuser32.so, which the build copies only as
-    ''' libUser32.so.
-    ''' </summary>
-    Private Sub Run(ByVal body As Action)
-        Dim dir = AppDomain.CurrentDomain.BaseDirectory
-        If Not File.Exists(Path.Combine(dir, "libuser32.so")) Then File.Copy(Path.Combine(dir, "libUser32.so"), Path.Combine(dir, "libuser32.so"))
-        Ui.Run(body)
-    End Sub
-
     ''' <summary>Opens the editor and reads the stand-in game.</summary>
     Private Function Open() As Formnobu11pk
         game_choice = "nobu11pk"
         Forms.Formnobu11pk.Show()
         Forms.Formnobu11pk.a.process_of_game = GAME
-        ' Mono's StrConv has no simplified/traditional Chinese conversion, so the names stay as read.
-        Forms.Formnobu11pk.繁体中文BIG5ToolStripMenuItem.PerformClick()
         Forms.Formnobu11pk.内存读取ToolStripMenuItem.PerformClick()
         Assert.True(Forms.Formnobu11pk.a.readnobu, String.Join("|", Ui.Messages))
         Return Forms.Formnobu11pk
@@ -111,8 +99,8 @@ Public Class Nobu11pkTests
     End Class
 
     <Fact>
-    Public Sub LoadReadsGameTxtAndNameTables()
-        Run(Sub()
+    Public Sub LoadReadsGameTxtAndNameTablesAndCloseShowsTheStartMenu()
+        Ui.Run(Sub()
                    game_choice = "nobu11pk"
                    Forms.Formnobu11pk.Show()
                    Assert.Equal("nobu11pk", Forms.Formnobu11pk.Text)
@@ -121,6 +109,9 @@ Public Class Nobu11pkTests
                    Assert.Equal("室町御所", Forms.Formnobu11pk.a.cityname(0))
                    ' 使用说明 opens this file beside the program.
                    Assert.True(File.Exists(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "readme", "KOEI", "nobu11pk", "readme.txt")))
+                   ' Closing the editor brings the start menu back.
+                   Forms.Formnobu11pk.Close()
+                   Assert.True(Forms.SplashScreen1.Visible)
                End Sub)
     End Sub
 
@@ -138,7 +129,7 @@ Public Class Nobu11pkTests
             Put2(g, NATION + 432, c.true2false_2byte_birthyear(278)) ' its castle is city 278
             Put2(g, MAN + 180 + 118, c.true2false_2byte_birthyear(77)) ' officer 578's old clan: 77
             g.Write(CITY + 1648 * 1 + 8, BitConverter.GetBytes(c.true2false_4byte_money(4321)))
-            Run(Sub()
+            Ui.Run(Sub()
                        Dim f = Open()
                        f.全局信息ToolStripMenuItem.PerformClick()
                        Assert.Equal("1560", f.ListView1.Items(0).Text)
@@ -194,7 +185,7 @@ Public Class Nobu11pkTests
         Dim keep = File.ReadAllBytes(txt)
         Try
             Using g As New GameHost(GAME)
-                Run(Sub()
+                Ui.Run(Sub()
                         game_choice = "nobu11pk"
                         Dim f = Forms.Formnobu11pk
                         f.Show()
@@ -231,11 +222,10 @@ Public Class Nobu11pkTests
         b(&H126 + R) = 9
         File.WriteAllBytes(src, b)
         Try
-            Run(Sub()
+            Ui.Run(Sub()
                     game_choice = "nobu11pk"
                     Dim f = Forms.Formnobu11pk
                     f.Show()
-                    f.繁体中文BIG5ToolStripMenuItem.PerformClick()
                     Ui.ChooseFile(src)
                     f.打开新武将存档ToolStripMenuItem.PerformClick()
                     Assert.Equal(950, f.ListView1.Items.Count)
@@ -258,6 +248,44 @@ Public Class Nobu11pkTests
     End Sub
 
     <Fact>
+    Public Sub NewOfficerEditIsSaved()
+        Dim src = Path.Combine(Path.GetTempPath(), "nobu11pk-" & Guid.NewGuid().ToString("N") & ".11Q")
+        Dim b(268861) As Byte
+        b(&H5A + 283) = AscW("C"c) : b(&H5B + 283) = AscW("d"c)
+        b(&H11F + 283) = &HB2                                     ' record 1's city: 178
+        File.WriteAllBytes(src, b)
+        Try
+            Ui.Run(Sub()
+                       game_choice = "nobu11pk"
+                       Dim f = Forms.Formnobu11pk
+                       f.Show()
+                       Ui.ChooseFile(src)
+                       f.打开新武将存档ToolStripMenuItem.PerformClick()
+                       f.ListView1.Items(1).Selected = True
+                       f.新武将修改ToolStripMenuItem.PerformClick()
+                       SetGrid(Forms.Dialognobu11pk_save_newmen.PropertyGrid1, "04 名", "Xy")
+                       SetGrid(Forms.Dialognobu11pk_save_newmen.PropertyGrid1, "12 政治", 90UI)
+                       Forms.Dialognobu11pk_save_newmen.ComboBoxbelongtocity.SelectedIndex = 100 ' no city: 65535
+                       Forms.Dialognobu11pk_save_newmen.OK_Button.PerformClick()
+                       Assert.True(Ui.WaitFor(Function() f.a.writetype.save_newmen = 1))
+                       Assert.True(f.Enabled)
+                       Assert.Equal("XyCd", f.ListView1.Items(1).SubItems(1).Text)
+                       Assert.Equal("90", f.ListView1.Items(1).SubItems(3).Text)
+                       Assert.Equal("", f.ListView1.Items(1).SubItems(17).Text)
+                       Ui.ChooseFile(src)
+                       f.保存新武将存档ToolStripMenuItem.PerformClick()
+                   End Sub)
+            Dim saved = File.ReadAllBytes(src)
+            b(&H40 + 283) = AscW("X"c) : b(&H41 + 283) = AscW("y"c)
+            b(&H118 + 283) = 90
+            b(&H11F + 283) = &HFF : b(&H120 + 283) = &HFF
+            Assert.Equal(b, saved)
+        Finally
+            File.Delete(src)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub OtherListsShowTheirRecordsSortAndSelectAll()
         Using g As New GameHost(GAME)
             PutMan(g, 0, "Oda", "Nob")
@@ -269,7 +297,7 @@ Public Class Nobu11pkTests
             PutName(g, RANK + 2, "Kanrei", 12, AddressOf c.true2false_1byte_militaryrank)
             PutName(g, BYNAME + 17, "Tiger", 16, AddressOf c.true2false_1byte_byname)
             PutName(g, BUILDING + 4, "Keep", 10, AddressOf c.true2false_1byte_building)
-            Run(Sub()
+            Ui.Run(Sub()
                     Dim f = Open()
                     f.家宝信息ToolStripMenuItem.PerformClick()
                     Assert.Equal(630, f.ListView1.Items.Count)
@@ -294,7 +322,7 @@ Public Class Nobu11pkTests
 
     <Fact>
     Public Sub LanguageMenuSetsAndTicksTheLanguage()
-        Run(Sub()
+        Ui.Run(Sub()
                 game_choice = "nobu11pk"
                 Dim f = Forms.Formnobu11pk
                 f.Show()
@@ -323,7 +351,7 @@ Public Class Nobu11pkTests
         Using g As New GameHost(GAME)
             PutMan(g, 1, "Ima", "Yos")
             Put1(g, NATION + 11 + 4 * 1, 5)                         ' clan 77's marriage entry for clan 78
-            Run(Sub()
+            Ui.Run(Sub()
                     Dim f = Open()
                     f.势力信息ToolStripMenuItem.PerformClick()
                     f.ListView1.Items(0).Selected = True
@@ -345,7 +373,7 @@ Public Class Nobu11pkTests
     <Fact>
     Public Sub CityEditWritesMoney()
         Using g As New GameHost(GAME)
-            Run(Sub()
+            Ui.Run(Sub()
                     Dim f = Open()
                     f.城市信息ToolStripMenuItem.PerformClick()
                     f.ListView1.Items(2).Selected = True
@@ -363,7 +391,7 @@ Public Class Nobu11pkTests
         Using g As New GameHost(GAME)
             PutMan(g, 0, "Oda", "Nob")
             Put2(g, NATION + 6, c.true2false_2byte_birthyear(577))
-            Run(Sub()
+            Ui.Run(Sub()
                     Dim f = Open()
                     f.武将信息ToolStripMenuItem.PerformClick()
                     f.ListView1.Items(3).Selected = True
@@ -390,7 +418,7 @@ Public Class Nobu11pkTests
     Public Sub HeirloomEditWritesKindAndHolder()
         Using g As New GameHost(GAME)
             PutMan(g, 0, "Oda", "Nob")
-            Run(Sub()
+            Ui.Run(Sub()
                     Dim f = Open()
                     f.家宝信息ToolStripMenuItem.PerformClick()
                     f.ListView1.Items(4).Selected = True
@@ -410,7 +438,7 @@ Public Class Nobu11pkTests
     <Fact>
     Public Sub TitleRankAndNicknameEditsAreWritten()
         Using g As New GameHost(GAME)
-            Run(Sub()
+            Ui.Run(Sub()
                     Dim f = Open()
                     f.官位信息ToolStripMenuItem.PerformClick()
                     f.ListView1.Items(1).Selected = True
@@ -440,7 +468,7 @@ Public Class Nobu11pkTests
     <Fact>
     Public Sub BuildingEditWritesSolidity()
         Using g As New GameHost(GAME)
-            Run(Sub()
+            Ui.Run(Sub()
                     Dim f = Open()
                     f.建筑信息ToolStripMenuItem.PerformClick()
                     f.ListView1.Items(5).Selected = True
@@ -458,7 +486,7 @@ Public Class Nobu11pkTests
         Const ALLTEJI As Long = 8506359, MORALE As Long = 22061176
         Using g As New GameHost(GAME)
             Put1(g, CITY + 28, c.true2false_1byte_command(5))
-            Run(Sub()
+            Ui.Run(Sub()
                     game_choice = "nobu11pk"
                     Forms.Formnobu11pk.Show()
                     Dim f = Forms.Formnobu11pk
