@@ -72,12 +72,12 @@ Public Class teji_she
     End Property
     <Description("默认20。0-65535")>
     <DisplayName("05 齐射二直接伤害与受到伤害减少的参数")>
-    Public Property u_parameter_a_tu2 As UInt32
+    Public Property u_parameter_a_she2 As UInt32
         Get
-            Return Formnobu11pk.a.teji.parameter_a_tu2
+            Return Formnobu11pk.a.teji.parameter_a_she2
         End Get
         Set(value As UInt32)
-            Formnobu11pk.a.teji.parameter_a_tu2 = value
+            Formnobu11pk.a.teji.parameter_a_she2 = value
         End Set
     End Property
 
