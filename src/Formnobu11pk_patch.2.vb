@@ -444,17 +444,17 @@ Partial Public Class Formnobu11pk_patch
                 WriteProcessMemory(Formnobu11pk.a.phandle, &H561E44, Formnobu11pk.a.teji.parameter_b_po2, 2, 0)
                 WriteProcessMemory(Formnobu11pk.a.phandle, &H561E4E, Formnobu11pk.a.teji.parameter_b_po3, 2, 0)
 
-                ' These are ten one-byte writes, one every 4 bytes from &H561E70 to &H561E94.
-                WriteProcessMemory(Formnobu11pk.a.phandle, &H561E70, Formnobu11pk.a.teji.effect_b_po_duanqiang, 1, 0)
-                WriteProcessMemory(Formnobu11pk.a.phandle, &H561E74, Formnobu11pk.a.teji.effect_b_po_changqiang, 1, 0)
-                WriteProcessMemory(Formnobu11pk.a.phandle, &H561E78, Formnobu11pk.a.teji.effect_b_po_gongjian, 1, 0)
-                WriteProcessMemory(Formnobu11pk.a.phandle, &H561E7C, Formnobu11pk.a.teji.effect_b_po_tiepao, 1, 0)
-                WriteProcessMemory(Formnobu11pk.a.phandle, &H561E80, Formnobu11pk.a.teji.effect_b_po_yutie, 1, 0)
-                WriteProcessMemory(Formnobu11pk.a.phandle, &H561E84, Formnobu11pk.a.teji.effect_b_po_qima, 1, 0)
-                WriteProcessMemory(Formnobu11pk.a.phandle, &H561E88, Formnobu11pk.a.teji.effect_b_po_liangma, 1, 0)
-                WriteProcessMemory(Formnobu11pk.a.phandle, &H561E8C, Formnobu11pk.a.teji.effect_b_po_qitie, 1, 0)
-                WriteProcessMemory(Formnobu11pk.a.phandle, &H561E90, Formnobu11pk.a.teji.effect_b_po_datong, 1, 0)
-                WriteProcessMemory(Formnobu11pk.a.phandle, &H561E94, Formnobu11pk.a.teji.effect_b_po_guobeng, 1, 0)
+                ' These are ten one-byte writes, one every 4 bytes from &H561E74 to &H561E98.
+                WriteProcessMemory(Formnobu11pk.a.phandle, &H561E74, Formnobu11pk.a.teji.effect_b_po_duanqiang, 1, 0)
+                WriteProcessMemory(Formnobu11pk.a.phandle, &H561E78, Formnobu11pk.a.teji.effect_b_po_changqiang, 1, 0)
+                WriteProcessMemory(Formnobu11pk.a.phandle, &H561E7C, Formnobu11pk.a.teji.effect_b_po_gongjian, 1, 0)
+                WriteProcessMemory(Formnobu11pk.a.phandle, &H561E80, Formnobu11pk.a.teji.effect_b_po_tiepao, 1, 0)
+                WriteProcessMemory(Formnobu11pk.a.phandle, &H561E84, Formnobu11pk.a.teji.effect_b_po_yutie, 1, 0)
+                WriteProcessMemory(Formnobu11pk.a.phandle, &H561E88, Formnobu11pk.a.teji.effect_b_po_qima, 1, 0)
+                WriteProcessMemory(Formnobu11pk.a.phandle, &H561E8C, Formnobu11pk.a.teji.effect_b_po_liangma, 1, 0)
+                WriteProcessMemory(Formnobu11pk.a.phandle, &H561E90, Formnobu11pk.a.teji.effect_b_po_qitie, 1, 0)
+                WriteProcessMemory(Formnobu11pk.a.phandle, &H561E94, Formnobu11pk.a.teji.effect_b_po_datong, 1, 0)
+                WriteProcessMemory(Formnobu11pk.a.phandle, &H561E98, Formnobu11pk.a.teji.effect_b_po_guobeng, 1, 0)
 
                 WriteProcessMemory(Formnobu11pk.a.phandle, &H50D35A, Formnobu11pk.a.yincangteji.hunluan_man1, 2, 0)
                 WriteProcessMemory(Formnobu11pk.a.phandle, &H50D361, Formnobu11pk.a.yincangteji.hunluan_man2, 2, 0)

@@ -1,0 +1,85 @@
+' Tests of the memory-patch window Formnobu11pk_patch, opened from Formnobu11pk after a memory read.
+Imports System.ComponentModel
+
+Public Class Nobu11pkPatchTests
+    Private Shared ReadOnly Property Forms As Global.bellera.My.MyProject.MyForms
+        Get
+            Return Global.bellera.My.MyProject.Forms
+        End Get
+    End Property
+
+    Private Shared Sub Put(ByVal g As GameHost, ByVal addr As Long, ByVal v As UInteger, ByVal n As Integer)
+        g.Write(addr, BitConverter.GetBytes(v).Take(n).ToArray())
+    End Sub
+    Private Shared Function [Get](ByVal g As GameHost, ByVal addr As Long, ByVal n As Integer) As UInteger
+        Dim b = g.Read(addr, 4)
+        Return BitConverter.ToUInt32(b, 0) And CUInt((1L << (8 * n)) - 1)
+    End Function
+
+    ''' <summary>
+    ''' Ui.Run, closing the editor first (its FormClosing closes a.phandle, which must not be 0 for
+    ''' the stand-in). The stand-in user32 is looked up as libuser32.so.
+    ''' </summary>
+    Private Shared Sub Run(ByVal body As Action)
+        Dim dir = AppDomain.CurrentDomain.BaseDirectory
+        If Not File.Exists(Path.Combine(dir, "libuser32.so")) Then File.Copy(Path.Combine(dir, "libUser32.so"), Path.Combine(dir, "libuser32.so"))
+        Ui.Run(Sub()
+                   Try
+                       body()
+                   Finally
+                       For Each f In Application.OpenForms.OfType(Of Formnobu11pk).ToList()
+                           If f.a.phandle = 0 Then f.a.phandle = -1
+                           f.Close()
+                       Next
+                   End Try
+               End Sub)
+    End Sub
+
+    ''' <summary>Formnobu11pk's own 内存读取, then the patch window.</summary>
+    Private Shared Function Open(ByVal game As String) As Formnobu11pk_patch
+        game_choice = game
+        Forms.Formnobu11pk.Show()
+        ' Mono's StrConv has no simplified/traditional Chinese conversion, so the names stay as read.
+        Forms.Formnobu11pk.繁体中文BIG5ToolStripMenuItem.PerformClick()
+        Forms.Formnobu11pk.内存读取ToolStripMenuItem.PerformClick()
+        Assert.True(Forms.Formnobu11pk.a.readnobu, String.Join("|", Ui.Messages))
+        Forms.Formnobu11pk_patch.Show()
+        Return Forms.Formnobu11pk_patch
+    End Function
+
+    ''' <summary>A row of a group as the grid edits it: by its display name.</summary>
+    Private Shared Function Row(ByVal group As Object, ByVal label As String) As PropertyDescriptor
+        Return TypeDescriptor.GetProperties(group).Cast(Of PropertyDescriptor).First(Function(d) d.DisplayName = label)
+    End Function
+
+    <Fact>
+    Public Sub WindowShowsTheReadSettingsInExpandableGroupsAndEditsThem()
+        Using g As New GameHost("nobu11pk.exe")
+            Put(g, &H562992, 222, 2)  ' 齐射二 parameter a
+            Put(g, &H562951, 111, 2)  ' 突击二 parameter a
+            Put(g, &H454E8B, 30, 1)   ' 生孩子概率
+            Run(Sub()
+                    Dim p = Open("nobu11pk")
+                    Assert.Same(Forms.Formnobu11pk.a_patch, p.PropertyGrid1.SelectedObject)
+                    Dim root = p.PropertyGrid1.SelectedGridItem
+                    While root.Parent IsNot Nothing
+                        root = root.Parent
+                    End While
+                    Dim items = root.GridItems.Cast(Of GridItem).SelectMany(Function(c) c.GridItems.Cast(Of GridItem)).ToList()
+                    Dim names = {"00 枪衾", "01 突击", "02 齐射", "03 军神", "05 破坏", "00 武将自然能力极限", "01 功勋", "02 生育"}
+                    Dim groups = items.Where(Function(i) names.Contains(i.Label)).ToList()
+                    Assert.Equal(8, groups.Count)
+                    Assert.All(groups, Sub(i) Assert.True(i.Expandable, i.Label))
+                    Dim she = groups.First(Function(i) i.Label = "02 齐射")
+                    Assert.Equal(222UI, she.GridItems.Cast(Of GridItem).First(Function(i) i.Label.StartsWith("05 ")).Value)
+                    Dim bear = groups.First(Function(i) i.Label = "02 生育")
+                    Assert.Equal(4, bear.GridItems.Count)
+                    Assert.Equal(30UI, bear.GridItems.Cast(Of GridItem).First(Function(i) i.Label = "01 生孩子概率").Value)
+
+                    Row(she.Value, "05 齐射二直接伤害与受到伤害减少的参数").SetValue(she.Value, 333UI)
+                    Assert.Equal(333UI, Forms.Formnobu11pk.a.teji.parameter_a_she2)
+                    Assert.Equal(111UI, Forms.Formnobu11pk.a.teji.parameter_a_tu2)
+                End Sub)
+        End Using
+    End Sub
+End Class
