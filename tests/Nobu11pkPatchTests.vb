@@ -31,6 +31,8 @@ Public Class Nobu11pkPatchTests
                            If f.a.phandle = 0 Then f.a.phandle = -1
                            f.Close()
                        Next
+                       ' Lets the closing settle; otherwise the next test's first modal dialog closes at once.
+                       Ui.Pump(300)
                    End Try
                End Sub)
     End Sub
@@ -79,6 +81,95 @@ Public Class Nobu11pkPatchTests
                     Row(she.Value, "05 齐射二直接伤害与受到伤害减少的参数").SetValue(she.Value, 333UI)
                     Assert.Equal(333UI, Forms.Formnobu11pk.a.teji.parameter_a_she2)
                     Assert.Equal(111UI, Forms.Formnobu11pk.a.teji.parameter_a_tu2)
+                End Sub)
+        End Using
+    End Sub
+    <Fact>
+    Public Sub EnablePatchWritesTheSettingsIntoGameMemoryAndLocksTheMenuUntilTheTimer()
+        Using g As New GameHost("nobu11pk.exe")
+            Run(Sub()
+                    Dim p = Open("nobu11pk")
+                    With Forms.Formnobu11pk.a
+                        .teji.effect_a_qiang2 = 5
+                        .teji.parameter_a_qiang1 = 300
+                        .chengshi.bulla = 70000
+                        .otherpatch.nobearman = 600
+                        .bingzhong.attack_bow = CUInt(classnobu11pk_patch.user3.弓箭_日)
+                    End With
+                    p.启用补丁ToolStripMenuItem.PerformClick()
+                    Assert.False(p.保存设置ToolStripMenuItem.Enabled)
+                    Assert.True(Ui.WaitFor(Function() p.保存设置ToolStripMenuItem.Enabled AndAlso p.启用补丁ToolStripMenuItem.ForeColor.R = 0))
+                End Sub)
+            Assert.Equal(5UI, [Get](g, &H562903, 1))
+            Assert.Equal(300UI, [Get](g, &H5628FE, 2))
+            Assert.Equal(70000UI, [Get](g, &H4120F7, 4))
+            Assert.Equal(600UI, [Get](g, &H454E1F, 2))
+            Assert.Equal(5657839UI, [Get](g, &H5655BC, 4))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TraditionalEditionWrites破坏BGroupWhereItsReadFindsIt()
+        Using g As New GameHost("nobu11pktc.exe")
+            Run(Sub()
+                    Dim p = Open("nobu11pktc")
+                    Forms.Formnobu11pk.a.teji.effect_b_po_duanqiang = 7
+                    Forms.Formnobu11pk.a.teji.effect_b_po_guobeng = 9
+                    p.启用补丁ToolStripMenuItem.PerformClick()
+                    Forms.Formnobu11pk.a.teji.effect_b_po_duanqiang = 0
+                    Forms.Formnobu11pk.内存读取ToolStripMenuItem.PerformClick()
+                    Assert.Equal(7UI, Forms.Formnobu11pk.a.teji.effect_b_po_duanqiang)
+                    Assert.Equal(9UI, Forms.Formnobu11pk.a.teji.effect_b_po_guobeng)
+                End Sub)
+            Assert.Equal(0UI, [Get](g, &H561E70, 1))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SaveSettingsWritesPatchResAndLoadRestoresEveryField()
+        Dim file = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "res", "KOEI", "nobu11pk", "patch.res")
+        Dim shipped = IO.File.ReadAllBytes(file)
+        Try
+            Using g As New GameHost("nobu11pk.exe")
+                Run(Sub()
+                        Dim p = Open("nobu11pk")
+                        With Forms.Formnobu11pk.a
+                            .teji.effect_a_tu1 = 6 : .teji.parameter_a_tu3 = 30
+                            .teji.effect_b_tu1 = 7 : .teji.parameter_b_tu3 = 50
+                            .otherpatch.bearmaxage = 4000000000UI
+                        End With
+                        p.保存设置ToolStripMenuItem.PerformClick()
+                        Dim b = IO.File.ReadAllBytes(file)
+                        Assert.Equal(4097, b.Length)
+                        Assert.Equal(7UI, BitConverter.ToUInt32(b, 4 * 22))
+                        Assert.Equal(4000000000UI, BitConverter.ToUInt32(b, 4 * 371))
+                        Assert.True(Ui.WaitFor(Function() p.载入设置ToolStripMenuItem.Enabled))
+
+                        With Forms.Formnobu11pk.a
+                            .teji.effect_a_tu1 = 0 : .teji.parameter_a_tu3 = 0
+                            .teji.effect_b_tu1 = 0 : .teji.parameter_b_tu3 = 0
+                            .otherpatch.bearmaxage = 0
+                        End With
+                        p.载入设置ToolStripMenuItem.PerformClick()
+                        With Forms.Formnobu11pk.a
+                            Assert.Equal({6UI, 30UI, 7UI, 50UI, 4000000000UI}, {.teji.effect_a_tu1, .teji.parameter_a_tu3, .teji.effect_b_tu1, .teji.parameter_b_tu3, .otherpatch.bearmaxage})
+                        End With
+                    End Sub)
+            End Using
+        Finally
+            IO.File.WriteAllBytes(file, shipped)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ExitClosesTheWindow()
+        Using g As New GameHost("nobu11pk.exe")
+            Run(Sub()
+                    Dim p = Open("nobu11pk")
+                    p.退出ToolStripMenuItem.PerformClick()
+                    Assert.True(p.IsDisposed OrElse Not p.Visible)
+                    Assert.DoesNotContain(p, Application.OpenForms.Cast(Of Form))
+                    Assert.True(Forms.Formnobu11pk.Visible)
                 End Sub)
         End Using
     End Sub
