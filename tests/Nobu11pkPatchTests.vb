@@ -16,36 +16,22 @@ Public Class Nobu11pkPatchTests
         Return BitConverter.ToUInt32(b, 0) And CUInt((1L << (8 * n)) - 1)
     End Function
 
-    ''' <summary>
-    ''' Ui.Run, closing the editor first (its FormClosing closes a.phandle, which must not be 0 for
-    ''' the stand-in). The stand-in user32 is looked up as libuser32.so.
-    ''' </summary>
-    Private Shared Sub Run(ByVal body As Action)
-        Dim dir = AppDomain.CurrentDomain.BaseDirectory
-        If Not File.Exists(Path.Combine(dir, "libuser32.so")) Then File.Copy(Path.Combine(dir, "libUser32.so"), Path.Combine(dir, "libuser32.so"))
-        Ui.Run(Sub()
-                   Try
-                       body()
-                   Finally
-                       For Each f In Application.OpenForms.OfType(Of Formnobu11pk).ToList()
-                           If f.a.phandle = 0 Then f.a.phandle = -1
-                           f.Close()
-                       Next
-                       ' Lets the closing settle; otherwise the next test's first modal dialog closes at once.
-                       Ui.Pump(300)
-                   End Try
-               End Sub)
-    End Sub
+    ''' <summary>The stand-in game's process name, of this class alone.</summary>
+    Private Shared ReadOnly GAME As String = "npt" & New Random().Next(100000, 999999) & ".exe"
 
-    ''' <summary>Formnobu11pk's own 内存读取, then the patch window.</summary>
-    Private Shared Function Open(ByVal game As String) As Formnobu11pk_patch
-        game_choice = game
+    ''' <summary>Formnobu11pk's own 内存读取, then the patch window from its 其他>内存补丁.</summary>
+    Private Shared Function Open(ByVal edition As String) As Formnobu11pk_patch
+        game_choice = edition
         Forms.Formnobu11pk.Show()
+        Forms.Formnobu11pk.a.process_of_game = GAME
         ' Mono's StrConv has no simplified/traditional Chinese conversion, so the names stay as read.
         Forms.Formnobu11pk.繁体中文BIG5ToolStripMenuItem.PerformClick()
         Forms.Formnobu11pk.内存读取ToolStripMenuItem.PerformClick()
         Assert.True(Forms.Formnobu11pk.a.readnobu, String.Join("|", Ui.Messages))
-        Forms.Formnobu11pk_patch.Show()
+        ' 其他 enables 内存补丁 when the pointer enters it, once a read is done.
+        Forms.Formnobu11pk.其他ToolStripMenuItem.GetType().GetMethod("OnMouseEnter", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Forms.Formnobu11pk.其他ToolStripMenuItem, {EventArgs.Empty})
+        Forms.Formnobu11pk.内存补丁ToolStripMenuItem.PerformClick()
+        Assert.True(Forms.Formnobu11pk_patch.Visible)
         Return Forms.Formnobu11pk_patch
     End Function
 
@@ -56,11 +42,11 @@ Public Class Nobu11pkPatchTests
 
     <Fact>
     Public Sub WindowShowsTheReadSettingsInExpandableGroupsAndEditsThem()
-        Using g As New GameHost("nobu11pk.exe")
+        Using g As New GameHost(GAME)
             Put(g, &H562992, 222, 2)  ' 齐射二 parameter a
             Put(g, &H562951, 111, 2)  ' 突击二 parameter a
             Put(g, &H454E8B, 30, 1)   ' 生孩子概率
-            Run(Sub()
+            Ui.Run(Sub()
                     Dim p = Open("nobu11pk")
                     Assert.Same(Forms.Formnobu11pk.a_patch, p.PropertyGrid1.SelectedObject)
                     Dim root = p.PropertyGrid1.SelectedGridItem
@@ -86,8 +72,8 @@ Public Class Nobu11pkPatchTests
     End Sub
     <Fact>
     Public Sub EnablePatchWritesTheSettingsIntoGameMemoryAndLocksTheMenuUntilTheTimer()
-        Using g As New GameHost("nobu11pk.exe")
-            Run(Sub()
+        Using g As New GameHost(GAME)
+            Ui.Run(Sub()
                     Dim p = Open("nobu11pk")
                     With Forms.Formnobu11pk.a
                         .teji.effect_a_qiang2 = 5
@@ -110,8 +96,8 @@ Public Class Nobu11pkPatchTests
 
     <Fact>
     Public Sub TraditionalEditionWrites破坏BGroupWhereItsReadFindsIt()
-        Using g As New GameHost("nobu11pktc.exe")
-            Run(Sub()
+        Using g As New GameHost(GAME)
+            Ui.Run(Sub()
                     Dim p = Open("nobu11pktc")
                     Forms.Formnobu11pk.a.teji.effect_b_po_duanqiang = 7
                     Forms.Formnobu11pk.a.teji.effect_b_po_guobeng = 9
@@ -130,8 +116,8 @@ Public Class Nobu11pkPatchTests
         Dim file = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "res", "KOEI", "nobu11pk", "patch.res")
         Dim shipped = IO.File.ReadAllBytes(file)
         Try
-            Using g As New GameHost("nobu11pk.exe")
-                Run(Sub()
+            Using g As New GameHost(GAME)
+                Ui.Run(Sub()
                         Dim p = Open("nobu11pk")
                         With Forms.Formnobu11pk.a
                             .teji.effect_a_tu1 = 6 : .teji.parameter_a_tu3 = 30
@@ -163,8 +149,8 @@ Public Class Nobu11pkPatchTests
 
     <Fact>
     Public Sub ExitClosesTheWindow()
-        Using g As New GameHost("nobu11pk.exe")
-            Run(Sub()
+        Using g As New GameHost(GAME)
+            Ui.Run(Sub()
                     Dim p = Open("nobu11pk")
                     p.退出ToolStripMenuItem.PerformClick()
                     Assert.True(p.IsDisposed OrElse Not p.Visible)
