@@ -66,18 +66,19 @@ Partial Public Class Formpes
         RegisterHotKey(Me.Handle, 3, 0, VK_F5)
     End Sub
 
-	Private Sub SetF_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
-		' These ids must be the same ones registered in SetF_Load.
+	Private Sub SetF_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.FormClosed
+		' These ids must be the same ones registered in SetF_Load. On FormClosed the window still has
+		' its handle; once disposed, reading Handle would make a new window (or throw).
 		UnregisterHotKey(Me.Handle, 1)
 		UnregisterHotKey(Me.Handle, 2)
 		UnregisterHotKey(Me.Handle, 3)
 	End Sub
 
 	Private Sub Formpes_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' The process handle is closed before editInfo is cleared, because clearing it first would
+        ' The process handle is closed before a is cleared, because clearing it first would
         ' lose the handle.
-        CloseHandle(editInfo.phandle)
-        editInfo = Nothing
+        CloseHandle(a.phandle)
+        a = Nothing
         SplashScreen1.Show()
     End Sub
 End Class
