@@ -1499,7 +1499,11 @@ Public Class Formtenka5
                     a.city(a.userow(i)).name_byte = System.Text.Encoding.Unicode.GetBytes(StrConv(a.modifiedcity.name, VbStrConv.TraditionalChinese, 0))
                 End If
                 If a.city_belongtocountry_b Then
-                    ListViewtenka5.Items(ListViewtenka5.SelectedItems(i).Index).SubItems(2).Text = a.country(a.modifiedcity.belongtocountry).name
+                    If a.modifiedcity.belongtocountry < 65 Then
+                        ListViewtenka5.Items(ListViewtenka5.SelectedItems(i).Index).SubItems(2).Text = a.country(a.modifiedcity.belongtocountry).name
+                    Else
+                        ListViewtenka5.Items(ListViewtenka5.SelectedItems(i).Index).SubItems(2).Text = ""
+                    End If
                     a.city(a.userow(i)).belongtocountry = a.modifiedcity.belongtocountry
                 End If
                 If a.city_nature_b Then

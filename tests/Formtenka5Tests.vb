@@ -127,7 +127,8 @@ Public Class Formtenka5Tests
     End Sub
 
     ' Each edit dialog's OK lets Timertenka5 apply the change to the selected row and mark the table
-    ' (writetype 1); 内存写入 writes every marked table back into the game.
+    ' (writetype 1); 内存写入 writes every marked table back into the game. Old age goes to +72 and
+    ' the maximum of farmer-soldiers to +110; 水域 and the list's "no country" (255) can be chosen.
     <Fact>
     Public Sub EditsInEveryDialog_AreWrittenBackByMemoryWrite()
         Using g = StartGame()
@@ -160,8 +161,10 @@ Public Class Formtenka5Tests
                             Sub(d)
                                 Assert.Equal("2", bellera.My.MyProject.Forms.Dialogtenka5city.ComboBoxsea.Text)
                                 bellera.My.MyProject.Forms.Dialogtenka5city.ComboBoxsea.SelectedIndex = 3
+                                bellera.My.MyProject.Forms.Dialogtenka5city.ComboBoxbelongtocountry.SelectedIndex = 65
                                 SetRow(d, "15 最大农兵", 2000UI)
                             End Sub)
+                       Assert.Equal({"7", "清洲", ""}, Row(7).Take(3))
                        Assert.Equal({"3", "0", "0", "0", "1000", "2000"}, Row(7).Skip(16).Take(6))
                        View(Form.国信息ToolStripMenuItem)
                        SelectRows(4)
@@ -181,6 +184,7 @@ Public Class Formtenka5Tests
             Assert.Equal(54321UI, g.ReadUInt32(NATION + 4248 * 3 + 20))
             Assert.Equal(4, g.Read(MANGROUP + 144 * 2 + 2, 1)(0))
             Dim c = CITY + 276 * 7
+            Assert.Equal({255, 0}, {g.Read(c + 11, 1)(0), g.Read(c + 12, 1)(0)})
             Assert.Equal({3, 0}, g.Read(c + 54, 2))
             Assert.Equal({&HE8, 3, &HD0, 7}, g.Read(c + 108, 4))
             Assert.Equal(Jis("美濃").Concat({0, 0, 90, 3}), g.Read(COUNTRY + 58 * 4 + 1, 6).Concat(g.Read(COUNTRY + 58 * 4 + 29, 2)))
