@@ -40,7 +40,7 @@ Partial Public Class Formpes2009
                         ' 12 and an empty text gives 0.
                         userow(team1_count) = Microsoft.VisualBasic.Val(Me.ListView1.SelectedItems.Item(team1_count).Text)
                     Next
-                    userow_count = Me.ListView1.SelectedItems.Count
+                    a.userow_count = Me.ListView1.SelectedItems.Count
                 End If
             Case "pes2010"
                 ' The player-list values of modifytype are matched here as well, so clicking edit
@@ -55,7 +55,7 @@ Partial Public Class Formpes2009
                             For team2_count = 0 To Me.ListView1.SelectedItems.Count - 1
                                 userow(team2_count) = Microsoft.VisualBasic.Val(Me.ListView1.SelectedItems.Item(team2_count).Text)
                             Next
-                            userow_count = Me.ListView1.SelectedItems.Count
+                            a.userow_count = Me.ListView1.SelectedItems.Count
                         End If
 
                         ' Setting the player-list form keeps later clicks routed back to this
@@ -100,12 +100,12 @@ Partial Public Class Formpes2009
                             ' The name is looked up only after checking that the id is present, so
                             ' an id with no known name gets a blank name cell instead of a lookup
                             ' on a missing key.
-                            If player_name.Contains(mlclub(userow(0)).id(cycle_count1)) Then
-                                Me.ListView2.Items(cycle_count1).SubItems.Add(player_name(mlclub(userow(0)).id(cycle_count1)).ToString)
+                            If a.player_name.Contains(mlclub(userow(0)).id(cycle_count1)) Then
+                                Me.ListView2.Items(cycle_count1).SubItems.Add(a.player_name(mlclub(userow(0)).id(cycle_count1)).ToString)
                                 ' Besides filling the list, this writes id_str for the slot. For
                                 ' id 1234 it is "1234", a tab and the name, or just "1234" when no
                                 ' name is known.
-                                mlclub(userow(0)).id_str(cycle_count1) = mlclub(userow(0)).id(cycle_count1) & vbTab & player_name(mlclub(userow(0)).id(cycle_count1)).ToString
+                                mlclub(userow(0)).id_str(cycle_count1) = mlclub(userow(0)).id(cycle_count1) & vbTab & a.player_name(mlclub(userow(0)).id(cycle_count1)).ToString
                             Else
                                 Me.ListView2.Items(cycle_count1).SubItems.Add("")
                                 mlclub(userow(0)).id_str(cycle_count1) = mlclub(userow(0)).id(cycle_count1)
@@ -134,7 +134,7 @@ Partial Public Class Formpes2009
                             For team3_count = 0 To Me.ListView1.SelectedItems.Count - 1
                                 userow(team3_count) = Microsoft.VisualBasic.Val(Me.ListView1.SelectedItems.Item(team3_count).Text)
                             Next
-                            userow_count = Me.ListView1.SelectedItems.Count
+                            a.userow_count = Me.ListView1.SelectedItems.Count
                         End If
                         modifytype = "team edit players"
                         Me.ListView2.Clear()
@@ -225,9 +225,9 @@ Partial Public Class Formpes2009
                             ' player_number maps a member id to an index into man, and the text is
                             ' read back through Val. A non-numeric entry therefore resolves to
                             ' man(0).
-                            player_number_index = Microsoft.VisualBasic.Val(player_number(editteam(userow(0)).menber_id(count)).ToString)
+                            player_number_index = Microsoft.VisualBasic.Val(a.player_number(a.editteam(userow(0)).menber_id(count)).ToString)
                             Me.ListView2.Items(count).SubItems.Add(man(player_number_index).name)
-                            Me.ListView2.Items(count).SubItems.Add(editteam(userow(0)).menber_id(count))
+                            Me.ListView2.Items(count).SubItems.Add(a.editteam(userow(0)).menber_id(count))
                             Me.ListView2.Items(count).SubItems.Add(man(player_number_index).attack)
                             Me.ListView2.Items(count).SubItems.Add(man(player_number_index).defence)
                             Me.ListView2.Items(count).SubItems.Add(man(player_number_index).balance)
@@ -265,9 +265,9 @@ Partial Public Class Formpes2009
                             ' and the age value moves into the nationality position.
                             Select Case language
                                 Case "Chinese"
-                                    Me.ListView2.Items(count).SubItems.Add(nation(nationid(man(player_number_index).country)).name_cn)
+                                    Me.ListView2.Items(count).SubItems.Add(nation(a.nationid(man(player_number_index).country)).name_cn)
                                 Case "English"
-                                    Me.ListView2.Items(count).SubItems.Add(nation(nationid(man(player_number_index).country)).name_en)
+                                    Me.ListView2.Items(count).SubItems.Add(nation(a.nationid(man(player_number_index).country)).name_en)
                             End Select
                             Me.ListView2.Items(count).SubItems.Add(man(player_number_index).age)
 
@@ -285,7 +285,7 @@ Partial Public Class Formpes2009
                             For team5_count = 0 To Me.ListView1.SelectedItems.Count - 1
                                 userow(team5_count) = Microsoft.VisualBasic.Val(Me.ListView1.SelectedItems.Item(team5_count).Text)
                             Next
-                            userow_count = Me.ListView1.SelectedItems.Count
+                            a.userow_count = Me.ListView1.SelectedItems.Count
                         Else
                             Exit Sub
                         End If
@@ -377,7 +377,7 @@ Partial Public Class Formpes2009
                             Me.ListView2.Items.Add(cycle_count)
                             ' This is the same id-to-man mapping as in the team list, with the
                             ' same Val and UInteger rules.
-                            player_number_index2 = Microsoft.VisualBasic.Val(player_number(nation(userow(0)).menber_id(cycle_count)).ToString)
+                            player_number_index2 = Microsoft.VisualBasic.Val(a.player_number(nation(userow(0)).menber_id(cycle_count)).ToString)
                             Me.ListView2.Items(cycle_count).SubItems.Add(man(player_number_index2).name)
                             Me.ListView2.Items(cycle_count).SubItems.Add(nation(userow(0)).menber_id(cycle_count))
                             Me.ListView2.Items(cycle_count).SubItems.Add(man(player_number_index2).attack)
@@ -432,7 +432,7 @@ Partial Public Class Formpes2009
                             For team7_count = 0 To Me.ListView1.SelectedItems.Count - 1
                                 userow(team7_count) = Microsoft.VisualBasic.Val(Me.ListView1.SelectedItems.Item(team7_count).Text)
                             Next
-                            userow_count = Me.ListView1.SelectedItems.Count
+                            a.userow_count = Me.ListView1.SelectedItems.Count
                         Else
                             Exit Sub
                         End If
@@ -472,8 +472,8 @@ Partial Public Class Formpes2009
                             ' The name comes from mlman_number and pes2010mlman and is blanked
                             ' when the id is unknown there. The cells after the name use a
                             ' separate map and are not checked the same way.
-                            If mlman_number.ContainsKey(pes2010mlteam(userow(0)).menber_id(cycle_count2)) Then
-                                Me.ListView2.Items(cycle_count2).SubItems.Add(pes2010mlman(Microsoft.VisualBasic.Val(mlman_number(pes2010mlteam(userow(0)).menber_id(cycle_count2)).ToString)).name)
+                            If a.mlman_number.ContainsKey(pes2010mlteam(userow(0)).menber_id(cycle_count2)) Then
+                                Me.ListView2.Items(cycle_count2).SubItems.Add(pes2010mlman(Microsoft.VisualBasic.Val(a.mlman_number(pes2010mlteam(userow(0)).menber_id(cycle_count2)).ToString)).name)
                             Else
                                 Me.ListView2.Items(cycle_count2).SubItems.Add("")
                             End If

@@ -27,7 +27,7 @@ Partial Public Class Formpes2009
             modifytype = ""
             ListView1.Clear()
             ListView2.Clear()
-            readpes = False
+            a.readpes = False
 
             ' 8160 player records of 296 bytes each start at 734944. Record i is at 734944 +
             ' 296*i, so record 2 begins at 735536.
@@ -77,16 +77,16 @@ Partial Public Class Formpes2009
             Next
             For i_ml = 0 To 8159
                 ' For a repeated id, the first index is kept.
-                If mlman_number.Contains(pes2010mlman(i_ml).id) = False Then mlman_number.Add(pes2010mlman(i_ml).id, i_ml)
+                If a.mlman_number.Contains(pes2010mlman(i_ml).id) = False Then a.mlman_number.Add(pes2010mlman(i_ml).id, i_ml)
             Next
 
 
             '将ml队员表的id对应到球员名
             For i_ml = 0 To 8159
-                If mlman_number.Contains(pes2010mlteam_menber(i_ml).menber_id) = True Then
+                If a.mlman_number.Contains(pes2010mlteam_menber(i_ml).menber_id) = True Then
                     ' The name is appended straight after the id with no separator. A player with
                     ' no known name shows the id alone.
-                    pes2010mlteam_menber(i_ml).menber_id_str = pes2010mlteam_menber(i_ml).menber_id & pes2010mlman(Val(mlman_number(pes2010mlteam_menber(i_ml).menber_id).ToString)).name
+                    pes2010mlteam_menber(i_ml).menber_id_str = pes2010mlteam_menber(i_ml).menber_id & pes2010mlman(Val(a.mlman_number(pes2010mlteam_menber(i_ml).menber_id).ToString)).name
                 Else
                     pes2010mlteam_menber(i_ml).menber_id_str = pes2010mlteam_menber(i_ml).menber_id
                 End If
@@ -96,10 +96,10 @@ Partial Public Class Formpes2009
             ' 171 team records of 1896 bytes start at 355744. The id is 2 bytes, and the 70-byte
             ' name is at +2.
             ReDim pes2010mlteam(0 To 170)
-            mlteam_number.Clear()
+            a.mlteam_number.Clear()
             For i_ml = 0 To 170
                 pes2010mlteam(i_ml).id = savefileml_byte(355744 + 1896 * i_ml) + savefileml_byte(355745 + 1896 * i_ml) * 256
-                If mlteam_number.ContainsKey(pes2010mlteam(i_ml).id) = False Then mlteam_number.Add(pes2010mlteam(i_ml).id, i_ml)
+                If a.mlteam_number.ContainsKey(pes2010mlteam(i_ml).id) = False Then a.mlteam_number.Add(pes2010mlteam(i_ml).id, i_ml)
                 Dim mlteam_table As New Hashtable
                 Dim temp_count As Integer = 0
                 ' Squads are rebuilt by scanning player records for a matching team_id. Duplicate
@@ -142,16 +142,16 @@ Partial Public Class Formpes2009
     ''' </summary>
     Private Sub 保存ML存档ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 保存ML存档ToolStripMenuItem.Click
         Dim i_ml, j_ml, k_ml, g_ml, a_ml, b_ml, c_ml, d_ml, e_ml As Integer 'ML有9个，
-        If writetype.pes2010mlteammenber = 1 Then
+        If a.writetype.pes2010mlteammenber = 1 Then
             ' Players are written from raw lp bytes, so an edit must change lp to reach the file.
             For j_ml = 0 To man.Length - 1
                 For i_ml = 0 To 295
                     savefileml_byte(734944 + 296 * j_ml + i_ml) = pes2010mlteam_menber(j_ml).lp(i_ml)
                 Next
             Next
-            writetype.pes2010mlteammenber = 0
+            a.writetype.pes2010mlteammenber = 0
         End If
-        If writetype.pes2010mlteam = 1 Then
+        If a.writetype.pes2010mlteam = 1 Then
             For j_ml = 0 To 170
                 For i_ml = 0 To 1
                     ' Splits the count into 4 little-endian bytes. 70000 becomes 112, 17, 1, 0
@@ -185,21 +185,21 @@ Partial Public Class Formpes2009
                 Next
 
             Next
-            writetype.pes2010mlteam = 0
+            a.writetype.pes2010mlteam = 0
         End If
 
         ' The checksum covers the file from byte 384 on, with its own slot (file bytes 392..395,
         ' here 8..11) zeroed. This way the CRC never includes itself.
-        ReDim savefile1_byte(0 To savefileml_byte.Length - 1 - 384)
-        For i_ml = 0 To savefile1_byte.Length - 1
-            savefile1_byte(i_ml) = savefileml_byte(i_ml + 384)
+        ReDim a.savefile1_byte(0 To savefileml_byte.Length - 1 - 384)
+        For i_ml = 0 To a.savefile1_byte.Length - 1
+            a.savefile1_byte(i_ml) = savefileml_byte(i_ml + 384)
         Next
         For c_ml = 8 To 11
-            savefile1_byte(c_ml) = 0
+            a.savefile1_byte(c_ml) = 0
         Next
         ' A temporary copy in MyDocuments is written so GetCrc32 can read it from disk. It is
         ' deleted below.
-        My.Computer.FileSystem.WriteAllBytes(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\PES2010_ML.bin", savefile1_byte, False)
+        My.Computer.FileSystem.WriteAllBytes(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\PES2010_ML.bin", a.savefile1_byte, False)
 
         crc32_int = crc32.GetCrc32(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\PES2010_ML.bin")
         crc32_str = Hex(crc32_int)
@@ -285,7 +285,7 @@ Partial Public Class Formpes2009
             For listview1_selectrow = 0 To ListView1.SelectedItems.Count - 1
                 userow(listview1_selectrow) = Val(ListView1.SelectedItems(listview1_selectrow).Text)
             Next
-            userow_count = ListView1.SelectedItems.Count
+            a.userow_count = ListView1.SelectedItems.Count
         End If
         Dialogpes2009mlclub.Show()
         Enabled = False
@@ -297,7 +297,7 @@ Partial Public Class Formpes2009
             For listview1_selectrow = 0 To ListView1.SelectedItems.Count - 1
                 userow(listview1_selectrow) = Val(ListView1.SelectedItems(listview1_selectrow).Text)
             Next
-            userow_count = ListView1.SelectedItems.Count
+            a.userow_count = ListView1.SelectedItems.Count
         End If
 
         modifytype = "mlclubplayer"
@@ -331,7 +331,7 @@ Partial Public Class Formpes2009
             ListView2.Items(i_ml).SubItems.Add(mlclub(userow(0)).id(i_ml))
             Select Case game_choice
                 Case "pes2009"
-                    ListView2.Items(i_ml).SubItems.Add(mlman(id(mlclub(userow(0)).id(i_ml))).name)
+                    ListView2.Items(i_ml).SubItems.Add(a.mlman(a.id(mlclub(userow(0)).id(i_ml))).name)
                 Case "pes2010"
                     ListView2.Items(i_ml).SubItems.Add("")
             End Select
@@ -350,11 +350,11 @@ Partial Public Class Formpes2009
     Private Sub ML球员修改ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ML球员修改ToolStripMenuItem.Click
         Dim listview2_selectrow As Short
         If ListView2.SelectedItems.Count > 0 Then
-            ReDim userow1(0 To ListView2.SelectedItems.Count - 1)
+            ReDim a.userow1(0 To ListView2.SelectedItems.Count - 1)
             For listview2_selectrow = 0 To ListView2.SelectedItems.Count - 1
-                userow1(listview2_selectrow) = Val(ListView2.SelectedItems(listview2_selectrow).Text)
+                a.userow1(listview2_selectrow) = Val(ListView2.SelectedItems(listview2_selectrow).Text)
             Next
-            userow1_count = ListView2.SelectedItems.Count
+            a.userow1_count = ListView2.SelectedItems.Count
         End If
         Dialogpes2009mlclubplayer.Show()
         Enabled = False
@@ -367,17 +367,17 @@ Partial Public Class Formpes2009
     Private Sub 禁赛ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 禁赛ToolStripMenuItem.Click
         Dim listview_number, listview2_number, i, j As Short
         If ListView2.SelectedItems.Count > 0 Then
-            ReDim userow1(0 To ListView2.SelectedItems.Count - 1)
+            ReDim a.userow1(0 To ListView2.SelectedItems.Count - 1)
             For listview2_number = 0 To ListView2.SelectedItems.Count - 1
-                userow1(listview2_number) = Val(ListView2.SelectedItems(listview2_number).Text)
+                a.userow1(listview2_number) = Val(ListView2.SelectedItems(listview2_number).Text)
             Next
-            userow1_count = ListView2.SelectedItems.Count
+            a.userow1_count = ListView2.SelectedItems.Count
         End If
-        For i = 0 To userow_count - 1
-            For j = 0 To userow1_count - 1
+        For i = 0 To a.userow_count - 1
+            For j = 0 To a.userow1_count - 1
                 ' Address = startaddr_bl - 3498992 + club*1232 + slot*32 + 132. Club 2, slot 3 is
                 ' 2692 bytes past startaddr_bl - 3498992.
-                WriteProcessMemory(phandle, startaddr_bl - 3498992 + userow(i) * 1232 + userow1(j) * 32 + 132, 17, 1, 0)
+                WriteProcessMemory(a.phandle, a.startaddr_bl - 3498992 + userow(i) * 1232 + a.userow1(j) * 32 + 132, 17, 1, 0)
             Next
         Next
 

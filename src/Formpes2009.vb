@@ -22,6 +22,112 @@ Partial Public Class Formpes2009
     Public a_pes2010blclubplayer As New classpes2010_blclubplayer
 
     Public a_crc32 As New CRC32
+    Friend ReadOnly Property pessave() As Classpessave
+        Get
+            Return a
+        End Get
+    End Property
+    Friend ReadOnly Property saveData() As Classpessave
+        Get
+            Return a
+        End Get
+    End Property
+    Friend ReadOnly Property data() As Classpessave
+        Get
+            Return a
+        End Get
+    End Property
+    Friend ReadOnly Property process_info() As Classpessave
+        Get
+            Return a
+        End Get
+    End Property
+    Friend ReadOnly Property state() As Classpessave
+        Get
+            Return a
+        End Get
+    End Property
+    Friend ReadOnly Property general_b() As Classpessave
+        Get
+            Return a
+        End Get
+    End Property
+    ''' <summary>
+    ''' Bare member names used in the partial files, read as the members of a.
+    ''' </summary>
+    Friend Property pes2010mlteam_menber() As Classpessave.pes2010mlteam_menber1()
+        Get
+            Return a.pes2010mlteam_menber
+        End Get
+        Set(ByVal value As Classpessave.pes2010mlteam_menber1())
+            a.pes2010mlteam_menber = value
+        End Set
+    End Property
+    Friend Property savefileml_byte() As Byte()
+        Get
+            Return a.savefileml_byte
+        End Get
+        Set(ByVal value As Byte())
+            a.savefileml_byte = value
+        End Set
+    End Property
+    Friend Property pes2010mlteam() As Classpessave.pes2010mlteam1()
+        Get
+            Return a.pes2010mlteam
+        End Get
+        Set(ByVal value As Classpessave.pes2010mlteam1())
+            a.pes2010mlteam = value
+        End Set
+    End Property
+    Friend Property pes2010mlman() As Classpessave.pes2010mlman1()
+        Get
+            Return a.pes2010mlman
+        End Get
+        Set(ByVal value As Classpessave.pes2010mlman1())
+            a.pes2010mlman = value
+        End Set
+    End Property
+    Friend Property userow() As Integer()
+        Get
+            Return a.userow
+        End Get
+        Set(ByVal value As Integer())
+            a.userow = value
+        End Set
+    End Property
+    Friend Property modifytype() As String
+        Get
+            Return a.modifytype
+        End Get
+        Set(ByVal value As String)
+            a.modifytype = value
+        End Set
+    End Property
+    Friend ReadOnly Property mlclub() As Classpessave.club1()
+        Get
+            Return a.mlclub
+        End Get
+    End Property
+    Friend ReadOnly Property man() As Classpessave.man1()
+        Get
+            Return a.man
+        End Get
+    End Property
+    Friend ReadOnly Property language() As String
+        Get
+            Return a.language
+        End Get
+    End Property
+    Friend ReadOnly Property mlplayer_number() As Hashtable
+        Get
+            Return a.mlplayer_number
+        End Get
+    End Property
+    Friend ReadOnly Property nation() As Classpessave.nation1()
+        Get
+            Return a.nation
+        End Get
+    End Property
     Private flag_listview1 As Boolean
     Private flag_listview2 As Boolean
     ''' <summary>
