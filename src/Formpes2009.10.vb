@@ -290,7 +290,7 @@ Partial Public Class Formpes2009
         Next i1
     End Sub
 
-    Private Sub 显示球队名ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub 显示球队名ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 显示球队名ToolStripMenuItem.Click
         Dim i1 As Short
         a.modifytype1 = "teamname"
         ListView2.Clear()
