@@ -93,7 +93,7 @@ Partial Public Class Formpes2009
                     ' Six bits plus 148 give heights 148 to 211.
                     a.man(s1).height = a.man(s1).lp(160) Mod 64 + 148
                     a.man(s1).weight = a.man(s1).lp(161) Mod 128
-                    a.man(s1).country = a.man(s1).lp(216) + a.man(s1).lp(217)
+                    a.man(s1).country = a.man(s1).lp(216) + a.man(s1).lp(217) * 256
                     ' For any other language, nationality_str is left unset.
                     Select Case a.language
                         Case "Chinese"

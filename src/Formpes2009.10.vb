@@ -362,10 +362,9 @@ Partial Public Class Formpes2009
                 My.Computer.FileSystem.WriteAllBytes(savefiledialog.FileName, a.leading_out_byte, False)
             Case "pes2010"
                 ReDim a.leading_out_byte(1794760)
-                ' The array is 1,794,761 bytes, while the copy reads savefile2_byte from offset
-                ' 416 through 416 + 1794540 = 1794956. The buffer must therefore hold at least
-                ' 1,794,957 bytes.
-                For i0 = 0 To 1794540
+                ' The array is 1,794,761 bytes, copied from savefile2_byte offsets 416 through
+                ' 416 + 1794760 = 1795176.
+                For i0 = 0 To 1794760
                     a.leading_out_byte(i0) = a.savefile2_byte(416 + i0)
                 Next i0
 

@@ -121,7 +121,7 @@ Partial Public Class Formpes2009
                         For i = 0 To CInt(a.userow1_count) - 1
                             a.id_old(i) = a.man(a.userow1(i)).id
                             For j = 4 To 219
-                                a.savefile2_byte(416 + a.userow2(i) * 216 + j) = a.copyman_byte(i, j)
+                                a.savefile2_byte(416 + a.userow2(i) * 220 + j) = a.copyman_byte(i, j)
                             Next
                             a.man(a.userow2(i)) = a.copyman(i)
                             a.man(a.userow2(i)).lp(0) = a.copyman(i).id Mod 256

@@ -156,7 +156,7 @@ Partial Public Class Formpes2009
                 pessave.blman.agility = pessave.blman.agility1 Mod 128
                 pessave.blman.smf = pessave.blman.agility1 \ 128
                 pessave.blman.dribble_accuracy = pessave.blman.dribble_accuracy1 Mod 128
-                pessave.blman.wf = pessave.blman.dribble_accuracy1 \ 128
+                pessave.blman.amf = pessave.blman.dribble_accuracy1 \ 128
                 pessave.blman.dribble_speed = pessave.blman.dribble_speed1 Mod 128
                 pessave.blman.wf = pessave.blman.dribble_speed1 \ 128
                 pessave.blman.short_pass_accuracy = pessave.blman.short_pass_accuracy1 Mod 128

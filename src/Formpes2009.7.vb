@@ -130,7 +130,7 @@ Partial Public Class Formpes2009
 
             a.blman.height = a.blman.lp(160) Mod 64 + 148
             a.blman.weight = a.blman.lp(161) Mod 128
-            a.blman.country = a.blman.lp(216) + a.blman.lp(217)
+            a.blman.country = a.blman.lp(216) + a.blman.lp(217) * 256
             Select Case a.language
                 Case "Chinese"
                     a.blman.nationality_str = a.nation(a.nationid(a.blman.country)).name_cn_str

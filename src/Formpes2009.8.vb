@@ -104,7 +104,7 @@ Partial Public Class Formpes2009
                 Dim temp_count As Integer = 0
                 ' Squads are rebuilt by scanning player records for a matching team_id. Duplicate
                 ' member ids within one team are dropped.
-                For j_ml = 0 To man.Length - 2
+                For j_ml = 0 To pes2010mlteam_menber.Length - 1
                     If pes2010mlteam_menber(j_ml).team_id = pes2010mlteam(i_ml).id Then
                         If mlteam_table.ContainsValue(pes2010mlteam_menber(j_ml).menber_id) = False Then
                             mlteam_table.Add(temp_count, pes2010mlteam_menber(j_ml).menber_id)
@@ -144,7 +144,7 @@ Partial Public Class Formpes2009
         Dim i_ml, j_ml, k_ml, g_ml, a_ml, b_ml, c_ml, d_ml, e_ml As Integer 'ML有9个，
         If a.writetype.pes2010mlteammenber = 1 Then
             ' Players are written from raw lp bytes, so an edit must change lp to reach the file.
-            For j_ml = 0 To man.Length - 1
+            For j_ml = 0 To pes2010mlteam_menber.Length - 1
                 For i_ml = 0 To 295
                     savefileml_byte(734944 + 296 * j_ml + i_ml) = pes2010mlteam_menber(j_ml).lp(i_ml)
                 Next
