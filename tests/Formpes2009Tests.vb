@@ -12,6 +12,48 @@ Public Class Formpes2009Tests
         End Get
     End Property
 
+    Private Shared ReadOnly Property Dialogprocessofpes2009 As Dialogprocessofpes2009
+        Get
+            Return Global.bellera.My.MyProject.Forms.Dialogprocessofpes2009
+        End Get
+    End Property
+
+    ''' <summary>CRC-32 of b from start on, its own slot (start+8..start+11) taken as zero.</summary>
+    Private Shared Function Crc(ByVal b As Byte(), ByVal start As Integer) As UInteger
+        Dim c As UInteger = &HFFFFFFFFUI
+        For i = start To b.Length - 1
+            c = c Xor If(i >= start + 8 AndAlso i < start + 12, 0UI, CUInt(b(i)))
+            For k = 1 To 8
+                c = If((c And 1UI) <> 0, (c >> 1) Xor &HEDB88320UI, c >> 1)
+            Next
+        Next
+        Return Not c
+    End Function
+
+    ''' <summary>pes2010 saves: the CRC at 392 (from 384 on) is written after the one at 264
+    ''' (from 256 on), which was taken with 392..395 as the file had them (zero here).</summary>
+    Private Shared Sub AssertCrcs2010(ByVal o As Byte())
+        Assert.Equal(Crc(o, 384), BitConverter.ToUInt32(o, 392))
+        Array.Clear(o, 392, 4)
+        Assert.Equal(Crc(o, 256), BitConverter.ToUInt32(o, 264))
+    End Sub
+
+    Private Shared Function TempDir() As String
+        Dim d = Path.Combine(Path.GetTempPath(), "bellera-pes2009-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(d)
+        Return d
+    End Function
+
+    ''' <summary>A PES2010_EDIT.bin: player 0 is id 321 "Beta" (220-byte records from 416).</summary>
+    Private Shared Function Edit2010(ByVal dir As String) As String
+        Dim b(3163600) As Byte
+        BitConverter.GetBytes(321UI).CopyTo(b, 416)
+        Encoding.UTF8.GetBytes("Beta").CopyTo(b, 416 + 50)
+        Dim f = Path.Combine(dir, "PES2010_EDIT.bin")
+        File.WriteAllBytes(f, b)
+        Return f
+    End Function
+
     <Fact>
     Public Sub Load_sets_language_process_name_and_nations()
         Ui.Run(Sub()
@@ -56,5 +98,66 @@ Public Class Formpes2009Tests
                        Assert.Equal("Zed", Formpes2009.ListView2.Items(0).SubItems(2).Text.TrimEnd(ChrW(0)))
                    End Sub)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub Game_process_dialog_lists_processes_and_saves_game_txt()
+        Dim gameTxt = Path.Combine(Path.GetDirectoryName(GetType(Formpes2009).Assembly.Location), "res", "KONAMI", "pes2009", "game.txt")
+        Dim original = File.ReadAllBytes(gameTxt)
+        Try
+            Using g As New GameHost("PES2009b.exe")
+                Ui.Run(Sub()
+                           game_choice = "pes2009"
+                           Formpes2009.Show()
+                           Formpes2009.游戏进程ToolStripMenuItem.PerformClick()
+                           Assert.Contains("PES2009b.exe", Dialogprocessofpes2009.ComboBox1.Items.Cast(Of Object).Select(Function(o) CStr(o)))
+                           Dialogprocessofpes2009.ComboBox1.Text = "PES2009b.exe"
+                           Dialogprocessofpes2009.OK_Button.PerformClick()
+                           Assert.Equal("PES2009b.exe", Formpes2009.a.process_of_game)
+                       End Sub)
+            End Using
+            Assert.Equal(New Byte() {&HFF, &HFE}.Concat(Encoding.Unicode.GetBytes("PES2009b.exe")), File.ReadAllBytes(gameTxt))
+        Finally
+            File.WriteAllBytes(gameTxt, original)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Edit_saves_open_and_save_with_their_crcs()
+        Dim dir = TempDir()
+        Dim b(1767420) As Byte
+        BitConverter.GetBytes(1234UI).CopyTo(b, 288 + 3 * 216)
+        Encoding.UTF8.GetBytes("Alpha").CopyTo(b, 338 + 3 * 216)
+        b(406 + 3 * 216) = 200
+        BitConverter.GetBytes(5US).CopyTo(b, 1568432 + 2 * 576)
+        Encoding.UTF8.GetBytes("Team B").CopyTo(b, 1568504 + 2 * 576)
+        File.WriteAllBytes(Path.Combine(dir, "PES2009_EDIT01.bin"), b)
+        Dim in10 = Edit2010(dir)
+        Ui.Run(Sub()
+                   game_choice = "pes2009"
+                   Formpes2009.Show()
+                   Ui.ChooseFile(Path.Combine(dir, "PES2009_EDIT01.bin"))
+                   Formpes2009.打开edit存档ToolStripMenuItem.PerformClick()
+                   Assert.Equal("Team B", Formpes2009.ListView1.Items(2).SubItems(2).Text.TrimEnd(ChrW(0)))
+                   Assert.Equal(72UI, Formpes2009.a.man(3).attack)
+                   Ui.ChooseFile(Path.Combine(dir, "out09.bin"))
+                   Formpes2009.保存edit存档ToolStripMenuItem.PerformClick()
+               End Sub)
+        Ui.Run(Sub()
+                   game_choice = "pes2010"
+                   Formpes2009.Show()
+                   Ui.ChooseFile(in10)
+                   Formpes2009.打开edit存档ToolStripMenuItem.PerformClick()
+                   Assert.Equal("Beta", Formpes2009.a.man(0).name.TrimEnd(ChrW(0)))
+                   Ui.ChooseFile(Path.Combine(dir, "out10.bin"))
+                   Formpes2009.保存edit存档ToolStripMenuItem.PerformClick()
+               End Sub)
+        Dim o = File.ReadAllBytes(Path.Combine(dir, "out09.bin"))
+        Assert.Equal(1234UI, BitConverter.ToUInt32(o, 288 + 3 * 216))
+        Assert.Equal(200, CInt(o(406 + 3 * 216)))
+        Assert.Equal(Crc(o, 256), BitConverter.ToUInt32(o, 264))
+        o = File.ReadAllBytes(Path.Combine(dir, "out10.bin"))
+        AssertCrcs2010(o)
+        Directory.Delete(dir, True)
     End Sub
 End Class
