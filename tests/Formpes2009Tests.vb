@@ -38,6 +38,13 @@ Public Class Formpes2009Tests
         Assert.Equal(Crc(o, 256), BitConverter.ToUInt32(o, 264))
     End Sub
 
+    ''' <summary>Ui.ChooseFile for a file dialog shown before: the form owns one dialog of each
+    ''' kind and Mono shows it in the same window each time, which Ui answers only once.</summary>
+    Private Shared Sub ChooseFileAgain(ByVal path As String)
+        CType(GetType(Ui).GetField("seen", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), HashSet(Of Form)).Clear()
+        Ui.ChooseFile(path)
+    End Sub
+
     Private Shared Function TempDir() As String
         Dim d = Path.Combine(Path.GetTempPath(), "bellera-pes2009-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(d)
@@ -158,6 +165,49 @@ Public Class Formpes2009Tests
         Assert.Equal(Crc(o, 256), BitConverter.ToUInt32(o, 264))
         o = File.ReadAllBytes(Path.Combine(dir, "out10.bin"))
         AssertCrcs2010(o)
+        Directory.Delete(dir, True)
+    End Sub
+
+    <Fact>
+    Public Sub Bl_and_ml_saves_open_list_and_save()
+        Dim dir = TempDir()
+        Dim in10 = Edit2010(dir)
+        Dim bl(4459000) As Byte
+        Encoding.Unicode.GetBytes("Hero").CopyTo(bl, 1468056)
+        Encoding.UTF8.GetBytes("Club C").CopyTo(bl, 3850238 + 1896 * 3)
+        File.WriteAllBytes(Path.Combine(dir, "PES2010_BL01.bin"), bl)
+        Dim ml(3431500) As Byte
+        BitConverter.GetBytes(7US).CopyTo(ml, 355744 + 1896 * 2)
+        Encoding.UTF8.GetBytes("ML Two").CopyTo(ml, 355746 + 1896 * 2)
+        BitConverter.GetBytes(321UI).CopyTo(ml, 734944 + 296 * 8159)      ' the last member
+        BitConverter.GetBytes(7US).CopyTo(ml, 734944 + 296 * 8159 + 4)
+        File.WriteAllBytes(Path.Combine(dir, "PES2010_ML01.bin"), ml)
+        Ui.Run(Sub()
+                   game_choice = "pes2010"
+                   Formpes2009.Show()
+                   Ui.ChooseFile(in10)
+                   Formpes2009.打开edit存档ToolStripMenuItem.PerformClick()
+                   ChooseFileAgain(Path.Combine(dir, "PES2010_BL01.bin"))
+                   Formpes2009.打开BL存档ToolStripMenuItem.PerformClick()
+                   Assert.Equal("Hero", Formpes2009.a.blman.name.TrimEnd(ChrW(0)))
+                   Assert.Equal("Club C", Formpes2009.ListView1.Items(3).SubItems(1).Text.TrimEnd(ChrW(0)))
+                   Ui.ChooseFile(Path.Combine(dir, "outbl.bin"))
+                   Formpes2009.保存BL存档ToolStripMenuItem.PerformClick()
+                   ChooseFileAgain(Path.Combine(dir, "PES2010_ML01.bin"))
+                   Formpes2009.打开ML存档ToolStripMenuItem.PerformClick()
+                   Assert.Equal("ML Two", Formpes2009.ListView1.Items(2).SubItems(2).Text.TrimEnd(ChrW(0)))
+                   Formpes2009.ListView1.Items(2).Selected = True
+                   Formpes2009.Edit1ToolStripMenuItem.PerformClick()
+                   Assert.Equal(1, Formpes2009.ListView2.Items.Count)
+                   Assert.Equal("Beta", Formpes2009.ListView2.Items(0).SubItems(1).Text.TrimEnd(ChrW(0)))
+                   ChooseFileAgain(Path.Combine(dir, "outml.bin"))
+                   Formpes2009.保存ML存档ToolStripMenuItem.PerformClick()
+               End Sub)
+        Dim o = File.ReadAllBytes(Path.Combine(dir, "outbl.bin"))
+        Assert.Equal("Hero", Encoding.Unicode.GetString(o, 1468056, 8))
+        AssertCrcs2010(o)
+        o = File.ReadAllBytes(Path.Combine(dir, "outml.bin"))
+        Assert.Equal(Crc(o, 384), BitConverter.ToUInt32(o, 392))
         Directory.Delete(dir, True)
     End Sub
 End Class
