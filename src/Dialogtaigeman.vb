@@ -80,9 +80,9 @@ Public Class Dialogtaigeman
                 ' Only the first selected row is edited.
                 Formtaige.a.modifiedman = Formtaige.a.man(Formtaige.a.userow(0))
                 Me.PropertyGrid1.SelectedObject = Formtaige.a_man
-                ' When str_wife is 0 to 726, the display text becomes the wife index, a tab and
+                ' When wife is 0 to 726, the display text becomes the wife index, a tab and
                 ' that officer's full name. Otherwise it is the index and a tab only.
-                Select Case Formtaige.a.modifiedman.str_wife
+                Select Case Formtaige.a.modifiedman.wife
                     Case 0 To 726 : Formtaige.a.modifiedman.str_wife = Formtaige.a.modifiedman.wife & vbTab & Formtaige.a.man(Formtaige.a.modifiedman.wife).fullname
                     Case Else : Formtaige.a.modifiedman.str_wife = Formtaige.a.modifiedman.wife & vbTab
                 End Select

@@ -182,14 +182,6 @@ Public Class Formtaige
                 a.man(i).contribution = a.savefile_byte(852 + 48 * i) + a.savefile_byte(853 + 48 * i) * 256
                 a.man(i).wage = a.savefile_byte(855 + 48 * i)
                 a.man(i).wife = a.savefile_byte(858 + 48 * i) + a.savefile_byte(859 + 48 * i) * 256
-                v_2 = a.man(i).wife
-                ' v_2 is UInt32, so the >= 0 test always holds and only the 649 bound matters.
-                ' Indices 0..649 are shown with a name, and anything else shows only the number.
-                If v_2 >= 0 And v_2 <= 649 Then
-                    a.man(i).str_wife = a.man(i).wife & vbTab & a.man(a.man(i).wife).fullname
-                Else
-                    a.man(i).str_wife = a.man(i).wife
-                End If
                 ReDim a.man(i).card_lineup(1, 8)
                 For j = 0 To 1
                     ' card_lineup (2 bytes at 42432) and card_fight (5 bytes at 42434) share one
@@ -270,6 +262,16 @@ Public Class Formtaige
                     End Select
                     a.man(i).capacity = a.savefile_byte(88298 + 32 * i)
                 Next
+            Next
+            For i = 0 To 726
+                v_2 = a.man(i).wife
+                ' v_2 is UInt32, so the >= 0 test always holds and only the 649 bound matters.
+                ' Indices 0..649 are shown with a name, and anything else shows only the number.
+                If v_2 >= 0 And v_2 <= 649 Then
+                    a.man(i).str_wife = a.man(i).wife & vbTab & a.man(a.man(i).wife).fullname
+                Else
+                    a.man(i).str_wife = a.man(i).wife
+                End If
             Next
             ' The lead character index is 16-bit little-endian at 32..33. Example: 2C 01 gives
             ' 300.
@@ -409,7 +411,7 @@ Public Class Formtaige
             For j = a.man(i).lastname_byte.Length To 5
                 a.savefile_byte(88291 + j + 32 * i) = 0
             Next
-            a.man(i).capacity = a.savefile_byte(88298 + 32 * i)
+            a.savefile_byte(88298 + 32 * i) = a.man(i).capacity
         Next
         a.writetype.man = 0
         For i = 0 To 157
@@ -433,7 +435,7 @@ Public Class Formtaige
             a.savefile_byte(134877 + 48 * i) = a.city(i).horse \ 256
             a.savefile_byte(134878 + 48 * i) = a.city(i).cannon Mod 256
             a.savefile_byte(134879 + 48 * i) = a.city(i).cannon \ 256
-            a.savefile_byte(134880 + 48 * i) = a.city(i).population
+            a.savefile_byte(134881 + 48 * i) = a.city(i).population
             a.savefile_byte(134882 + 48 * i) = a.city(i).crop Mod 256
             a.savefile_byte(134883 + 48 * i) = a.city(i).crop \ 256
             a.savefile_byte(134884 + 48 * i) = a.city(i).crop_uplimit
@@ -702,10 +704,11 @@ Public Class Formtaige
                     a.man(a.userow(j)).wage = a.modifiedman.wage
                 End If
                 If a.man_b.capacity Then
+                    a.man(a.userow(j)).capacity = a.modifiedman.capacity
                     If a.man_capacity.Contains(a.man(a.userow(j)).capacity) = True Then
-                        ListView1.Items(j).SubItems.Add(a.man_capacity(a.man(a.userow(j)).capacity).ToString)
+                        ListView1.SelectedItems(j).SubItems(9).Text = a.man_capacity(a.man(a.userow(j)).capacity).ToString
                     Else
-                        ListView1.Items(j).SubItems.Add(a.man(a.userow(j)).capacity)
+                        ListView1.SelectedItems(j).SubItems(9).Text = a.man(a.userow(j)).capacity
                     End If
                 End If
                 If a.man_b.wife Then
@@ -806,60 +809,60 @@ Public Class Formtaige
                     ListView1.SelectedItems(j).SubItems(4).Text = a.modifiedcity.morale
                     a.city(a.userow(j)).morale = a.modifiedcity.morale
                 End If
-                If a.city_b.morale Then
-                    ListView1.SelectedItems(j).SubItems(4).Text = a.modifiedcity.morale
-                    a.city(a.userow(j)).morale = a.modifiedcity.morale
+                If a.city_b.training Then
+                    ListView1.SelectedItems(j).SubItems(5).Text = a.modifiedcity.training
+                    a.city(a.userow(j)).training = a.modifiedcity.training
                 End If
                 If a.city_b.food Then
-                    ListView1.SelectedItems(j).SubItems(5).Text = a.modifiedcity.food
+                    ListView1.SelectedItems(j).SubItems(6).Text = a.modifiedcity.food
                     a.city(a.userow(j)).food = a.modifiedcity.food
                 End If
                 If a.city_b.money Then
-                    ListView1.SelectedItems(j).SubItems(6).Text = a.modifiedcity.money
+                    ListView1.SelectedItems(j).SubItems(7).Text = a.modifiedcity.money
                     a.city(a.userow(j)).money = a.modifiedcity.money
                 End If
                 If a.city_b.gun Then
-                    ListView1.SelectedItems(j).SubItems(7).Text = a.modifiedcity.gun
+                    ListView1.SelectedItems(j).SubItems(8).Text = a.modifiedcity.gun
                     a.city(a.userow(j)).gun = a.modifiedcity.gun
                 End If
                 If a.city_b.horse Then
-                    ListView1.SelectedItems(j).SubItems(8).Text = a.modifiedcity.horse
+                    ListView1.SelectedItems(j).SubItems(9).Text = a.modifiedcity.horse
                     a.city(a.userow(j)).horse = a.modifiedcity.horse
                 End If
                 If a.city_b.cannon Then
-                    ListView1.SelectedItems(j).SubItems(9).Text = a.modifiedcity.cannon
+                    ListView1.SelectedItems(j).SubItems(10).Text = a.modifiedcity.cannon
                     a.city(a.userow(j)).cannon = a.modifiedcity.cannon
                 End If
                 If a.city_b.population Then
-                    ListView1.SelectedItems(j).SubItems(10).Text = a.modifiedcity.population
+                    ListView1.SelectedItems(j).SubItems(11).Text = a.modifiedcity.population
                     a.city(a.userow(j)).population = a.modifiedcity.population
                 End If
                 If a.city_b.crop Then
-                    ListView1.SelectedItems(j).SubItems(11).Text = a.modifiedcity.crop
+                    ListView1.SelectedItems(j).SubItems(12).Text = a.modifiedcity.crop
                     a.city(a.userow(j)).crop = a.modifiedcity.crop
                 End If
                 If a.city_b.crop_uplimit Then
-                    ListView1.SelectedItems(j).SubItems(12).Text = a.modifiedcity.crop_uplimit
+                    ListView1.SelectedItems(j).SubItems(13).Text = a.modifiedcity.crop_uplimit
                     a.city(a.userow(j)).crop_uplimit = a.modifiedcity.crop_uplimit
                 End If
                 If a.city_b.mine Then
-                    ListView1.SelectedItems(j).SubItems(13).Text = a.modifiedcity.mine
+                    ListView1.SelectedItems(j).SubItems(14).Text = a.modifiedcity.mine
                     a.city(a.userow(j)).mine = a.modifiedcity.mine
                 End If
                 If a.city_b.mine_uplimit Then
-                    ListView1.SelectedItems(j).SubItems(14).Text = a.modifiedcity.mine_uplimit
+                    ListView1.SelectedItems(j).SubItems(15).Text = a.modifiedcity.mine_uplimit
                     a.city(a.userow(j)).mine_uplimit = a.modifiedcity.mine_uplimit
                 End If
                 If a.city_b.defence Then
-                    ListView1.SelectedItems(j).SubItems(15).Text = a.modifiedcity.defence
+                    ListView1.SelectedItems(j).SubItems(16).Text = a.modifiedcity.defence
                     a.city(a.userow(j)).defence = a.modifiedcity.defence
                 End If
                 If a.city_b.peoplehonor Then
-                    ListView1.SelectedItems(j).SubItems(16).Text = a.modifiedcity.peoplehonor
+                    ListView1.SelectedItems(j).SubItems(17).Text = a.modifiedcity.peoplehonor
                     a.city(a.userow(j)).peoplehonor = a.modifiedcity.peoplehonor
                 End If
                 If a.city_b.battle Then
-                    ListView1.SelectedItems(j).SubItems(17).Text = a.modifiedcity.battle
+                    ListView1.SelectedItems(j).SubItems(18).Text = a.modifiedcity.battle
                     a.city(a.userow(j)).battle = a.modifiedcity.battle
                 End If
             Next
