@@ -171,8 +171,9 @@ Public Class TaigeTests
     End Sub
 
     <Fact>
-    Public Sub EditGlobalsAndCities_EachFieldLandsInItsOwnColumn()
+    Public Sub EditGlobalsProtagonistAndCities_EachFieldLandsInItsOwnColumn_AndSaves()
         Dim path = MakeSave()
+        Dim saved = path & ".out"
         Run(Sub()
                 Open(path)
                 Modify({0}, Sub(grid)
@@ -180,6 +181,9 @@ Public Class TaigeTests
                                 SetRow(grid, "01 年", 1700UI)
                             End Sub)
                 Assert.Equal("1700", Row(0)(1))
+                Formtaige.主角信息ToolStripMenuItem.PerformClick()
+                SetRow(Dialogtaigeman.PropertyGrid1, "00 金钱", 20000UI)
+                Dialogtaigeman.OK_Button.PerformClick()
                 Formtaige.城市信息ToolStripMenuItem.PerformClick()
                 Modify({2, 5}, Sub(grid)
                                    SetRow(grid, "03 训练", 90UI)
@@ -189,10 +193,17 @@ Public Class TaigeTests
                 For Each r In {2, 5}
                     Assert.Equal({"90", "4000"}, Row(r).Skip(5).Take(2))
                     Assert.Equal("2", Row(r)(18))
-                    Assert.Equal(90UI, Formtaige.a.city(r).training)
                 Next
+                Ui.ChooseFile(saved)
+                Formtaige.保存存档ToolStripMenuItem.PerformClick()
             End Sub)
-        IO.File.Delete(path) : IO.File.Delete(path & ".bak")
+        Dim b = IO.File.ReadAllBytes(saved)
+        Assert.Equal(1700 - 1560, CInt(b(37)))
+        Assert.Equal(20000, BitConverter.ToInt32(b, 320))
+        For Each c In {2, 5}
+            Assert.Equal({90, 4000 Mod 256, 4000 \ 256, 2}, {b(134863 + 48 * c), b(134866 + 48 * c), b(134867 + 48 * c), b(134890 + 48 * c)})
+        Next
+        IO.File.Delete(path) : IO.File.Delete(path & ".bak") : IO.File.Delete(saved)
     End Sub
 
     <Fact>
