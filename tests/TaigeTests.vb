@@ -27,11 +27,16 @@ Public Class TaigeTests
     ' Ui.Run, closing the editor first. Its Disposed handler reads Handle, which Mono refuses once
     ' the window is gone (on Windows the handle is made anew): when closing, the exception reaches
     ' Application.ThreadException, taken here; when disposing, it would end the UI thread.
+    ' StrListAttribute builds its drop-down lists once, for the game_choice of its first use: start
+    ' and leave with none built, whatever editor's test runs before or after.
     Private Shared Sub Run(ByVal body As Action)
+        Dim lists = GetType(StrListAttribute).GetField("theListColl", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
         Ui.Run(Sub()
                    Try
+                       lists.SetValue(Nothing, Nothing)
                        body()
                    Finally
+                       lists.SetValue(Nothing, Nothing)
                        Dim ignore As Threading.ThreadExceptionEventHandler = Sub(s, e)
                                                                                  If Not TypeOf e.Exception Is ObjectDisposedException Then Throw e.Exception
                                                                              End Sub
