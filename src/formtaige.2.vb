@@ -67,7 +67,7 @@ Public Class Formtaige
             i = i + 1
         Loop
     End Sub
-    Private Sub SetF_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+    Private Sub SetF_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
         UnregisterHotKey(Me.Handle, 1)
         UnregisterHotKey(Me.Handle, 2)
         UnregisterHotKey(Me.Handle, 3)

@@ -1,12 +1,5 @@
 ' Formtaige (game_choice "taige4"): save file open/save, list views and the edit dialog.
 Public Class TaigeTests
-    ' The build copies the user32 stand-in only as libUser32.so (the copy dedupes names that differ
-    ' in case); Modulecommon's RegisterHotKey asks for "user32", which Mono looks up as libuser32.so.
-    Shared Sub New()
-        Dim dir = AppDomain.CurrentDomain.BaseDirectory
-        If Not IO.File.Exists(IO.Path.Combine(dir, "libuser32.so")) Then IO.File.Copy(IO.Path.Combine(dir, "libUser32.so"), IO.Path.Combine(dir, "libuser32.so"))
-    End Sub
-
     ' The program's default form instances (per UI thread).
     Private Shared ReadOnly Property Formtaige As bellera.Formtaige
         Get
@@ -24,9 +17,6 @@ Public Class TaigeTests
         End Get
     End Property
 
-    ' Ui.Run, closing the editor first. Its Disposed handler reads Handle, which Mono refuses once
-    ' the window is gone (on Windows the handle is made anew): when closing, the exception reaches
-    ' Application.ThreadException, taken here; when disposing, it would end the UI thread.
     ' StrListAttribute builds its drop-down lists once, for the game_choice of its first use: start
     ' and leave with none built, whatever editor's test runs before or after.
     Private Shared Sub Run(ByVal body As Action)
@@ -37,15 +27,6 @@ Public Class TaigeTests
                        body()
                    Finally
                        lists.SetValue(Nothing, Nothing)
-                       Dim ignore As Threading.ThreadExceptionEventHandler = Sub(s, e)
-                                                                                 If Not TypeOf e.Exception Is ObjectDisposedException Then Throw e.Exception
-                                                                             End Sub
-                       AddHandler Application.ThreadException, ignore
-                       For Each f In Application.OpenForms.OfType(Of bellera.Formtaige).ToList()
-                           f.Enabled = True ' (a disabled form ignores Close on Mono)
-                           f.Close()
-                       Next
-                       RemoveHandler Application.ThreadException, ignore
                    End Try
                End Sub)
     End Sub
@@ -75,8 +56,6 @@ Public Class TaigeTests
     Private Shared Sub Open(ByVal path As String)
         game_choice = "taige4"
         Formtaige.Show()
-        ' Mono's StrConv has no simplified/traditional Chinese conversion: read the names as they are.
-        Formtaige.繁体中文ToolStripMenuItem.PerformClick()
         Ui.ChooseFile(path)
         Formtaige.打开存档ToolStripMenuItem.PerformClick()
     End Sub
