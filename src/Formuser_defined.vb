@@ -505,6 +505,9 @@ Public Class Formuser_defined
         ListView1.Items(ListView1.Items.Count - 1).SubItems.Add("00000000")
         ListView1.Items(ListView1.Items.Count - 1).SubItems.Add("0")
         ListView1.Items(ListView1.Items.Count - 1).SubItems.Add("*")
+        ' Two spare subitems, as on an opened row, for the search mark column.
+        ListView1.Items(ListView1.Items.Count - 1).SubItems.Add("")
+        ListView1.Items(ListView1.Items.Count - 1).SubItems.Add("")
     End Sub
 
     Private Sub 搜索ToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles 搜索ToolStripMenuItem.Click
