@@ -168,7 +168,8 @@ Public Class Formuser_defined
         RegisterHotKey(Me.Handle.ToInt32, flag_modify, 0, System.Windows.Forms.Keys.F3)
     End Sub
 
-    Private Sub SetF_Disposed(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
+    ' On FormClosed the window handle still exists; on Disposed, Me.Handle throws ObjectDisposedException.
+    Private Sub SetF_Disposed(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.FormClosed
         Const flag_modify = 0
         UnregisterHotKey(Me.Handle.ToInt32, flag_modify)
     End Sub
