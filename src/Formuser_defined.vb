@@ -168,7 +168,8 @@ Public Class Formuser_defined
         RegisterHotKey(Me.Handle.ToInt32, flag_modify, 0, System.Windows.Forms.Keys.F3)
     End Sub
 
-    Private Sub SetF_Disposed(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
+    ' On FormClosed the window handle still exists; on Disposed, Me.Handle throws ObjectDisposedException.
+    Private Sub SetF_Disposed(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.FormClosed
         Const flag_modify = 0
         UnregisterHotKey(Me.Handle.ToInt32, flag_modify)
     End Sub
@@ -505,6 +506,9 @@ Public Class Formuser_defined
         ListView1.Items(ListView1.Items.Count - 1).SubItems.Add("00000000")
         ListView1.Items(ListView1.Items.Count - 1).SubItems.Add("0")
         ListView1.Items(ListView1.Items.Count - 1).SubItems.Add("*")
+        ' Two spare subitems, as on an opened row, for the search mark column.
+        ListView1.Items(ListView1.Items.Count - 1).SubItems.Add("")
+        ListView1.Items(ListView1.Items.Count - 1).SubItems.Add("")
     End Sub
 
     Private Sub 搜索ToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles 搜索ToolStripMenuItem.Click
