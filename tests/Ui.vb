@@ -6,7 +6,7 @@ Imports System.Threading
 
 Public Module Ui
     Private uiThread As Thread
-    Private ReadOnly work As New BlockingCollection(Of Action)
+    Private work As BlockingCollection(Of Action)
     Private ReadOnly answers As New Queue(Of Action(Of Form))
     Private ReadOnly seen As New HashSet(Of Form)
     Private watcher As Windows.Forms.Timer
@@ -16,6 +16,7 @@ Public Module Ui
     ''' <summary>Runs body on the UI thread, waits for it and rethrows what it threw.</summary>
     Public Sub Run(ByVal body As Action)
         If uiThread Is Nothing Then
+            work = New BlockingCollection(Of Action)
             uiThread = New Thread(AddressOf Loop_) With {.IsBackground = True}
             uiThread.SetApartmentState(ApartmentState.STA)
             uiThread.Start()
@@ -39,7 +40,11 @@ Public Module Ui
                      End Try
                      done.Set()
                  End Sub)
-        If Not done.Wait(TimeSpan.FromMinutes(2)) Then Throw New TimeoutException("UI thread hung")
+        If Not done.Wait(TimeSpan.FromMinutes(2)) Then
+            ' The hung thread is left behind; the next test starts on a new one.
+            uiThread = Nothing
+            Throw New TimeoutException("UI thread hung")
+        End If
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
     End Sub
 
