@@ -89,7 +89,7 @@ Partial Public Class Formpes
                     Dim j As Integer = a.userow1(i)
                     If a.club_id_b Then .id(j) = a.modifiedclub.id(0)
                     ' The dialog edits the state's low 4 bits (nameofstate); the high bits stay.
-                    If a.club_state_b Then .state(j) = .state(j) - .nameofstate(j) + a.modifiedclub.state(0) : .nameofstate(j) = a.modifiedclub.state(0)
+                    If a.club_state_b Then .state(j) = .state(j) - .state(j) Mod 16 + a.modifiedclub.state(0) : .nameofstate(j) = a.modifiedclub.state(0)
                     If a.club_tire_b Then .tire(j) = a.modifiedclub.tire(0)
                     If a.club_physicalforce_b Then .physicalforce(j) = a.modifiedclub.physicalforce(0)
                     If a.club_compact_b Then .compact(j) = a.modifiedclub.compact(0)
