@@ -40,6 +40,7 @@ Partial Public Class Formnobu11pk
 
         ' Set only once a non-zero handle exists.
         nobu.readnobu = True '进入读取nobu参数的状态
+        Timercommand.Enabled = True ' 城市指令不减: its Tick tests the check
         ' All nine writetype markers are reset to zero on every load, before any data is read.
         nobu.writetype.general = 0
         nobu.writetype.man = 0

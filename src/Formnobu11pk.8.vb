@@ -101,13 +101,9 @@ Partial Public Class Formnobu11pk
         Next
     End Sub
 
-    Private Sub 城市指令不减ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles 城市指令不减ToolStripMenuItem.Click
-        Timercommand.Enabled = 城市指令不减ToolStripMenuItem.Checked
-    End Sub
-
     ''' <summary>
-    ''' While 城市指令不减 is checked, a city's command value that went down since the last tick is
-    ''' put back; one that went up is kept.
+    ''' Runs from the first memory read on. While 城市指令不减 is checked (its click or F3), a city's
+    ''' command value that went down since the last tick is put back; one that went up is kept.
     ''' </summary>
     Private Sub Timercommand_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timercommand.Tick
         Dim now1 As UInt32

@@ -502,7 +502,9 @@ Public Class Nobu11pkTests
                     f.攻方最大ToolStripMenuItem.PerformClick()
                     f.守方最大ToolStripMenuItem.PerformClick()
                     f.Timercommand.Interval = 50
-                    f.城市指令不减ToolStripMenuItem.PerformClick()
+                    ' F3 (hotkey 2) only flips the check; the timer, running since the read, tests it.
+                    Dim f3 = Message.Create(f.Handle, &H312, New IntPtr(2), New IntPtr(&H720000))
+                    f.GetType().GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f3})
                     Assert.True(f.城市指令不减ToolStripMenuItem.Checked)
                     Put1(g, CITY + 28, c.true2false_1byte_command(2))
                     Assert.True(Ui.WaitFor(Function() Get1(g, CITY + 28) = c.true2false_1byte_command(5)))
