@@ -364,8 +364,16 @@ Public Class Nobu11pkTests
                     d.ComboBoxhost.SelectedIndex = 1                      ' officer 578
                     Apply(f, d.OK_Button, Function() f.a.writetype.nation = 1)
                     Assert.Equal("ImaYos", f.ListView1.Items(0).SubItems(2).Text)
+                    Assert.Equal(c.true2false_2byte_birthyear(578), Get2(g, NATION + 6))
+                    ' A new read drops an unwritten edit: the clans are not written over the game's later change.
+                    f.势力修改ToolStripMenuItem.PerformClick()
+                    Forms.Dialognobu11pk_nation.OK_Button.PerformClick()
+                    Assert.True(Ui.WaitFor(Function() f.a.writetype.nation = 1))
+                    f.内存读取ToolStripMenuItem.PerformClick()
+                    Put2(g, NATION + 6, c.true2false_2byte_birthyear(579))
+                    f.内存写入ToolStripMenuItem.PerformClick()
                 End Sub)
-            Assert.Equal(c.true2false_2byte_birthyear(578), Get2(g, NATION + 6))
+            Assert.Equal(c.true2false_2byte_birthyear(579), Get2(g, NATION + 6))
             Assert.Equal(5UI, Get1(g, NATION + 11 + 4 * 1))
         End Using
     End Sub
