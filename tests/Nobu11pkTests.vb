@@ -364,8 +364,16 @@ Public Class Nobu11pkTests
                     d.ComboBoxhost.SelectedIndex = 1                      ' officer 578
                     Apply(f, d.OK_Button, Function() f.a.writetype.nation = 1)
                     Assert.Equal("ImaYos", f.ListView1.Items(0).SubItems(2).Text)
+                    Assert.Equal(c.true2false_2byte_birthyear(578), Get2(g, NATION + 6))
+                    ' A new read drops an unwritten edit: the clans are not written over the game's later change.
+                    f.势力修改ToolStripMenuItem.PerformClick()
+                    Forms.Dialognobu11pk_nation.OK_Button.PerformClick()
+                    Assert.True(Ui.WaitFor(Function() f.a.writetype.nation = 1))
+                    f.内存读取ToolStripMenuItem.PerformClick()
+                    Put2(g, NATION + 6, c.true2false_2byte_birthyear(579))
+                    f.内存写入ToolStripMenuItem.PerformClick()
                 End Sub)
-            Assert.Equal(c.true2false_2byte_birthyear(578), Get2(g, NATION + 6))
+            Assert.Equal(c.true2false_2byte_birthyear(579), Get2(g, NATION + 6))
             Assert.Equal(5UI, Get1(g, NATION + 11 + 4 * 1))
         End Using
     End Sub
@@ -502,7 +510,9 @@ Public Class Nobu11pkTests
                     f.攻方最大ToolStripMenuItem.PerformClick()
                     f.守方最大ToolStripMenuItem.PerformClick()
                     f.Timercommand.Interval = 50
-                    f.城市指令不减ToolStripMenuItem.PerformClick()
+                    ' F3 (hotkey 2) only flips the check; the timer, running since the read, tests it.
+                    Dim f3 = Message.Create(f.Handle, &H312, New IntPtr(2), New IntPtr(&H720000))
+                    f.GetType().GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f3})
                     Assert.True(f.城市指令不减ToolStripMenuItem.Checked)
                     Put1(g, CITY + 28, c.true2false_1byte_command(2))
                     Assert.True(Ui.WaitFor(Function() Get1(g, CITY + 28) = c.true2false_1byte_command(5)))
