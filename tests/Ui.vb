@@ -26,6 +26,10 @@ Public Module Ui
         work.Add(Sub()
                      Messages.Clear()
                      answers.Clear()
+                     ' Mono's file dialog opens in the last folder it showed and lists it before it
+                     ' answers; a crowded one (/tmp) keeps it busy, so each test starts in an empty one.
+                     Dim config = GetType(Form).Assembly.GetType("System.Windows.Forms.MWFConfig")
+                     If config IsNot Nothing Then config.GetMethod("SetValue").Invoke(Nothing, {"FileDialog", "LastFolder", Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "bellera-dialogs")).FullName})
                      Try
                          body()
                      Catch ex As Exception
