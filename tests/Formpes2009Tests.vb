@@ -38,12 +38,50 @@ Public Class Formpes2009Tests
         Assert.Equal(Crc(o, 256), BitConverter.ToUInt32(o, 264))
     End Sub
 
-    ''' <summary>Ui.ChooseFile for a file dialog shown before: the form owns one dialog of each
-    ''' kind and Mono shows it in the same window each time, which Ui answers only once.</summary>
-    Private Shared Sub ChooseFileAgain(ByVal path As String)
+    ''' <summary>Ui.ChooseFile for the form's file dialogs: the form shows one dialog window of
+    ''' each kind again and again, which Ui answers only once, so its record of answered windows is
+    ''' cleared first. The dialogs open in the file's folder; Mono's would open in the last folder
+    ''' any program used (often /tmp, crowded by the other tests) and list it first.</summary>
+    Private Shared Sub Choose(ByVal file As String)
         CType(GetType(Ui).GetField("seen", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), HashSet(Of Form)).Clear()
-        Ui.ChooseFile(path)
+        For Each name In {"openfiledialog", "savefiledialog"}
+            CType(GetType(Formpes2009).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Formpes2009), FileDialog).InitialDirectory = Path.GetDirectoryName(file)
+        Next
+        Ui.ChooseFile(file)
     End Sub
+
+    Private Shared ReadOnly Property Dialogpes2009search_save As Dialogpes2009search_save
+        Get
+            Return Global.bellera.My.MyProject.Forms.Dialogpes2009search_save
+        End Get
+    End Property
+
+    ''' <summary>Mono lays a shown ListView out again on every row added, which makes the
+    ''' 6659-row lists take minutes; inside BeginUpdate it doesn't.</summary>
+    Private Shared Sub Quick()
+        Formpes2009.ListView1.BeginUpdate()
+        Formpes2009.ListView2.BeginUpdate()
+    End Sub
+
+    ''' <summary>What a pointer entering the item or a click on a column header raises.</summary>
+    Private Shared Sub Raise(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
+        target.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {e})
+    End Sub
+
+    ''' <summary>A PES2009_EDIT01.bin: player 3 is id 1234 "Alpha" with attack 72, team 2 is
+    ''' "Team B" with Alpha in its first roster slot.</summary>
+    Private Shared Function Edit2009(ByVal dir As String) As String
+        Dim b(1767420) As Byte
+        BitConverter.GetBytes(1234UI).CopyTo(b, 288 + 3 * 216)
+        Encoding.UTF8.GetBytes("Alpha").CopyTo(b, 338 + 3 * 216)
+        b(406 + 3 * 216) = 200
+        BitConverter.GetBytes(5US).CopyTo(b, 1568432 + 2 * 576)
+        Encoding.UTF8.GetBytes("Team B").CopyTo(b, 1568504 + 2 * 576)
+        BitConverter.GetBytes(1234UI).CopyTo(b, 1438848 + 2 * 128)
+        Dim f = Path.Combine(dir, "PES2009_EDIT01.bin")
+        File.WriteAllBytes(f, b)
+        Return f
+    End Function
 
     Private Shared Function TempDir() As String
         Dim d = Path.Combine(Path.GetTempPath(), "bellera-pes2009-" & Guid.NewGuid().ToString("N"))
@@ -132,31 +170,25 @@ Public Class Formpes2009Tests
     <Fact>
     Public Sub Edit_saves_open_and_save_with_their_crcs()
         Dim dir = TempDir()
-        Dim b(1767420) As Byte
-        BitConverter.GetBytes(1234UI).CopyTo(b, 288 + 3 * 216)
-        Encoding.UTF8.GetBytes("Alpha").CopyTo(b, 338 + 3 * 216)
-        b(406 + 3 * 216) = 200
-        BitConverter.GetBytes(5US).CopyTo(b, 1568432 + 2 * 576)
-        Encoding.UTF8.GetBytes("Team B").CopyTo(b, 1568504 + 2 * 576)
-        File.WriteAllBytes(Path.Combine(dir, "PES2009_EDIT01.bin"), b)
+        Dim in09 = Edit2009(dir)
         Dim in10 = Edit2010(dir)
         Ui.Run(Sub()
                    game_choice = "pes2009"
                    Formpes2009.Show()
-                   Ui.ChooseFile(Path.Combine(dir, "PES2009_EDIT01.bin"))
+                   Choose(in09)
                    Formpes2009.打开edit存档ToolStripMenuItem.PerformClick()
                    Assert.Equal("Team B", Formpes2009.ListView1.Items(2).SubItems(2).Text.TrimEnd(ChrW(0)))
                    Assert.Equal(72UI, Formpes2009.a.man(3).attack)
-                   Ui.ChooseFile(Path.Combine(dir, "out09.bin"))
+                   Choose(Path.Combine(dir, "out09.bin"))
                    Formpes2009.保存edit存档ToolStripMenuItem.PerformClick()
                End Sub)
         Ui.Run(Sub()
                    game_choice = "pes2010"
                    Formpes2009.Show()
-                   Ui.ChooseFile(in10)
+                   Choose(in10)
                    Formpes2009.打开edit存档ToolStripMenuItem.PerformClick()
                    Assert.Equal("Beta", Formpes2009.a.man(0).name.TrimEnd(ChrW(0)))
-                   Ui.ChooseFile(Path.Combine(dir, "out10.bin"))
+                   Choose(Path.Combine(dir, "out10.bin"))
                    Formpes2009.保存edit存档ToolStripMenuItem.PerformClick()
                End Sub)
         Dim o = File.ReadAllBytes(Path.Combine(dir, "out09.bin"))
@@ -165,7 +197,7 @@ Public Class Formpes2009Tests
         Assert.Equal(Crc(o, 256), BitConverter.ToUInt32(o, 264))
         o = File.ReadAllBytes(Path.Combine(dir, "out10.bin"))
         AssertCrcs2010(o)
-        Directory.Delete(dir, True)
+        Array.ForEach(Directory.GetFiles(dir), AddressOf File.Delete)  ' the folder stays: Mono's file dialog opens in the last one used
     End Sub
 
     <Fact>
@@ -185,22 +217,22 @@ Public Class Formpes2009Tests
         Ui.Run(Sub()
                    game_choice = "pes2010"
                    Formpes2009.Show()
-                   Ui.ChooseFile(in10)
+                   Choose(in10)
                    Formpes2009.打开edit存档ToolStripMenuItem.PerformClick()
-                   ChooseFileAgain(Path.Combine(dir, "PES2010_BL01.bin"))
+                   Choose(Path.Combine(dir, "PES2010_BL01.bin"))
                    Formpes2009.打开BL存档ToolStripMenuItem.PerformClick()
                    Assert.Equal("Hero", Formpes2009.a.blman.name.TrimEnd(ChrW(0)))
                    Assert.Equal("Club C", Formpes2009.ListView1.Items(3).SubItems(1).Text.TrimEnd(ChrW(0)))
-                   Ui.ChooseFile(Path.Combine(dir, "outbl.bin"))
+                   Choose(Path.Combine(dir, "outbl.bin"))
                    Formpes2009.保存BL存档ToolStripMenuItem.PerformClick()
-                   ChooseFileAgain(Path.Combine(dir, "PES2010_ML01.bin"))
+                   Choose(Path.Combine(dir, "PES2010_ML01.bin"))
                    Formpes2009.打开ML存档ToolStripMenuItem.PerformClick()
                    Assert.Equal("ML Two", Formpes2009.ListView1.Items(2).SubItems(2).Text.TrimEnd(ChrW(0)))
                    Formpes2009.ListView1.Items(2).Selected = True
                    Formpes2009.Edit1ToolStripMenuItem.PerformClick()
                    Assert.Equal(1, Formpes2009.ListView2.Items.Count)
                    Assert.Equal("Beta", Formpes2009.ListView2.Items(0).SubItems(1).Text.TrimEnd(ChrW(0)))
-                   ChooseFileAgain(Path.Combine(dir, "outml.bin"))
+                   Choose(Path.Combine(dir, "outml.bin"))
                    Formpes2009.保存ML存档ToolStripMenuItem.PerformClick()
                End Sub)
         Dim o = File.ReadAllBytes(Path.Combine(dir, "outbl.bin"))
@@ -208,6 +240,116 @@ Public Class Formpes2009Tests
         AssertCrcs2010(o)
         o = File.ReadAllBytes(Path.Combine(dir, "outml.bin"))
         Assert.Equal(Crc(o, 384), BitConverter.ToUInt32(o, 392))
-        Directory.Delete(dir, True)
+        Array.ForEach(Directory.GetFiles(dir), AddressOf File.Delete)  ' the folder stays: Mono's file dialog opens in the last one used
+    End Sub
+
+    <Fact>
+    Public Sub Export_and_import_carry_the_whole_player_block()
+        Dim dir = TempDir()
+        Dim in10 = Edit2010(dir)
+        Dim b = File.ReadAllBytes(in10)
+        b(416 + 1794760) = &H5A                          ' last byte of the last player
+        File.WriteAllBytes(in10, b)
+        Ui.Run(Sub()
+                   game_choice = "pes2010"
+                   Formpes2009.Show()
+                   Choose(in10)
+                   Formpes2009.打开edit存档ToolStripMenuItem.PerformClick()
+                   Choose(Path.Combine(dir, "all.bin"))
+                   Formpes2009.导出全体球员ToolStripMenuItem.PerformClick()
+                   Dim block = File.ReadAllBytes(Path.Combine(dir, "all.bin"))
+                   Assert.Equal(1794761, block.Length)
+                   Assert.Equal(&H5A, CInt(block(1794760)))
+                   Encoding.UTF8.GetBytes("Omega").CopyTo(block, 50)
+                   File.WriteAllBytes(Path.Combine(dir, "all2.bin"), block)
+                   Choose(Path.Combine(dir, "all2.bin"))
+                   Formpes2009.导入全体球员ToolStripMenuItem.PerformClick()
+                   Assert.Equal("Omega", Formpes2009.a.man(0).name.TrimEnd(ChrW(0)))
+                   Assert.Equal(&H5A, CInt(Formpes2009.a.savefile2_byte(416 + 1794760)))
+               End Sub)
+        Array.ForEach(Directory.GetFiles(dir), AddressOf File.Delete)  ' the folder stays: Mono's file dialog opens in the last one used
+    End Sub
+
+    <Fact>
+    Public Sub Lists_sort_select_all_and_search()
+        Dim dir = TempDir()
+        Dim in09 = Edit2009(dir)
+        Ui.Run(Sub()
+                   game_choice = "pes2009"
+                   Formpes2009.Show()
+                   Quick()
+                   Choose(in09)
+                   Formpes2009.打开edit存档ToolStripMenuItem.PerformClick()
+                   Dim lv1 = Formpes2009.ListView1, lv2 = Formpes2009.ListView2
+                   lv1.Items(2).Selected = True
+                   Formpes2009.成员修改ToolStripMenuItem1.PerformClick()
+                   Assert.Equal(32, lv2.Items.Count)
+                   Assert.Equal("Alpha", lv2.Items(0).SubItems(1).Text.TrimEnd(ChrW(0)))
+                   Formpes2009.显示球队名ToolStripMenuItem.PerformClick()
+                   Assert.Equal(323, lv2.Items.Count)
+                   Assert.Equal("Team B", lv2.Items(2).SubItems(1).Text.TrimEnd(ChrW(0)))
+                   Formpes2009.显示全体球员ToolStripMenuItem.PerformClick()
+                   Assert.Equal(6659, lv2.Items.Count)
+                   Raise(lv2, "OnColumnClick", New ColumnClickEventArgs(3))     ' attack, rising
+                   Assert.Equal("72", lv2.Items(6658).SubItems(3).Text)
+                   Raise(lv2, "OnColumnClick", New ColumnClickEventArgs(3))     ' then falling
+                   Assert.Equal("72", lv2.Items(0).SubItems(3).Text)
+                   Raise(lv2, "OnColumnClick", New ColumnClickEventArgs(0))     ' row numbers, rising by value
+                   Assert.Equal({"0", "1", "2"}, {lv2.Items(0).Text, lv2.Items(1).Text, lv2.Items(2).Text})
+                   lv2.Focus()
+                   Formpes2009.全选ToolStripMenuItem.PerformClick()
+                   Assert.Equal(6659, lv2.SelectedItems.Count)
+                   Formpes2009.搜索ToolStripMenuItem.PerformClick()
+                   Dialogpes2009search_save.ComboBoxarea.SelectedIndex = 0
+                   Dialogpes2009search_save.TextBox1.Text = "Alpha"
+                   Dialogpes2009search_save.OK_Button.PerformClick()
+                   Assert.Equal("Alpha", lv2.SelectedItems.Cast(Of ListViewItem).Single().SubItems(1).Text.TrimEnd(ChrW(0)))
+               End Sub)
+        Array.ForEach(Directory.GetFiles(dir), AddressOf File.Delete)  ' the folder stays: Mono's file dialog opens in the last one used
+    End Sub
+
+    <Fact>
+    Public Sub Copy_and_paste_move_pes2010_records_at_220_bytes()
+        Dim dir = TempDir()
+        Dim in10 = Edit2010(dir)
+        Dim b = File.ReadAllBytes(in10)
+        BitConverter.GetBytes(400UI).CopyTo(b, 416 + 220)          ' player 1, the target
+        BitConverter.GetBytes(500UI).CopyTo(b, 416 + 440)          ' player 2, the source
+        Encoding.UTF8.GetBytes("Gamma").CopyTo(b, 416 + 440 + 50)
+        File.WriteAllBytes(in10, b)
+        Ui.Run(Sub()
+                   game_choice = "pes2010"
+                   Formpes2009.Show()
+                   Quick()
+                   Choose(in10)
+                   Formpes2009.打开edit存档ToolStripMenuItem.PerformClick()
+                   Formpes2009.显示全体球员ToolStripMenuItem.PerformClick()
+                   Dim lv2 = Formpes2009.ListView2
+                   lv2.Focus()
+                   lv2.Items(2).Selected = True
+                   Raise(Formpes2009.编辑ToolStripMenuItem, "OnMouseEnter", EventArgs.Empty)
+                   Formpes2009.复制ToolStripMenuItem.PerformClick()
+                   lv2.Items(2).Selected = False
+                   lv2.Items(1).Selected = True
+                   Formpes2009.粘贴ToolStripMenuItem.PerformClick()
+                   Dim f = Formpes2009.a.savefile2_byte
+                   Assert.Equal("Gamma", Encoding.UTF8.GetString(f, 416 + 220 + 50, 5))
+                   Assert.Equal(400UI, BitConverter.ToUInt32(f, 416 + 220))
+                   Assert.Equal("Gamma", lv2.Items(1).SubItems(1).Text.TrimEnd(ChrW(0)))
+               End Sub)
+        Array.ForEach(Directory.GetFiles(dir), AddressOf File.Delete)  ' the folder stays: Mono's file dialog opens in the last one used
+    End Sub
+
+    <Fact>
+    Public Sub English_menu_switches_the_language()
+        Ui.Run(Sub()
+                   game_choice = "pes2009"
+                   Formpes2009.Show()
+                   Formpes2009.EnglishToolStripMenuItem.PerformClick()
+                   Assert.Equal("English", Formpes2009.a.language)
+                   Assert.Equal("File", Formpes2009.文件ToolStripMenuItem.Text)
+                   Formpes2009.ChineseToolStripMenuItem.PerformClick()
+                   Assert.Equal("Chinese", Formpes2009.a.language)
+               End Sub)
     End Sub
 End Class
