@@ -19,7 +19,7 @@ Public Class Dialogpes2010_card
                 Next
                 Formpes2009.a.blman_b.player_index = True
                 Formpes2009.a.writetype.blman = 2
-            Case "all edit players"
+            Case "all edit players", "team edit players", "nation edit players"
                 For ix = 0 To 41
                     If CheckedListBox1.GetItemChecked(ix) Then
                         Formpes2009.a.modifiedman.player_index(ix) = 1
@@ -80,7 +80,7 @@ Public Class Dialogpes2010_card
                 End Select
         End Select
         ' Sizes the array to 42 slots (0 to 41), one per list item. It runs before the case below,
-        ' so types other than "blman" and "all edit players" still get a zero-filled array for the
+        ' so types other than "blman" and the edit player modes still get a zero-filled array for the
         ' tick loop.
         ReDim Formpes2009.a.modifiedman.player_index(41)
         Select Case Formpes2009.a.modifytype
@@ -90,6 +90,8 @@ Public Class Dialogpes2010_card
                 Formpes2009.a.modifiedman = Formpes2009.a.blman
             Case "all edit players"
                 Formpes2009.a.modifiedman = Formpes2009.a.man(Formpes2009.a.userow1(0))
+            Case "team edit players", "nation edit players"
+                Formpes2009.a.modifiedman = Formpes2009.a.man(Formpes2009.a.userow3(0, 0))
         End Select
         ' This flag is set on load for every modify type, even if the dialog is later cancelled.
         Formpes2009.a.blman_b.player_index = True

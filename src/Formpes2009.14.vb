@@ -18,6 +18,8 @@ Partial Public Class Formpes2009
                         ' This runs even when nothing is selected, so the mode switches to "ml
                         ' team" and userow0 keeps whatever it held before.
                         a.modifytype = "ml team"
+                        Dialogpes2010.Show()
+                        Me.Enabled = False
                 End Select
         End Select
     End Sub
