@@ -101,6 +101,8 @@ Public Module Ui
     End Sub
 
     Private Sub Watch(ByVal sender As Object, ByVal e As EventArgs)
+        ' A dialog window shown again (Mono reuses a file dialog's) is answered again.
+        seen.RemoveWhere(Function(f) f.IsDisposed OrElse Not f.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If f.Modal AndAlso f.Visible AndAlso Not seen.Contains(f) Then
                 seen.Add(f)
