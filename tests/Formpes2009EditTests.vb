@@ -1,0 +1,81 @@
+Imports System.Text
+
+Public Class Formpes2009EditTests
+    Private Const S As Long = &H20000000
+
+    Private Shared ReadOnly Property F As Formpes2009
+        Get
+            Return Global.bellera.My.MyProject.Forms.Formpes2009
+        End Get
+    End Property
+
+    ''' <summary>Ui.ChooseFile, with Ui's record of answered windows cleared (the form reuses its
+    ''' dialogs) and the form's dialogs opening in the file's folder.</summary>
+    Private Shared Sub Choose(ByVal file As String)
+        CType(GetType(Ui).GetField("seen", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), HashSet(Of Form)).Clear()
+        For Each name In {"openfiledialog", "savefiledialog"}
+            CType(GetType(Formpes2009).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(F), FileDialog).InitialDirectory = Path.GetDirectoryName(file)
+        Next
+        Ui.ChooseFile(file)
+    End Sub
+
+    <Fact>
+    Public Sub Ml_club_money_edit_reaches_the_game()
+        Using g As New GameHost("PES2009.exe")
+            g.Write(S + 16752, {0, 1, 2, 3, 4, 5, 6, 7})
+            g.WriteUInt32(S - 3498992 + 1232, 12345)
+            Ui.Run(Sub()
+                       game_choice = "pes2009"
+                       F.Show()
+                       F.内存读取ToolStripMenuItem.PerformClick()
+                       F.ML球队信息ToolStripMenuItem.PerformClick()
+                       F.ListView1.Items(1).Selected = True
+                       F.球队修改ToolStripMenuItem.PerformClick()
+                       Dim d = Global.bellera.My.MyProject.Forms.Dialogpes2009mlclub
+                       F.a_mlclub.u_mlclub_mlmoney = "999"
+                       F.a.mlclub_b.mlmoney_b = True
+                       d.OK_Button.PerformClick()
+                       Ui.WaitFor(Function() F.a.writetype.mlclub = 1)
+                       Assert.Equal(999UI, F.a.mlclub(1).mlmoney)
+                       F.内存写入ToolStripMenuItem.PerformClick()
+                       Assert.Equal(0, F.a.writetype.mlclub)
+                   End Sub)
+            Assert.Equal(999UI, g.ReadUInt32(S - 3498992 + 1232))
+            Assert.Equal(0UI, g.ReadUInt32(S - 3498992))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Edit_player_change_is_saved()
+        Dim dir = Path.Combine(Path.GetTempPath(), "bellera-pes2009e-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(dir)
+        Dim b(1767420) As Byte
+        BitConverter.GetBytes(1234UI).CopyTo(b, 288 + 3 * 216)
+        Encoding.UTF8.GetBytes("Alpha").CopyTo(b, 338 + 3 * 216)
+        b(406 + 3 * 216) = 200
+        BitConverter.GetBytes(5US).CopyTo(b, 1568432 + 2 * 576)
+        BitConverter.GetBytes(1234UI).CopyTo(b, 1438848 + 2 * 128)
+        Dim inf = Path.Combine(dir, "PES2009_EDIT01.bin")
+        File.WriteAllBytes(inf, b)
+        Ui.Run(Sub()
+                   game_choice = "pes2009"
+                   F.Show()
+                   Choose(inf)
+                   F.打开edit存档ToolStripMenuItem.PerformClick()
+                   F.ListView1.Items(2).Selected = True
+                   F.成员修改ToolStripMenuItem1.PerformClick()
+                   F.ListView2.Items(0).Selected = True
+                   F.修改球员ToolStripMenuItem.PerformClick()
+                   F.a.modifiedman.attack = 80
+                   F.a.saveman_b.man_attack_b = True
+                   Global.bellera.My.MyProject.Forms.Dialogpes2009saveplayer.OK_Button.PerformClick()
+                   Ui.WaitFor(Function() F.a.savetype.players_ability = 1)
+                   Assert.Equal("80", F.ListView2.Items(0).SubItems(3).Text)
+                   Choose(Path.Combine(dir, "out.bin"))
+                   F.保存edit存档ToolStripMenuItem.PerformClick()
+               End Sub)
+        Dim o = File.ReadAllBytes(Path.Combine(dir, "out.bin"))
+        Assert.Equal(208, CInt(o(406 + 3 * 216)))
+        Array.ForEach(Directory.GetFiles(dir), AddressOf File.Delete)
+    End Sub
+End Class
