@@ -10,8 +10,13 @@ Partial Public Class Formpes2009
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         Dim i, j As Integer
         Timer1.Enabled = False
-        If a.writetype.blman = 2 And game_choice = "pes2009" Then
-            copy_man(a.blman, a.modifiedblman, a.blman_b)
+        If a.writetype.blman = 2 Then
+            If game_choice = "pes2010" Then
+                copy_man(a.blman, a.modifiedman, a.blman_b)
+                encode2010(a.blman)
+            Else
+                copy_man(a.blman, a.modifiedblman, a.blman_b)
+            End If
             If a.blman_b.man_name_b Then a.blman.name_byte = Encoding.Unicode.GetBytes(a.blman.name)
             If a.blman_b.man_backname_b Then a.blman.backname_byte = Encoding.ASCII.GetBytes(a.blman.backname)
             a.writetype.blman = 1
@@ -34,7 +39,7 @@ Partial Public Class Formpes2009
             Next
             a.writetype.mlclub = 1
         End If
-        If a.writetype.mlclubplayer = 2 Then
+        If a.writetype.mlclubplayer = 2 Or a.writetype.blclubplayer = 2 Then
             For i = 0 To a.userow.Length - 1
                 For j = 0 To a.userow1.Length - 1
                     With a.mlclub(a.userow(i))
@@ -49,7 +54,59 @@ Partial Public Class Formpes2009
                     End With
                 Next
             Next
-            a.writetype.mlclubplayer = 1
+            If a.writetype.mlclubplayer = 2 Then a.writetype.mlclubplayer = 1
+            If a.writetype.blclubplayer = 2 Then a.writetype.blclubplayer = 1
+        End If
+        If a.writetype.alleditman = 2 Or a.writetype.alleditman_add = 2 Then
+            For Each p As Integer In a.userow3
+                If a.writetype.alleditman = 2 Then copy_man(a.man(p), a.modifiedman, a.man_b)
+                If a.man_b.man_name_b Then a.man(p).name_byte = Encoding.UTF8.GetBytes(a.man(p).name)
+                If a.man_b.man_backname_b Then a.man(p).backname_byte = Encoding.UTF8.GetBytes(a.man(p).backname)
+                For k As Integer = 0 To 44
+                    a.man(p).lp(50 + k) = If(k < a.man(p).name_byte.Length, a.man(p).name_byte(k), 0)
+                Next
+                For k As Integer = 0 To 15
+                    a.man(p).lp(96 + k) = If(k < a.man(p).backname_byte.Length, a.man(p).backname_byte(k), 0)
+                Next
+                encode2010(a.man(p))
+            Next
+            a.writetype.alleditman = If(a.writetype.alleditman = 2, 1, a.writetype.alleditman)
+            a.writetype.teameditman = If(a.writetype.teameditman = 2, 1, a.writetype.teameditman)
+            a.writetype.nationeditman = If(a.writetype.nationeditman = 2, 1, a.writetype.nationeditman)
+            a.writetype.alleditman_add = If(a.writetype.alleditman_add = 2, 1, a.writetype.alleditman_add)
+            a.writetype.teameditman_add = If(a.writetype.teameditman_add = 2, 1, a.writetype.teameditman_add)
+            a.writetype.nationeditman_add = If(a.writetype.nationeditman_add = 2, 1, a.writetype.nationeditman_add)
+        End If
+        If a.writetype.pes2010mlteammenber = 2 Then
+            For Each p As Integer In a.userow3
+                With a.pes2010mlteam_menber(p)
+                    If a.pes2010mlteam_menber_b.menber_id Then .menber_id = a.modifiedpes2010mlteam_menber.menber_id
+                    If a.pes2010mlteam_menber_b.number Then .number = a.modifiedpes2010mlteam_menber.number
+                    If a.pes2010mlteam_menber_b.condition Then .condition = a.modifiedpes2010mlteam_menber.condition
+                    If a.pes2010mlteam_menber_b.stamina Then .stamina = a.modifiedpes2010mlteam_menber.stamina
+                    If a.pes2010mlteam_menber_b.fatigue Then .fatigue = a.modifiedpes2010mlteam_menber.fatigue
+                    If a.pes2010mlteam_menber_b.salary Then .salary = a.modifiedpes2010mlteam_menber.salary
+                    If a.pes2010mlteam_menber_b.loyalty Then .loyalty = a.modifiedpes2010mlteam_menber.loyalty
+                    If a.pes2010mlteam_menber_b.unhappy Then .unhappy = a.modifiedpes2010mlteam_menber.unhappy
+                    For k As Integer = 0 To 3
+                        .lp(k) = (.menber_id >> (8 * k)) And 255
+                        .lp(284 + k) = (.salary >> (8 * k)) And 255
+                    Next
+                    .lp(8) = .number : .lp(16) = .condition : .lp(20) = .stamina : .lp(21) = .fatigue
+                    .lp(288) = .loyalty Mod 256 : .lp(289) = .loyalty \ 256 : .lp(294) = .unhappy
+                End With
+            Next
+            a.writetype.pes2010mlteammenber = 1
+        End If
+        If a.writetype.pes2010mlteam = 2 Then
+            For Each p As Integer In a.userow0
+                With a.pes2010mlteam(p)
+                    If a.pes2010mlteam_b.fans(0) Then .fans(0) = a.modifiedpes2010mlteam.fans(0)
+                    If a.pes2010mlteam_b.fans(1) Then .fans(1) = a.modifiedpes2010mlteam.fans(1)
+                    If a.pes2010mlteam_b.name Then .name = a.modifiedpes2010mlteam.name : .name_byte = Encoding.UTF8.GetBytes(.name)
+                End With
+            Next
+            a.writetype.pes2010mlteam = 1
         End If
         If a.savetype.players_ability = 2 Then
             For i = 0 To a.userow2.Length - 1
@@ -105,6 +162,7 @@ Partial Public Class Formpes2009
     ''' packs them into the raw bytes the save and memory code write.
     ''' </summary>
     Private Sub copy_man(ByRef d As Classpessave.man1, ByVal m As Classpessave.man1, ByVal b As Classpessave.man1_b)
+        If b.player_index Then d.player_index = CType(m.player_index.Clone(), UInteger())
         If b.bl_frequency_b Then d.bl_frequency = m.bl_frequency
         If b.man_1_1_Scoring_b Then d.Scoring1_1 = m.Scoring1_1
         If b.man_1_On_1_Stopper_b Then d.Stopper1_1 = m.Stopper1_1
@@ -222,6 +280,53 @@ Partial Public Class Formpes2009
         d.weight1 = d.weight1 - d.weight1 Mod 128 + d.weight
         d.age1 = d.age1 - d.age1 Mod 32 + d.age - 15
     End Sub
+    ''' <summary>
+    ''' Packs a pes2010 player's fields into its 220 raw bytes lp, as the open code reads them; bits
+    ''' the open code does not read are kept.
+    ''' </summary>
+    Private Sub encode2010(ByRef d As Classpessave.man1)
+        Dim cards() As Integer = {153, 5, 153, 6, 153, 7, 154, 0, 154, 1, 154, 2, 154, 3, 154, 4, 154, 5, 154, 6, 154, 7, 155, 0, 155, 1, 155, 2, 155, 3, 155, 4, 155, 5, 155, 6, 155, 7, 157, 0, 157, 1, 135, 7, 137, 7, 139, 7, 130, 7, 146, 0, 146, 1, 146, 2, 146, 3, 146, 4, 146, 5, 146, 6, 146, 7, 148, 7, 149, 5, 151, 2, 151, 3, 149, 7, 151, 7, 152, 0, 152, 1, 147, 7}
+        d.lp(116) = d.lp(116) - d.lp(116) Mod 2 + d.habitual_foot
+        d.lp(117) = d.lp(117) Mod 16 + d.started_position * 16
+        d.lp(118) = d.attack + d.gk * 128
+        d.lp(119) = d.defence + d.cwp * 128
+        d.lp(120) = d.balance + d.cb * 128
+        d.lp(121) = d.stamina + d.sb * 128
+        d.lp(122) = d.topspeed + d.wb * 128
+        d.lp(123) = d.acceleration + d.dmf * 128
+        d.lp(124) = d.response + d.cmf * 128
+        d.lp(125) = d.agility + d.smf * 128
+        d.lp(126) = d.dribble_speed + d.amf * 128
+        d.lp(127) = d.dribble_accuracy + d.wf * 128
+        d.lp(128) = d.short_pass_accuracy + d.ss * 128
+        d.lp(129) = d.short_pass_speed + d.cf * 128
+        d.lp(130) = d.lp(130) - d.lp(130) Mod 128 + d.long_pass_accuracy
+        d.lp(131) = d.lp(131) - d.lp(131) Mod 128 + d.long_pass_speed
+        d.lp(132) = d.lp(132) - d.lp(132) Mod 128 + d.shot_accuracy
+        d.lp(133) = d.lp(133) - d.lp(133) Mod 128 + d.shot_power
+        d.lp(134) = d.lp(134) - d.lp(134) Mod 128 + d.shot_technique
+        d.lp(135) = d.lp(135) - d.lp(135) Mod 128 + d.free_kick_accuracy
+        d.lp(136) = d.lp(136) - d.lp(136) Mod 128 + d.curling
+        d.lp(137) = d.lp(137) - d.lp(137) Mod 128 + d.header
+        d.lp(138) = d.lp(138) - d.lp(138) Mod 128 + d.jump
+        d.lp(139) = d.lp(139) - d.lp(139) Mod 128 + d.team_work_ability
+        d.lp(140) = d.lp(140) - d.lp(140) Mod 128 + d.technique
+        d.lp(141) = d.lp(141) - d.lp(141) Mod 128 + d.aggression
+        d.lp(142) = d.lp(142) - d.lp(142) Mod 128 + d.mentality
+        d.lp(143) = d.lp(143) - d.lp(143) Mod 128 + d.goal_keeping_skill
+        d.lp(144) = (d.consistancy - 1) * 64 + (d.weak_foot_frequency - 1) * 8 + d.lp(144) Mod 8
+        d.lp(145) = d.lp(145) - d.lp(145) Mod 64 + (d.weak_foot_accuracy - 1) * 8 + d.fitness - 1
+        d.lp(150) = d.grow
+        d.lp(160) = d.lp(160) - d.lp(160) Mod 64 + d.height - 148
+        d.lp(161) = d.lp(161) - d.lp(161) Mod 128 + d.weight
+        d.lp(216) = d.country Mod 256
+        d.lp(217) = d.country \ 256
+        d.lp(218) = d.lp(218) - d.lp(218) Mod 32 + d.age - 15
+        For i As Integer = 0 To 41
+            d.lp(cards(2 * i)) = (d.lp(cards(2 * i)) And Not (1UI << cards(2 * i + 1))) Or (d.player_index(i) << cards(2 * i + 1))
+        Next
+    End Sub
+
     ''' <summary>
     ''' Writes each memory group an edit left at 1 to the game, at the addresses 内存读取 reads them
     ''' from and with the same widths, then clears it.
