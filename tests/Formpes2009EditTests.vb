@@ -78,4 +78,40 @@ Public Class Formpes2009EditTests
         Assert.Equal(208, CInt(o(406 + 3 * 216)))
         Array.ForEach(Directory.GetFiles(dir), AddressOf File.Delete)
     End Sub
+    <Fact>
+    Public Sub Pes2010_player_edit_is_packed_into_its_record()
+        Dim dir = Path.Combine(Path.GetTempPath(), "bellera-pes2009e-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(dir)
+        Dim b(3163600) As Byte
+        BitConverter.GetBytes(321UI).CopyTo(b, 416)
+        b(416 + 118) = 200                                   ' attack 72 + GK
+        b(416 + 135) = 128 + 50                              ' free kick 50, card 21
+        Dim inf = Path.Combine(dir, "PES2010_EDIT.bin")
+        File.WriteAllBytes(inf, b)
+        Ui.Run(Sub()
+                   game_choice = "pes2010"
+                   F.Show()
+                   F.ListView1.BeginUpdate()
+                   F.ListView2.BeginUpdate()
+                   Choose(inf)
+                   F.打开edit存档ToolStripMenuItem.PerformClick()
+                   F.显示全体球员ToolStripMenuItem.PerformClick()
+                   F.ListView1.EndUpdate()
+                   F.ListView2.EndUpdate()                          ' Mono paints a list never laid out badly
+                   F.ListView2.Focus()
+                   F.ListView2.Items(0).Selected = True
+                   F.Edit1aToolStripMenuItem.PerformClick()
+                   F.a_2010man.u_man_attack = 80
+                   F.a.man_b.man_attack_b = True
+                   Global.bellera.My.MyProject.Forms.Dialogpes2010.OK_Button.PerformClick()
+                   Ui.WaitFor(Function() F.a.writetype.alleditman = 1)
+                   Assert.Equal(208UI, F.a.man(0).lp(118))
+                   Choose(Path.Combine(dir, "out.bin"))
+                   F.保存edit存档ToolStripMenuItem.PerformClick()
+               End Sub)
+        Dim o = File.ReadAllBytes(Path.Combine(dir, "out.bin"))
+        Assert.Equal(208, CInt(o(416 + 118)))
+        Assert.Equal(178, CInt(o(416 + 135)))
+        Array.ForEach(Directory.GetFiles(dir), AddressOf File.Delete)
+    End Sub
 End Class
