@@ -36,6 +36,7 @@ Partial Public Class Formpes2009
             For i = 0 To a.userow.Length - 1
                 If a.mlclub_b.mlmoney_b Then a.mlclub(a.userow(i)).mlmoney = a.modifiedmlclub.mlmoney
                 If a.mlclub_b.transfer_b Then a.mlclub(a.userow(i)).transfer = a.modifiedmlclub.transfer
+                If a.userow(i) < ListView1.Items.Count Then ListView1.Items(a.userow(i)).SubItems(2).Text = a.mlclub(a.userow(i)).mlmoney : ListView1.Items(a.userow(i)).SubItems(3).Text = a.mlclub(a.userow(i)).transfer
             Next
             a.writetype.mlclub = 1
         End If
@@ -54,7 +55,22 @@ Partial Public Class Formpes2009
                     End With
                 Next
             Next
-            If a.writetype.mlclubplayer = 2 Then a.writetype.mlclubplayer = 1
+            If a.writetype.mlclubplayer = 2 Then
+                For Each r As Integer In a.userow1
+                    If r >= ListView2.Items.Count Then Continue For
+                    With a.mlclub(a.userow(0))
+                        ListView2.Items(r).SubItems(1).Text = .id(r)
+                        ListView2.Items(r).SubItems(2).Text = a.mlman(a.id(.id(r))).name
+                        ListView2.Items(r).SubItems(3).Text = .number(r)
+                        ListView2.Items(r).SubItems(4).Text = .state(r) Mod 16
+                        ListView2.Items(r).SubItems(5).Text = .physicalforce(r)
+                        ListView2.Items(r).SubItems(6).Text = .tire(r)
+                        ListView2.Items(r).SubItems(7).Text = .compact(r)
+                        ListView2.Items(r).SubItems(8).Text = .wage(r)
+                    End With
+                Next
+                a.writetype.mlclubplayer = 1
+            End If
             If a.writetype.blclubplayer = 2 Then a.writetype.blclubplayer = 1
         End If
         If a.writetype.alleditman = 2 Or a.writetype.alleditman_add = 2 Then

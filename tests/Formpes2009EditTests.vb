@@ -36,12 +36,21 @@ Public Class Formpes2009EditTests
                        F.a.mlclub_b.mlmoney_b = True
                        d.OK_Button.PerformClick()
                        Ui.WaitFor(Function() F.a.writetype.mlclub = 1)
-                       Assert.Equal(999UI, F.a.mlclub(1).mlmoney)
+                       Assert.Equal("999", F.ListView1.Items(1).SubItems(2).Text)
+                       F.成员修改ToolStripMenuItem.PerformClick()
+                       F.ListView2.Items(2).Selected = True
+                       F.ML球员修改ToolStripMenuItem.PerformClick()
+                       F.a_mlclubplayer.u_mlclub_Wage = 500
+                       F.a.mlclub_b.wage_b = True
+                       Global.bellera.My.MyProject.Forms.Dialogpes2009mlclubplayer.OK_Button.PerformClick()
+                       Ui.WaitFor(Function() F.a.writetype.mlclubplayer = 1)
+                       Assert.Equal("500", F.ListView2.Items(2).SubItems(8).Text)
                        F.内存写入ToolStripMenuItem.PerformClick()
                        Assert.Equal(0, F.a.writetype.mlclub)
                    End Sub)
             Assert.Equal(999UI, g.ReadUInt32(S - 3498992 + 1232))
             Assert.Equal(0UI, g.ReadUInt32(S - 3498992))
+            Assert.Equal(500UI, g.ReadUInt32(S - 3498992 + 1232 + 2 * 32 + 136))
         End Using
     End Sub
 
