@@ -20,10 +20,12 @@ Public Class Formpes2009EditTests
     End Sub
 
     <Fact>
-    Public Sub Ml_club_money_edit_reaches_the_game()
+    Public Sub Bl_player_club_and_member_edits_reach_the_game()
         Using g As New GameHost("PES2009.exe")
             g.Write(S + 16752, {0, 1, 2, 3, 4, 5, 6, 7})
             g.WriteUInt32(S - 3498992 + 1232, 12345)
+            g.Write(S - 2359296 + 1400, Encoding.Unicode.GetBytes("Hero"))
+            g.Write(S + 16428 + 78, {200})                    ' attack 72 + GK
             Ui.Run(Sub()
                        game_choice = "pes2009"
                        F.Show()
@@ -45,11 +47,20 @@ Public Class Formpes2009EditTests
                        Global.bellera.My.MyProject.Forms.Dialogpes2009mlclubplayer.OK_Button.PerformClick()
                        Ui.WaitFor(Function() F.a.writetype.mlclubplayer = 1)
                        Assert.Equal("500", F.ListView2.Items(2).SubItems(8).Text)
+                       F.BL信息ToolStripMenuItem.PerformClick()
+                       F.a_blman.u_man_attack = 80
+                       F.a.blman_b.man_attack_b = True
+                       F.a_blman.u_man_name = "Neo"
+                       F.a.blman_b.man_name_b = True
+                       Global.bellera.My.MyProject.Forms.Dialogpes2009blman.OK_Button.PerformClick()
+                       Ui.WaitFor(Function() F.a.writetype.blman = 1)
                        F.内存写入ToolStripMenuItem.PerformClick()
                        Assert.Equal(0, F.a.writetype.mlclub)
                    End Sub)
             Assert.Equal(999UI, g.ReadUInt32(S - 3498992 + 1232))
             Assert.Equal(0UI, g.ReadUInt32(S - 3498992))
+            Assert.Equal(208, CInt(g.Read(S + 16428 + 78, 1)(0)))
+            Assert.Equal("Neo" & New String(ChrW(0), 13), Encoding.Unicode.GetString(g.Read(S - 2359296 + 1400, 32)))
             Assert.Equal(500UI, g.ReadUInt32(S - 3498992 + 1232 + 2 * 32 + 136))
         End Using
     End Sub
