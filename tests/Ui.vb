@@ -26,8 +26,8 @@ Public Module Ui
         work.Add(Sub()
                      Messages.Clear()
                      answers.Clear()
-                     ' Mono's file dialog opens in the last folder it showed and lists it before it
-                     ' answers; a crowded one (/tmp) keeps it busy, so each test starts in an empty one.
+                     ' Mono's file dialog opens in the last folder any dialog showed: each test's
+                     ' opens in the same empty one.
                      Dim config = GetType(Form).Assembly.GetType("System.Windows.Forms.MWFConfig")
                      If config IsNot Nothing Then config.GetMethod("SetValue").Invoke(Nothing, {"FileDialog", "LastFolder", Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "bellera-dialogs")).FullName})
                      Try
