@@ -55,22 +55,20 @@ Partial Public Class Formpes2009
                     End With
                 Next
             Next
-            If a.writetype.mlclubplayer = 2 Then
-                For Each r As Integer In a.userow1
-                    If r >= ListView2.Items.Count Then Continue For
-                    With a.mlclub(a.userow(0))
-                        ListView2.Items(r).SubItems(1).Text = .id(r)
-                        ListView2.Items(r).SubItems(2).Text = a.mlman(a.id(.id(r))).name
-                        ListView2.Items(r).SubItems(3).Text = .number(r)
-                        ListView2.Items(r).SubItems(4).Text = .state(r) Mod 16
-                        ListView2.Items(r).SubItems(5).Text = .physicalforce(r)
-                        ListView2.Items(r).SubItems(6).Text = .tire(r)
-                        ListView2.Items(r).SubItems(7).Text = .compact(r)
-                        ListView2.Items(r).SubItems(8).Text = .wage(r)
-                    End With
-                Next
-                a.writetype.mlclubplayer = 1
-            End If
+            For Each r As Integer In a.userow1
+                If r >= ListView2.Items.Count Then Continue For
+                With a.mlclub(a.userow(0))
+                    ListView2.Items(r).SubItems(1).Text = .id(r)
+                    ListView2.Items(r).SubItems(2).Text = If(a.writetype.blclubplayer = 2, If(a.player_name.Contains(.id(r)), a.player_name(.id(r)), ""), a.mlman(a.id(.id(r))).name)
+                    ListView2.Items(r).SubItems(3).Text = .number(r)
+                    ListView2.Items(r).SubItems(4).Text = If(a.writetype.blclubplayer = 2, .state(r), .state(r) Mod 16)
+                    ListView2.Items(r).SubItems(5).Text = .physicalforce(r)
+                    ListView2.Items(r).SubItems(6).Text = .tire(r)
+                    ListView2.Items(r).SubItems(7).Text = .compact(r)
+                    ListView2.Items(r).SubItems(8).Text = .wage(r)
+                End With
+            Next
+            If a.writetype.mlclubplayer = 2 Then a.writetype.mlclubplayer = 1
             If a.writetype.blclubplayer = 2 Then a.writetype.blclubplayer = 1
         End If
         If a.writetype.alleditman = 2 Or a.writetype.alleditman_add = 2 Then
@@ -85,6 +83,9 @@ Partial Public Class Formpes2009
                     a.man(p).lp(96 + k) = If(k < a.man(p).backname_byte.Length, a.man(p).backname_byte(k), 0)
                 Next
                 encode2010(a.man(p))
+            Next
+            For i = 0 To a.userow1.Length - 1
+                show_man(a.userow1(i), a.man(a.userow3(0, i)))
             Next
             a.writetype.alleditman = If(a.writetype.alleditman = 2, 1, a.writetype.alleditman)
             a.writetype.teameditman = If(a.writetype.teameditman = 2, 1, a.writetype.teameditman)
@@ -112,6 +113,19 @@ Partial Public Class Formpes2009
                     .lp(288) = .loyalty Mod 256 : .lp(289) = .loyalty \ 256 : .lp(294) = .unhappy
                 End With
             Next
+            For i = 0 To a.userow1.Length - 1
+                If a.userow1(i) >= ListView2.Items.Count Then Continue For
+                With a.pes2010mlteam_menber(a.userow3(0, i))
+                    If a.modifytype = "all ml players" Then ListView2.Items(a.userow1(i)).SubItems(1).Text = If(a.mlman_number.ContainsKey(.menber_id), a.pes2010mlman(Val(a.mlman_number(.menber_id).ToString)).name, "") : ListView2.Items(a.userow1(i)).SubItems(2).Text = .menber_id
+                    ListView2.Items(a.userow1(i)).SubItems(4).Text = .number
+                    ListView2.Items(a.userow1(i)).SubItems(5).Text = .condition
+                    ListView2.Items(a.userow1(i)).SubItems(6).Text = .stamina
+                    ListView2.Items(a.userow1(i)).SubItems(7).Text = .fatigue
+                    ListView2.Items(a.userow1(i)).SubItems(8).Text = .salary
+                    ListView2.Items(a.userow1(i)).SubItems(9).Text = .loyalty
+                    ListView2.Items(a.userow1(i)).SubItems(10).Text = .unhappy
+                End With
+            Next
             a.writetype.pes2010mlteammenber = 1
         End If
         If a.writetype.pes2010mlteam = 2 Then
@@ -120,6 +134,7 @@ Partial Public Class Formpes2009
                     If a.pes2010mlteam_b.fans(0) Then .fans(0) = a.modifiedpes2010mlteam.fans(0)
                     If a.pes2010mlteam_b.fans(1) Then .fans(1) = a.modifiedpes2010mlteam.fans(1)
                     If a.pes2010mlteam_b.name Then .name = a.modifiedpes2010mlteam.name : .name_byte = Encoding.UTF8.GetBytes(.name)
+                    If p < ListView1.Items.Count Then ListView1.Items(p).SubItems(2).Text = .name
                 End With
             Next
             a.writetype.pes2010mlteam = 1
@@ -129,34 +144,7 @@ Partial Public Class Formpes2009
                 copy_man(a.man(a.userow2(i)), a.modifiedman, a.saveman_b)
                 If a.saveman_b.man_name_b Then a.man(a.userow2(i)).name_byte = Encoding.UTF8.GetBytes(a.man(a.userow2(i)).name)
                 If a.saveman_b.man_backname_b Then a.man(a.userow2(i)).backname_byte = Encoding.UTF8.GetBytes(a.man(a.userow2(i)).backname)
-                If a.userow1(i) >= ListView2.Items.Count Then Continue For
-                ListView2.Items(a.userow1(i)).SubItems(1).Text = a.man(a.userow2(i)).name
-                ListView2.Items(a.userow1(i)).SubItems(3).Text = a.man(a.userow2(i)).attack
-                ListView2.Items(a.userow1(i)).SubItems(4).Text = a.man(a.userow2(i)).defence
-                ListView2.Items(a.userow1(i)).SubItems(5).Text = a.man(a.userow2(i)).balance
-                ListView2.Items(a.userow1(i)).SubItems(6).Text = a.man(a.userow2(i)).stamina
-                ListView2.Items(a.userow1(i)).SubItems(7).Text = a.man(a.userow2(i)).topspeed
-                ListView2.Items(a.userow1(i)).SubItems(8).Text = a.man(a.userow2(i)).acceleration
-                ListView2.Items(a.userow1(i)).SubItems(9).Text = a.man(a.userow2(i)).response
-                ListView2.Items(a.userow1(i)).SubItems(10).Text = a.man(a.userow2(i)).agility
-                ListView2.Items(a.userow1(i)).SubItems(11).Text = a.man(a.userow2(i)).dribble_accuracy
-                ListView2.Items(a.userow1(i)).SubItems(12).Text = a.man(a.userow2(i)).dribble_speed
-                ListView2.Items(a.userow1(i)).SubItems(13).Text = a.man(a.userow2(i)).short_pass_accuracy
-                ListView2.Items(a.userow1(i)).SubItems(14).Text = a.man(a.userow2(i)).short_pass_speed
-                ListView2.Items(a.userow1(i)).SubItems(15).Text = a.man(a.userow2(i)).long_pass_accuracy
-                ListView2.Items(a.userow1(i)).SubItems(16).Text = a.man(a.userow2(i)).long_pass_speed
-                ListView2.Items(a.userow1(i)).SubItems(17).Text = a.man(a.userow2(i)).shot_accuracy
-                ListView2.Items(a.userow1(i)).SubItems(18).Text = a.man(a.userow2(i)).shot_power
-                ListView2.Items(a.userow1(i)).SubItems(19).Text = a.man(a.userow2(i)).shot_technique
-                ListView2.Items(a.userow1(i)).SubItems(20).Text = a.man(a.userow2(i)).free_kick_accuracy
-                ListView2.Items(a.userow1(i)).SubItems(21).Text = a.man(a.userow2(i)).curling
-                ListView2.Items(a.userow1(i)).SubItems(22).Text = a.man(a.userow2(i)).header
-                ListView2.Items(a.userow1(i)).SubItems(23).Text = a.man(a.userow2(i)).jump
-                ListView2.Items(a.userow1(i)).SubItems(24).Text = a.man(a.userow2(i)).team_work_ability
-                ListView2.Items(a.userow1(i)).SubItems(25).Text = a.man(a.userow2(i)).technique
-                ListView2.Items(a.userow1(i)).SubItems(26).Text = a.man(a.userow2(i)).aggression
-                ListView2.Items(a.userow1(i)).SubItems(27).Text = a.man(a.userow2(i)).mentality
-                ListView2.Items(a.userow1(i)).SubItems(28).Text = a.man(a.userow2(i)).goal_keeping_skill
+                show_man(a.userow1(i), a.man(a.userow2(i)))
             Next
             a.savetype.players_ability = 1
         End If
@@ -171,6 +159,38 @@ Partial Public Class Formpes2009
             Next
             a.savetype.teamname = 1
         End If
+    End Sub
+
+    ''' <summary>Shows player m's name and abilities in ListView2 row r, in the columns the player lists fill.</summary>
+    Private Sub show_man(ByVal r As Integer, ByVal m As Classpessave.man1)
+        If r >= ListView2.Items.Count Then Exit Sub
+        ListView2.Items(r).SubItems(1).Text = m.name
+        ListView2.Items(r).SubItems(3).Text = m.attack
+        ListView2.Items(r).SubItems(4).Text = m.defence
+        ListView2.Items(r).SubItems(5).Text = m.balance
+        ListView2.Items(r).SubItems(6).Text = m.stamina
+        ListView2.Items(r).SubItems(7).Text = m.topspeed
+        ListView2.Items(r).SubItems(8).Text = m.acceleration
+        ListView2.Items(r).SubItems(9).Text = m.response
+        ListView2.Items(r).SubItems(10).Text = m.agility
+        ListView2.Items(r).SubItems(11).Text = m.dribble_accuracy
+        ListView2.Items(r).SubItems(12).Text = m.dribble_speed
+        ListView2.Items(r).SubItems(13).Text = m.short_pass_accuracy
+        ListView2.Items(r).SubItems(14).Text = m.short_pass_speed
+        ListView2.Items(r).SubItems(15).Text = m.long_pass_accuracy
+        ListView2.Items(r).SubItems(16).Text = m.long_pass_speed
+        ListView2.Items(r).SubItems(17).Text = m.shot_accuracy
+        ListView2.Items(r).SubItems(18).Text = m.shot_power
+        ListView2.Items(r).SubItems(19).Text = m.shot_technique
+        ListView2.Items(r).SubItems(20).Text = m.free_kick_accuracy
+        ListView2.Items(r).SubItems(21).Text = m.curling
+        ListView2.Items(r).SubItems(22).Text = m.header
+        ListView2.Items(r).SubItems(23).Text = m.jump
+        ListView2.Items(r).SubItems(24).Text = m.team_work_ability
+        ListView2.Items(r).SubItems(25).Text = m.technique
+        ListView2.Items(r).SubItems(26).Text = m.aggression
+        ListView2.Items(r).SubItems(27).Text = m.mentality
+        ListView2.Items(r).SubItems(28).Text = m.goal_keeping_skill
     End Sub
 
     ''' <summary>

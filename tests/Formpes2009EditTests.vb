@@ -126,6 +126,7 @@ Public Class Formpes2009EditTests
                    Global.bellera.My.MyProject.Forms.Dialogpes2010.OK_Button.PerformClick()
                    Ui.WaitFor(Function() F.a.writetype.alleditman = 1)
                    Assert.Equal(208UI, F.a.man(0).lp(118))
+                   Assert.Equal("80", F.ListView2.Items(0).SubItems(3).Text)
                    Choose(Path.Combine(dir, "out.bin"))
                    F.保存edit存档ToolStripMenuItem.PerformClick()
                End Sub)
