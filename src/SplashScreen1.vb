@@ -33,7 +33,7 @@ Public NotInheritable Class SplashScreen1
         ' already holds it, the call fails, and its result is not checked.
         RegisterHotKey(Me.Handle, 0, MOD_NULL, VK_F4)
     End Sub
-    Private Sub SetF_Disposed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Disposed
+    Private Sub SetF_Disposed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.FormClosed
         ' Uses id 0 to match the registration in SetF_Load.
         UnregisterHotKey(Me.Handle, 0)
     End Sub
