@@ -72,11 +72,6 @@ Public Module Ui
         Return cond()
     End Function
 
-    ''' <summary>Pumps messages for ms milliseconds (timers tick).</summary>
-    Public Sub Pump(Optional ByVal ms As Integer = 300)
-        WaitFor(Function() False, ms)
-    End Sub
-
     ''' <summary>The next modal form that opens (dialog, file dialog) is handed to handler.</summary>
     Public Sub Modal(ByVal handler As Action(Of Form))
         answers.Enqueue(handler)
@@ -92,17 +87,7 @@ Public Module Ui
               End Sub)
     End Sub
 
-    ''' <summary>The next modal form answers with its OK (AcceptButton).</summary>
-    Public Sub Accept(Optional ByVal change As Action(Of Form) = Nothing)
-        Modal(Sub(f)
-                  If change IsNot Nothing Then change(f)
-                  CType(f.AcceptButton, Button).PerformClick()
-              End Sub)
-    End Sub
-
     Private Sub Watch(ByVal sender As Object, ByVal e As EventArgs)
-        ' A dialog window shown again (Mono reuses a file dialog's) is answered again.
-        seen.RemoveWhere(Function(f) f.IsDisposed OrElse Not f.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If f.Modal AndAlso f.Visible AndAlso Not seen.Contains(f) Then
                 seen.Add(f)
