@@ -28,6 +28,7 @@ Public Class Classtaige
 
 
     Public savefile_byte() As Byte
+    Public savefile_opened_byte() As Byte
 
     Public general As general1
     Public modifiedgeneral As general1

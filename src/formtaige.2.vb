@@ -133,6 +133,7 @@ Public Class Formtaige
             End If
             My.Computer.FileSystem.CopyFile(openfiledialog.FileName, openfiledialog.FileName & ".bak", True)
             a.savefile_byte = My.Computer.FileSystem.ReadAllBytes(openfiledialog.FileName)
+            a.savefile_opened_byte = a.savefile_byte.Clone
             a.leadingactor.money = 0
             ' Four bytes at 320..323, least significant first. Example: 10 27 00 00 gives 16 + 39
             ' * 256 = 10000.
@@ -338,10 +339,10 @@ Public Class Formtaige
     End Sub
 
     ''' <summary>
-    ''' Encodes every in-memory value back into savefile_byte at the offsets the open step read,
-    ''' then asks where to write. Each target is a Byte, so with default overflow checking a byte
-    ''' field outside 0..255, or a 16-bit field above 65535, throws OverflowException before
-    ''' anything is written.
+    ''' Encodes every in-memory value back into savefile_byte at the offsets the open step read (the
+    ''' overlapping card and skill tables only where they differ from the file as opened), then asks
+    ''' where to write. Each target is a Byte, so with default overflow checking a byte field outside
+    ''' 0..255, or a 16-bit field above 65535, throws OverflowException before anything is written.
     ''' </summary>
     Private Sub 保存存档ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 保存存档ToolStripMenuItem.Click
         Dim i, j As Integer
@@ -386,16 +387,16 @@ Public Class Formtaige
             a.savefile_byte(858 + 48 * i) = a.man(i).wife Mod 256
             a.savefile_byte(859 + 48 * i) = a.man(i).wife \ 256
             For j = 0 To 1
-                a.savefile_byte(42432 + j + 7 * i) = a.man(i).card_lineup(j, 0)
+                If a.man(i).card_lineup(j, 0) <> a.savefile_opened_byte(42432 + j + 7 * i) Then a.savefile_byte(42432 + j + 7 * i) = a.man(i).card_lineup(j, 0)
             Next
             For j = 0 To 4
-                a.savefile_byte(42434 + j + 7 * i) = a.man(i).card_fight(j, 0)
+                If a.man(i).card_fight(j, 0) <> a.savefile_opened_byte(42434 + j + 7 * i) Then a.savefile_byte(42434 + j + 7 * i) = a.man(i).card_fight(j, 0)
             Next
             For j = 0 To 3
-                a.savefile_byte(47010 + j + 48 * i) = a.man(i).skill(j, 0)
+                If a.man(i).skill(j, 0) <> a.savefile_opened_byte(47010 + j + 48 * i) Then a.savefile_byte(47010 + j + 48 * i) = a.man(i).skill(j, 0)
             Next
             For j = 0 To 10
-                a.savefile_byte(80582 + j + 11 * i) = a.man(i).card_wrestle(j, 0)
+                If a.man(i).card_wrestle(j, 0) <> a.savefile_opened_byte(80582 + j + 11 * i) Then a.savefile_byte(80582 + j + 11 * i) = a.man(i).card_wrestle(j, 0)
             Next
             ' The same rule applies to each 6-byte name part: at most 6 bytes, and shorter names
             ' are zero-padded.

@@ -204,6 +204,25 @@ Public Class TaigeTests
         IO.File.Delete(path) : IO.File.Delete(path & ".bak") : IO.File.Delete(saved)
     End Sub
 
+    ' Skills of persons 0-10 and names of 0-9 lie under the card tables of persons past 650.
+    <Fact>
+    Public Sub EditEarlyPeople_SkillsAndNameAreSaved()
+        Dim path = MakeSave()
+        Dim saved = path & ".out"
+        Run(Sub()
+                Open(path)
+                Formtaige.武将信息ToolStripMenuItem.PerformClick()
+                Modify({3}, Sub(grid) SetRow(grid, "0 全部技能等级", bellera.taige4_man.user2.高级))
+                Modify({5}, Sub(grid) SetRow(grid, "01 姓", "Xy"))
+                Ui.ChooseFile(saved)
+                Formtaige.保存存档ToolStripMenuItem.PerformClick()
+            End Sub)
+        Dim b = IO.File.ReadAllBytes(saved)
+        Assert.Equal({255, 255, 255, 255}, b.Skip(47010 + 48 * 3).Take(4).Select(Function(x) CInt(x)))
+        Assert.Equal("Xy", Text.Encoding.ASCII.GetString(b, 88282 + 32 * 5, 2))
+        IO.File.Delete(path) : IO.File.Delete(path & ".bak") : IO.File.Delete(saved)
+    End Sub
+
     <Fact>
     Public Sub ProcessDialogLanguageAndHelp()
         Dim gameTxt = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "res", "KOEI", "taige4", "game.txt")
