@@ -198,12 +198,12 @@ Public Class Dialogtaigeman
                             Case System.Text.RegularExpressions.Regex.IsMatch(Mid(e.ChangedItem.Label, 3, 1), "\d")
                                 Formtaige.a.man_b.skill(Val(Strings.Left(e.ChangedItem.Label, 1)), Val(Mid(e.ChangedItem.Label, 3, 1))) = True
                                 Formtaige.a.man_b.skill(Val(Strings.Left(e.ChangedItem.Label, 1)), 0) = True
-                            ' A skill group value below its starting 4 flags column 0 of all 4
+                            ' A skill group value below its starting 4 flags every column of all 4
                             ' rows.
                             Case e.ChangedItem.Value < 4
                                 Dim rol As Integer
                                 For rol = 0 To 3
-                                    Formtaige.a.man_b.skill(rol, 0) = True
+                                    For c As Integer = 0 To 4 : Formtaige.a.man_b.skill(rol, c) = True : Next
                                 Next rol
                         End Select
                     Case "卡片：阵型"
@@ -214,7 +214,7 @@ Public Class Dialogtaigeman
                             Case e.ChangedItem.Value < 2
                                 Dim rol As Integer
                                 For rol = 0 To 1
-                                    Formtaige.a.man_b.card_lineup(rol, 0) = True
+                                    For c As Integer = 0 To 8 : Formtaige.a.man_b.card_lineup(rol, c) = True : Next
                                 Next rol
                         End Select
                     Case "卡片：战斗"
@@ -225,7 +225,7 @@ Public Class Dialogtaigeman
                             Case e.ChangedItem.Value < 2
                                 Dim rol As Integer
                                 For rol = 0 To 4
-                                    Formtaige.a.man_b.card_fight(rol, 0) = True
+                                    For c As Integer = 0 To 8 : Formtaige.a.man_b.card_fight(rol, c) = True : Next
                                 Next rol
                         End Select
                     Case "卡片：格斗"
@@ -236,7 +236,7 @@ Public Class Dialogtaigeman
                             Case e.ChangedItem.Value < 2
                                 Dim rol As Integer
                                 For rol = 0 To 3
-                                    Formtaige.a.man_b.card_wrestle(rol, 0) = True
+                                    For c As Integer = 0 To 8 : Formtaige.a.man_b.card_wrestle(rol, c) = True : Next
                                 Next rol
                         End Select
                     Case "卡片：称号"
@@ -251,7 +251,7 @@ Public Class Dialogtaigeman
                                 Dim rol As Integer
                                 ' Rows 4 to 10 are the title rows of card_wrestle.
                                 For rol = 4 To 10
-                                    Formtaige.a.man_b.card_wrestle(rol, 0) = True
+                                    For c As Integer = 0 To 8 : Formtaige.a.man_b.card_wrestle(rol, c) = True : Next
                                 Next rol
                         End Select
                     Case Else

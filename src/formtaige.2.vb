@@ -726,7 +726,7 @@ Public Class Formtaige
                     If a.man_b.skill(k, 0) Then
                         a.man(a.userow(j)).skill(k, 0) = 0
                         For l = 1 To 4
-                            a.man(a.userow(j)).skill(k, l) = a.modifiedman.skill(k, l)
+                            If a.man_b.skill(k, l) Then a.man(a.userow(j)).skill(k, l) = a.modifiedman.skill(k, l)
                             ' The skill byte is rebuilt in base 4. Example: fields 3,2,1,0 give
                             ' 27.
                             a.man(a.userow(j)).skill(k, 0) = a.man(a.userow(j)).skill(k, 0) + a.man(a.userow(j)).skill(k, l) * 4 ^ (l - 1)
@@ -737,7 +737,7 @@ Public Class Formtaige
                     If a.man_b.card_lineup(k, 0) Then
                         a.man(a.userow(j)).card_lineup(k, 0) = 0
                         For l = 1 To 8
-                            a.man(a.userow(j)).card_lineup(k, l) = a.modifiedman.card_lineup(k, l)
+                            If a.man_b.card_lineup(k, l) Then a.man(a.userow(j)).card_lineup(k, l) = a.modifiedman.card_lineup(k, l)
                             a.man(a.userow(j)).card_lineup(k, 0) = a.man(a.userow(j)).card_lineup(k, 0) + a.man(a.userow(j)).card_lineup(k, l) * 2 ^ (l - 1)
                         Next
                     End If
@@ -746,7 +746,7 @@ Public Class Formtaige
                     If a.man_b.card_fight(k, 0) Then
                         a.man(a.userow(j)).card_fight(k, 0) = 0
                         For l = 1 To 8
-                            a.man(a.userow(j)).card_fight(k, l) = a.modifiedman.card_fight(k, l)
+                            If a.man_b.card_fight(k, l) Then a.man(a.userow(j)).card_fight(k, l) = a.modifiedman.card_fight(k, l)
                             a.man(a.userow(j)).card_fight(k, 0) = a.man(a.userow(j)).card_fight(k, 0) + a.man(a.userow(j)).card_fight(k, l) * 2 ^ (l - 1)
                         Next
                     End If
@@ -755,7 +755,7 @@ Public Class Formtaige
                     If a.man_b.card_wrestle(k, 0) Then
                         a.man(a.userow(j)).card_wrestle(k, 0) = 0
                         For l = 1 To 8
-                            a.man(a.userow(j)).card_wrestle(k, l) = a.modifiedman.card_wrestle(k, l)
+                            If a.man_b.card_wrestle(k, l) Then a.man(a.userow(j)).card_wrestle(k, l) = a.modifiedman.card_wrestle(k, l)
                             a.man(a.userow(j)).card_wrestle(k, 0) = a.man(a.userow(j)).card_wrestle(k, 0) + a.man(a.userow(j)).card_wrestle(k, l) * 2 ^ (l - 1)
                         Next
                     End If

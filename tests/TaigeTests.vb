@@ -39,6 +39,7 @@ Public Class TaigeTests
         b(320) = &H10 : b(321) = &H27                           ' money 10000
         b(838 + 48 * 20) = 80 : b(858 + 48 * 20) = 80           ' person 20: orders 80, spouse 80
         b(88298 + 32 * 20) = 5                                  ' person 20: rank 家老
+        b(47010 + 48 * 20) = &H3C : b(42432 + 7 * 20) = &HF0    ' person 20: skills 0,3,3,0; 阵型 cards 5-8
         SetName(b, 20, "Ab", "Cd") : SetName(b, 30, "Ij", "Kl") : SetName(b, 80, "Ef", "Gh")
         b(134858) = 30 : b(134862) = 60 : b(134863) = 50        ' city 0: lord 30, morale, training
         b(134880) = 9 : b(134881) = 77                          ' city 0: +22 (not population), population
@@ -220,6 +221,25 @@ Public Class TaigeTests
         Dim b = IO.File.ReadAllBytes(saved)
         Assert.Equal({255, 255, 255, 255}, b.Skip(47010 + 48 * 3).Take(4).Select(Function(x) CInt(x)))
         Assert.Equal("Xy", Text.Encoding.ASCII.GetString(b, 88282 + 32 * 5, 2))
+        IO.File.Delete(path) : IO.File.Delete(path & ".bak") : IO.File.Delete(saved)
+    End Sub
+
+    <Fact>
+    Public Sub OneSkillAndOneCardOnSeveralPeople_ChangeOnlyThoseEntries()
+        Dim path = MakeSave()
+        Dim saved = path & ".out"
+        Run(Sub()
+                Open(path)
+                Formtaige.武将信息ToolStripMenuItem.PerformClick()
+                Modify({20, 21}, Sub(grid)
+                                     SetRow(grid, "0.1 步兵", bellera.taige4_man.user1.高级)
+                                     SetRow(grid, "0.1 无阵", bellera.taige4_man.user3.有)
+                                 End Sub)
+                Ui.ChooseFile(saved)
+                Formtaige.保存存档ToolStripMenuItem.PerformClick()
+            End Sub)
+        Dim b = IO.File.ReadAllBytes(saved)
+        Assert.Equal({&H3F, 3, &HF1, 1}, {b(47010 + 48 * 20), b(47010 + 48 * 21), b(42432 + 7 * 20), b(42432 + 7 * 21)})
         IO.File.Delete(path) : IO.File.Delete(path & ".bak") : IO.File.Delete(saved)
     End Sub
 
