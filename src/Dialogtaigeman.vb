@@ -50,6 +50,7 @@ Public Class Dialogtaigeman
     ''' </summary>
     Private Sub Dialogtaigeman_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         Formtaige.Enabled = True
+        If Formtaige.a.modifytype = "leadingactor" Then Formtaige.a.modifytype = Me.Tag
     End Sub
     ''' <summary>
     ''' Each opening copies the current record into its modified slot and clears every change flag,

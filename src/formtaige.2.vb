@@ -475,6 +475,7 @@ Public Class Formtaige
     End Sub
 
     Private Sub 主角信息ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 主角信息ToolStripMenuItem.Click
+        Dialogtaigeman.Tag = a.modifytype
         a.modifytype = "leadingactor"
         ' The dialog reads modifytype to know which group it edits.
         Dialogtaigeman.Show()

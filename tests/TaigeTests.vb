@@ -244,6 +244,18 @@ Public Class TaigeTests
     End Sub
 
     <Fact>
+    Public Sub Modify_AfterProtagonistDialog_EditsTheListShown()
+        Dim path = MakeSave()
+        Run(Sub()
+                Open(path)
+                Formtaige.主角信息ToolStripMenuItem.PerformClick()
+                Dialogtaigeman.Cancel_Button.PerformClick()
+                Modify({0}, Sub(grid) Assert.Same(Formtaige.a_general, grid.SelectedObject))
+            End Sub)
+        IO.File.Delete(path) : IO.File.Delete(path & ".bak")
+    End Sub
+
+    <Fact>
     Public Sub ProcessDialogLanguageAndHelp()
         Dim gameTxt = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "res", "KOEI", "taige4", "game.txt")
         Dim shipped = IO.File.ReadAllBytes(gameTxt)
