@@ -239,16 +239,16 @@ Public Class StrListAttribute
                 theListColl.Add("Country", New String() {"China", "USA", "Germany"})
                 Select Case Modulecommon.game_choice
                     Case "taige4"
-                        Dim u_name(728) As String
+                        Dim u_name(726) As String
                         Dim i As Int32
                         ' Needs at least 650 entries in Formtaige.a.man; each entry reads as
                         ' the index, a tab, then the full name.
                         For i = 0 To 649
                             u_name(i) = i & vbTab & Formtaige.a.man(i).fullname
                         Next i
-                        ' Indexes 650 to 728 have no name and show only the number, giving 729
+                        ' Indexes 650 to 726 have no name and show only the number, giving 727
                         ' choices in all.
-                        For i = 650 To 728
+                        For i = 650 To 726
                             u_name(i) = i
                         Next i
 

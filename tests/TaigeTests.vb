@@ -256,6 +256,23 @@ Public Class TaigeTests
     End Sub
 
     <Fact>
+    Public Sub ProtagonistChoices_EndAtTheLastPerson()
+        Dim path = MakeSave()
+        Run(Sub()
+                Open(path)
+                Modify({0}, Sub(grid)
+                                Dim lead = GridItems(grid).First(Function(g) g.Label = "00 主角")
+                                Dim choices = lead.PropertyDescriptor.Converter.GetStandardValues(CType(lead, ComponentModel.ITypeDescriptorContext))
+                                Assert.Equal("726", choices(choices.Count - 1))
+                                SetRow(grid, "00 主角", choices(choices.Count - 1))
+                            End Sub)
+                Formtaige.全局信息ToolStripMenuItem.PerformClick()
+                Assert.Equal(1, Formtaige.ListView1.Items.Count)
+            End Sub)
+        IO.File.Delete(path) : IO.File.Delete(path & ".bak")
+    End Sub
+
+    <Fact>
     Public Sub ProcessDialogLanguageAndHelp()
         Dim gameTxt = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "res", "KOEI", "taige4", "game.txt")
         Dim shipped = IO.File.ReadAllBytes(gameTxt)
