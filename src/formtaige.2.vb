@@ -500,6 +500,7 @@ Public Class Formtaige
         ListView1.Columns.Add("配偶", 80)
         ' Timer1 writes back by column: 1 name, 2..8 stats, 9 capacity, 10 spouse. Keep these
         ' positions if columns change.
+        ListView1.BeginUpdate()
         For i = 0 To 726
             ListView1.Items.Add(i)
             ListView1.Items(i).SubItems.Add(a.man(i).fullname)
@@ -525,6 +526,7 @@ Public Class Formtaige
             ListView1.Items(i).SubItems.Add("")
             ListView1.Items(i).SubItems.Add("")
         Next
+        ListView1.EndUpdate()
     End Sub
 
     Private Sub 城市信息ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 城市信息ToolStripMenuItem.Click
