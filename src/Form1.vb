@@ -283,6 +283,7 @@ Partial Public Class Formnobu11pk_patch
 
 
         End With
+        PropertyGrid1.Refresh()
 
     End Sub
 

@@ -1014,7 +1014,7 @@ Partial Public Class Formnobu11pk
 
                 ReadProcessMemory(nobu.phandle, 5644746, nobu.teji.parameter_a_po1, 2, 0)
                 ReadProcessMemory(nobu.phandle, 5644756, nobu.teji.parameter_a_po2, 2, 0)
-                ReadProcessMemory(nobu.phandle, 5644750, nobu.teji.parameter_a_po3, 2, 0)
+                ReadProcessMemory(nobu.phandle, 5644766, nobu.teji.parameter_a_po3, 2, 0)
                 ReadProcessMemory(nobu.phandle, 5644776, nobu.teji.parameter_a_po4, 2, 0)
                 ReadProcessMemory(nobu.phandle, 5644786, nobu.teji.parameter_a_po5, 2, 0)
 

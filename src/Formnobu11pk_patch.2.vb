@@ -272,7 +272,7 @@ Partial Public Class Formnobu11pk_patch
                 WriteProcessMemory(Formnobu11pk.a.phandle, &H411FE7, Formnobu11pk.a.chengshi.gun, 4, 0)
                 WriteProcessMemory(Formnobu11pk.a.phandle, &H411FD8, Formnobu11pk.a.chengshi.gun, 4, 0)
                 WriteProcessMemory(Formnobu11pk.a.phandle, &H4120F7, Formnobu11pk.a.chengshi.bulla, 4, 0)
-                WriteProcessMemory(Formnobu11pk.a.phandle, &H4110F8, Formnobu11pk.a.chengshi.bulla, 4, 0)
+                WriteProcessMemory(Formnobu11pk.a.phandle, &H4120E8, Formnobu11pk.a.chengshi.bulla, 4, 0)
                 ' Each transport setting is written at two addresses with the same 4-byte value.
                 WriteProcessMemory(Formnobu11pk.a.phandle, &H4F0F1F, Formnobu11pk.a.chengshi.moneytransport, 4, 0)
                 WriteProcessMemory(Formnobu11pk.a.phandle, &H4F0F8A, Formnobu11pk.a.chengshi.moneytransport, 4, 0)
@@ -419,7 +419,7 @@ Partial Public Class Formnobu11pk_patch
 
                 WriteProcessMemory(Formnobu11pk.a.phandle, &H5621CA, Formnobu11pk.a.teji.parameter_a_po1, 2, 0)
                 WriteProcessMemory(Formnobu11pk.a.phandle, &H5621D4, Formnobu11pk.a.teji.parameter_a_po2, 2, 0)
-                WriteProcessMemory(Formnobu11pk.a.phandle, &H5621CE, Formnobu11pk.a.teji.parameter_a_po3, 2, 0)
+                WriteProcessMemory(Formnobu11pk.a.phandle, &H5621DE, Formnobu11pk.a.teji.parameter_a_po3, 2, 0)
                 WriteProcessMemory(Formnobu11pk.a.phandle, &H5621E8, Formnobu11pk.a.teji.parameter_a_po4, 2, 0)
                 WriteProcessMemory(Formnobu11pk.a.phandle, &H5621F2, Formnobu11pk.a.teji.parameter_a_po5, 2, 0)
 

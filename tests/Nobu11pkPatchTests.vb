@@ -89,23 +89,27 @@ Public Class Nobu11pkPatchTests
             Assert.Equal(5UI, [Get](g, &H562903, 1))
             Assert.Equal(300UI, [Get](g, &H5628FE, 2))
             Assert.Equal(70000UI, [Get](g, &H4120F7, 4))
+            Assert.Equal(70000UI, [Get](g, &H4120E8, 4))
             Assert.Equal(600UI, [Get](g, &H454E1F, 2))
             Assert.Equal(5657839UI, [Get](g, &H5655BC, 4))
         End Using
     End Sub
 
     <Fact>
-    Public Sub TraditionalEditionWrites破坏BGroupWhereItsReadFindsIt()
+    Public Sub TraditionalEditionWrites破坏GroupsWhereItsReadFindsThem()
         Using g As New GameHost(GAME)
             Ui.Run(Sub()
                     Dim p = Open("nobu11pktc")
                     Forms.Formnobu11pk.a.teji.effect_b_po_duanqiang = 7
                     Forms.Formnobu11pk.a.teji.effect_b_po_guobeng = 9
+                    Forms.Formnobu11pk.a.teji.effect_a_po2 = 40
+                    Forms.Formnobu11pk.a.teji.parameter_a_po3 = 300
                     p.启用补丁ToolStripMenuItem.PerformClick()
                     Forms.Formnobu11pk.a.teji.effect_b_po_duanqiang = 0
                     Forms.Formnobu11pk.内存读取ToolStripMenuItem.PerformClick()
                     Assert.Equal(7UI, Forms.Formnobu11pk.a.teji.effect_b_po_duanqiang)
                     Assert.Equal(9UI, Forms.Formnobu11pk.a.teji.effect_b_po_guobeng)
+                    Assert.Equal({40UI, 300UI}, {Forms.Formnobu11pk.a.teji.effect_a_po2, Forms.Formnobu11pk.a.teji.parameter_a_po3})
                 End Sub)
             Assert.Equal(0UI, [Get](g, &H561E70, 1))
         End Using
@@ -145,6 +149,29 @@ Public Class Nobu11pkPatchTests
         Finally
             IO.File.WriteAllBytes(file, shipped)
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub LoadSettingsShowsTheLoadedValueInTheGridsEditBox()
+        Using g As New GameHost(GAME)
+            Put(g, &H454E8B, 30, 1)   ' 生孩子概率; the shipped patch.res holds 0
+            Ui.Run(Sub()
+                    Dim p = Open("nobu11pk")
+                    Dim root = p.PropertyGrid1.SelectedGridItem
+                    While root.Parent IsNot Nothing
+                        root = root.Parent
+                    End While
+                    Dim bear = root.GridItems.Cast(Of GridItem).SelectMany(Function(c) c.GridItems.Cast(Of GridItem)).First(Function(i) i.Label = "02 生育")
+                    bear.Expanded = True
+                    bear.GridItems.Cast(Of GridItem).First(Function(i) i.Label = "01 生孩子概率").Select()
+                    Dim box = Ui.Find(Of TextBox)(p.PropertyGrid1).First()
+                    Assert.Equal("30", box.Text)
+                    box.Text = "77"
+                    p.载入设置ToolStripMenuItem.PerformClick()
+                    Assert.Equal(0UI, Forms.Formnobu11pk.a.otherpatch.bearprobability)
+                    Assert.Equal(p.PropertyGrid1.SelectedGridItem.Value.ToString(), box.Text)
+                End Sub)
+        End Using
     End Sub
 
     <Fact>
