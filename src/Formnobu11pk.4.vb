@@ -62,7 +62,7 @@ Partial Public Class Formnobu11pk
                 nobu.startaddr_city = 8898828
                 nobu.startaddr_city1 = 9153874
                 nobu.startaddr_man = 8483184
-                nobu.startaddr_allteji = 8506359
+                nobu.startaddr_allteji = 8483319
                 nobu.startaddr_treasure = 9063628
                 nobu.startaddr_officialtitle = 9130688
                 nobu.startaddr_militaryrank = 21603456
@@ -205,6 +205,7 @@ Partial Public Class Formnobu11pk
             ReadProcessMemory(nobu.phandle, nobu.startaddr_city + 4 + 1648 * h, nobu.city(h).belongtonation1, 2, 0) '内存读取城市隶属国家
             nobu.city(h).belongtonation = nobu.false2true_2byte_citybelongtonation(nobu.city(h).belongtonation1)
             nobu.city(h).name = nobu.cityname(h)
+            ReDim nobu.city(h).name1_byte(9)
 
             ReadProcessMemory(nobu.phandle, nobu.startaddr_city + 6 + 1648 * h, nobu.city(h).host1, 2, 0) '内存读取城市守将
             nobu.city(h).host = nobu.false2true_2byte_citybelongtonation(nobu.city(h).host1)

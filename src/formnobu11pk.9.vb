@@ -814,10 +814,7 @@ Partial Public Class Formnobu11pk
                 If man_b.belongtonation_b = True Then
                     manNation = modifiedman.belongtonation
                     If manNation >= 77 AndAlso manNation <= 176 Then
-                        ' This column shows the full name of the nation's host officer, not the
-                        ' nation name. It needs nation(id - 77).host to be an officer id in
-                        ' 577..2592, and that host is not range-checked here.
-                        ListView1.SelectedItems(manRow).SubItems(30).Text = man(nation(modifiedman.belongtonation - 77).host - 577).fullname
+                        ListView1.SelectedItems(manRow).SubItems(30).Text = nation(modifiedman.belongtonation - 77).name
                     Else
                         ListView1.SelectedItems(manRow).SubItems(30).Text = ""
                     End If
@@ -943,7 +940,7 @@ Partial Public Class Formnobu11pk
                             treasure(userow(treasureRow)).name1_byte(treasureNameCopyIndex) = true2false_1byte_treasure(treasure(userow(treasureRow)).name0_byte(treasureNameCopyIndex))
                         Next
                         For treasureNamePadIndex = treasure(userow(treasureRow)).name0_byte.Length To 11
-                            treasure(userow(treasureRow)).name1_byte(treasureNamePadIndex) = &H36
+                            treasure(userow(treasureRow)).name1_byte(treasureNamePadIndex) = &HC6
                         Next
                     ElseIf treasure(userow(treasureRow)).name0_byte.Length = 12 Then
                         For treasureNameFullIndex = 0 To 11
@@ -951,7 +948,7 @@ Partial Public Class Formnobu11pk
                         Next
                     Else
                         For treasureNameBlankIndex = 0 To 11
-                            treasure(userow(treasureRow)).name1_byte(treasureNameBlankIndex) = &H36
+                            treasure(userow(treasureRow)).name1_byte(treasureNameBlankIndex) = &HC6
                         Next
                     End If
                 End If
@@ -1017,7 +1014,7 @@ Partial Public Class Formnobu11pk
                             officialtitle(userow(titleRow)).name1_byte(titleNameCopyIndex) = a.true2false_1byte_officialtitle(officialtitle(userow(titleRow)).name0_byte(titleNameCopyIndex))
                         Next
                         For titleNamePadIndex = officialtitle(userow(titleRow)).name0_byte.Length To 13
-                            officialtitle(userow(titleRow)).name1_byte(titleNamePadIndex) = &H36
+                            officialtitle(userow(titleRow)).name1_byte(titleNamePadIndex) = &HD8
                         Next
                     ElseIf officialtitle(userow(titleRow)).name0_byte.Length = 14 Then
                         For titleNameFullIndex = 0 To 13
@@ -1025,7 +1022,7 @@ Partial Public Class Formnobu11pk
                         Next
                     Else
                         For titleNameBlankIndex = 0 To 13
-                            officialtitle(userow(titleRow)).name1_byte(titleNameBlankIndex) = &H36
+                            officialtitle(userow(titleRow)).name1_byte(titleNameBlankIndex) = &HD8
                         Next
                     End If
                 End If

@@ -379,7 +379,7 @@ Public Class Nobu11pkTests
     End Sub
 
     <Fact>
-    Public Sub CityEditWritesMoney()
+    Public Sub CityEditWritesMoneyAndRenamesTheCityInTheList()
         Using g As New GameHost(GAME)
             Ui.Run(Sub()
                     Dim f = Open()
@@ -387,8 +387,10 @@ Public Class Nobu11pkTests
                     f.ListView1.Items(2).Selected = True
                     f.城市修改ToolStripMenuItem.PerformClick()
                     SetGrid(Forms.Dialognobu11pk_city.PropertyGrid1, "00 钱", 999UI)
+                    SetGrid(Forms.Dialognobu11pk_city.PropertyGrid1, "00 城名", "Edo")
                     Apply(f, Forms.Dialognobu11pk_city.OK_Button, Function() f.a.writetype.city = 1)
                     Assert.Equal("999", f.ListView1.Items(2).SubItems(5).Text)
+                    Assert.Equal("Edo", f.ListView1.Items(2).SubItems(1).Text)
                 End Sub)
             Assert.Equal(c.true2false_4byte_money(999), g.ReadUInt32(CITY + 1648 * 2 + 8))
         End Using
@@ -409,10 +411,12 @@ Public Class Nobu11pkTests
                     SetGrid(d.PropertyGrid1, "04 信仰", 2UI)
                     SetGrid(d.PropertyGrid1, "17 头像代号", 500UI)
                     d.ComboBoxgangupnation.SelectedIndex = 0              ' clan 77
+                    d.ComboBoxbelongtonation.SelectedIndex = 1            ' clan 78, whose head is no officer
                     Apply(f, d.OK_Button, Function() f.a.writetype.man = 1)
                     Dim row = f.ListView1.Items(3)
                     Assert.Equal("9", row.SubItems(16).Text)
                     Assert.Equal("OdaNob", row.SubItems(34).Text)
+                    Assert.Equal("", row.SubItems(30).Text)
                 End Sub)
             Dim r As Long = MAN + 180 * 3
             Assert.Equal(c.true2false_1byte_man(9), Get1(g, r + 67))
@@ -423,7 +427,7 @@ Public Class Nobu11pkTests
     End Sub
 
     <Fact>
-    Public Sub HeirloomEditWritesKindAndHolder()
+    Public Sub HeirloomEditWritesNameKindAndHolder()
         Using g As New GameHost(GAME)
             PutMan(g, 0, "Oda", "Nob")
             Ui.Run(Sub()
@@ -433,6 +437,7 @@ Public Class Nobu11pkTests
                     f.家宝修改ToolStripMenuItem.PerformClick()
                     Dim d = Forms.Dialognobu11pk_treasure
                     SetGrid(d.PropertyGrid1, "00 种类", 7UI)
+                    SetGrid(d.PropertyGrid1, "01 家宝", "Sword")
                     d.ComboBoxhold.SelectedIndex = 100                    ' officer 577
                     Apply(f, d.OK_Button, Function() f.a.writetype.treasure = 1)
                     Assert.Equal("7", f.ListView1.Items(4).SubItems(2).Text)
@@ -440,6 +445,7 @@ Public Class Nobu11pkTests
                 End Sub)
             Assert.Equal(c.true2false_1byte_treasure(7), Get1(g, TREASURE + 400 + 54))
             Assert.Equal(c.true2false_2byte_treasure(577), Get2(g, TREASURE + 400 + 60))
+            Assert.Equal(c.true2false_1byte_treasure(0), Get1(g, TREASURE + 400 + 4 + 5))  ' the pad after "Sword"
         End Using
     End Sub
 
@@ -468,6 +474,7 @@ Public Class Nobu11pkTests
                 End Sub)
             ' All 14 bytes of the title name: the 13th letter lands at byte 12.
             Assert.Equal(c.true2false_1byte_officialtitle(AscW("M"c)), Get1(g, TITLE + 56 + 2 + 12))
+            Assert.Equal(c.true2false_1byte_officialtitle(0), Get1(g, TITLE + 56 + 2 + 13))  ' the pad
             Assert.Equal(c.true2false_1byte_militaryrank(3), Get1(g, RANK + 48 * 2 + 38))
             Assert.Equal(c.true2false_1byte_byname(AscW("F"c)), Get1(g, BYNAME + 17 * 3))
         End Using
@@ -491,7 +498,7 @@ Public Class Nobu11pkTests
 
     <Fact>
     Public Sub OtherMenuSkillsMoraleCityCommandsAndPatchWindow()
-        Const ALLTEJI As Long = 8506359, MORALE As Long = 22061176
+        Const ALLTEJI As Long = MAN + 135, MORALE As Long = 22061176
         Using g As New GameHost(GAME)
             Put1(g, CITY + 28, c.true2false_1byte_command(5))
             Ui.Run(Sub()
