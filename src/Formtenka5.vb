@@ -937,6 +937,7 @@ Public Class Formtenka5
         ListViewtenka5.Columns.Add("带兵数", 60)
         ListViewtenka5.Columns.Add("带兵上限", 60)
 
+        ListViewtenka5.BeginUpdate()
         For i = 0 To 2999
 
             ' Item text is the record ID; the edit handlers read it back to find the array index
@@ -988,6 +989,7 @@ Public Class Formtenka5
             ListViewtenka5.Items(i).SubItems.Add("")
 
         Next
+        ListViewtenka5.EndUpdate()
 
     End Sub
 
@@ -1031,6 +1033,7 @@ Public Class Formtenka5
         ListViewtenka5.Columns.Add("威信", 30)
         ListViewtenka5.Columns.Add("CP", 30)
 
+        ListViewtenka5.BeginUpdate()
         For i = 0 To 101
 
 
@@ -1060,6 +1063,7 @@ Public Class Formtenka5
             ListViewtenka5.Items(i).SubItems.Add("")
 
         Next
+        ListViewtenka5.EndUpdate()
 
     End Sub
 
@@ -1106,6 +1110,7 @@ Public Class Formtenka5
         ListViewtenka5.Columns.Add("治安", 40)
         ListViewtenka5.Columns.Add("农兵", 40)
         ListViewtenka5.Columns.Add("最大农兵", 40)
+        ListViewtenka5.BeginUpdate()
         For i = 0 To 599
 
 
@@ -1153,6 +1158,7 @@ Public Class Formtenka5
             ListViewtenka5.Items(i).SubItems.Add("")
 
         Next
+        ListViewtenka5.EndUpdate()
     End Sub
 
     Private Sub 城市修改ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 城市修改ToolStripMenuItem.Click
@@ -1184,6 +1190,7 @@ Public Class Formtenka5
         ListViewtenka5.Columns.Add("主城", 80)
         ListViewtenka5.Columns.Add("所属大名", 80)
 
+        ListViewtenka5.BeginUpdate()
         For i = 0 To 999
 
 
@@ -1214,6 +1221,7 @@ Public Class Formtenka5
             ListViewtenka5.Items(i).SubItems.Add("")
 
         Next
+        ListViewtenka5.EndUpdate()
     End Sub
 
     Private Sub 豪族修改ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 豪族修改ToolStripMenuItem.Click
@@ -1243,6 +1251,7 @@ Public Class Formtenka5
         ListViewtenka5.Columns.Add("所属大名", 100)
         ListViewtenka5.Columns.Add("兵质", 50)
 
+        ListViewtenka5.BeginUpdate()
         For i = 0 To 64
             ListViewtenka5.Items.Add(i)
 
@@ -1257,6 +1266,7 @@ Public Class Formtenka5
             ListViewtenka5.Items(i).SubItems.Add("")
             ListViewtenka5.Items(i).SubItems.Add("")
         Next
+        ListViewtenka5.EndUpdate()
 
     End Sub
 

@@ -46,14 +46,6 @@ Public Class Formtenka5Tests
         Assert.True(Form.a.readtenka5)
     End Sub
 
-    ' Shows a list through its 修改 menu item. Mono's ListView lays itself out again on every added
-    ' subitem (3000 officers take a minute), so the test holds the drawing while the list fills.
-    Private Shared Sub View(ByVal menu As ToolStripMenuItem)
-        Form.ListViewtenka5.BeginUpdate()
-        menu.PerformClick()
-        Form.ListViewtenka5.EndUpdate()
-    End Sub
-
     ' What the user's mouse does: a header click, the pointer entering a menu.
     Private Shared Sub Raise(ByVal target As Object, ByVal method As String, ByVal args As EventArgs)
         target.GetType().GetMethod(method, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(target, {args})
@@ -115,11 +107,11 @@ Public Class Formtenka5Tests
                        Assert.Equal({95UI, 60UI, 50UI, 10000UI}, {Form.a.man(5).force, Form.a.man(5).dieage, Form.a.man(5).oldage, Form.a.man(5).maxquantityofsoldiers})
                        Assert.Equal({5UI, 12345UI, 9UI}, {Form.a.nation(3).host, Form.a.nation(3).money, Form.a.nation(3).cp})
                        Assert.Equal({80UI, 3UI}, {Form.a.country(4).soldierquality, Form.a.country(4).belongtonation})
-                       View(Form.武将信息ToolStripMenuItem)
+                       Form.武将信息ToolStripMenuItem.PerformClick()
                        Assert.Equal(3000, Form.ListViewtenka5.Items.Count)
                        Assert.Equal({"5", "織田", "信長", "織田家", "蜂須賀", "0", "0", "清洲", ""}, Row(5).Take(9))
                        Assert.Equal({"95", "0", "0", "0", "0", "0", "0", "60", "50", "0", "10000", "", ""}, Row(5).Skip(11))
-                       View(Form.城市信息ToolStripMenuItem)
+                       Form.城市信息ToolStripMenuItem.PerformClick()
                        Assert.Equal({"7", "清洲", "尾張", "0", "0", "0", "織田家", "", "織田信長"}, Row(7).Take(9))
                        Assert.Equal({"2", "0", "0", "0", "1000", "1234"}, Row(7).Skip(16).Take(6))
                    End Sub)
@@ -134,11 +126,11 @@ Public Class Formtenka5Tests
         Using g = StartGame()
             Ui.Run(Sub()
                        Read()
-                       View(Form.全局信息ToolStripMenuItem)
+                       Form.全局信息ToolStripMenuItem.PerformClick()
                        Edit(Form.全局修改ToolStripMenuItem, Function() bellera.My.MyProject.Forms.Dialogtenka5general,
                             Sub(d) bellera.My.MyProject.Forms.Dialogtenka5general.TextBoxnowyear.Text = "1570")
                        Assert.Equal({"1570", "5", "織田家"}, Row(0).Take(3))
-                       View(Form.武将信息ToolStripMenuItem)
+                       Form.武将信息ToolStripMenuItem.PerformClick()
                        SelectRows(5)
                        Edit(Form.武将修改ToolStripMenuItem, Function() bellera.My.MyProject.Forms.Dialogtenka5man,
                             Sub(d)
@@ -147,15 +139,15 @@ Public Class Formtenka5Tests
                             End Sub)
                        Assert.Equal({"99", "0"}, Row(5).Skip(11).Take(2))
                        Assert.Equal({"60", "55"}, Row(5).Skip(18).Take(2))
-                       View(Form.势力信息ToolStripMenuItem)
+                       Form.势力信息ToolStripMenuItem.PerformClick()
                        SelectRows(3)
                        Edit(Form.势力修改ToolStripMenuItem, Function() bellera.My.MyProject.Forms.Dialogtenka5nation, Sub(d) SetRow(d, "02 资金", 54321UI))
                        Assert.Equal("54321", Row(3)(7))
-                       View(Form.豪族信息ToolStripMenuItem)
+                       Form.豪族信息ToolStripMenuItem.PerformClick()
                        SelectRows(2)
                        Edit(Form.豪族修改ToolStripMenuItem, Function() bellera.My.MyProject.Forms.Dialogtenka5mangroup, Sub(d) SetRow(d, "00 地位", 4UI))
                        Assert.Equal({"2", "4", "蜂須賀"}, Row(2).Take(3))
-                       View(Form.城市信息ToolStripMenuItem)
+                       Form.城市信息ToolStripMenuItem.PerformClick()
                        SelectRows(7)
                        Edit(Form.城市修改ToolStripMenuItem, Function() bellera.My.MyProject.Forms.Dialogtenka5city,
                             Sub(d)
@@ -166,7 +158,7 @@ Public Class Formtenka5Tests
                             End Sub)
                        Assert.Equal({"7", "清洲", ""}, Row(7).Take(3))
                        Assert.Equal({"3", "0", "0", "0", "1000", "2000"}, Row(7).Skip(16).Take(6))
-                       View(Form.国信息ToolStripMenuItem)
+                       Form.国信息ToolStripMenuItem.PerformClick()
                        SelectRows(4)
                        Edit(Form.国修改ToolStripMenuItem, Function() bellera.My.MyProject.Forms.Dialogtenka5country,
                             Sub(d)
@@ -192,7 +184,8 @@ Public Class Formtenka5Tests
     End Sub
 
     ' Numeric columns sort by value (zero-padded copies), each click turning the order; 全选 then a
-    ' nation edit reaches every row. Closing the editor shows the start menu again.
+    ' nation edit reaches every row. Closing the editor shows the start menu again. Each list shows
+    ' in seconds.
     <Fact>
     Public Sub Lists_SortNumericColumnsSelectAllAndEditEverySelectedRow()
         Using g = StartGame()
@@ -202,7 +195,9 @@ Public Class Formtenka5Tests
                        For Each v In {Tuple.Create(Form.全局信息ToolStripMenuItem, "general", 3, 1), Tuple.Create(Form.武将信息ToolStripMenuItem, "man", 22, 3000),
                                       Tuple.Create(Form.豪族信息ToolStripMenuItem, "mangroup", 6, 1000), Tuple.Create(Form.城市信息ToolStripMenuItem, "city", 22, 600),
                                       Tuple.Create(Form.国信息ToolStripMenuItem, "country", 4, 65), Tuple.Create(Form.势力信息ToolStripMenuItem, "nation", 10, 102)}
-                           View(v.Item1)
+                           Dim shown = Stopwatch.StartNew()
+                           v.Item1.PerformClick()
+                           Assert.InRange(shown.ElapsedMilliseconds, 0, 10000)
                            Assert.Equal({v.Item2, CStr(v.Item3), CStr(v.Item4)}, {Form.a.modifytype, CStr(Form.ListViewtenka5.Columns.Count), CStr(Form.ListViewtenka5.Items.Count)})
                        Next
                        Raise(Form.ListViewtenka5, "OnColumnClick", New ColumnClickEventArgs(7))
