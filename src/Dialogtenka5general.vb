@@ -30,7 +30,11 @@ Public Class Dialogtenka5general
         ComboBoxcontrolnation.Items.Add(&HFF)
         TextBoxnowyear.Text = Formtenka5.a.modifiedgeneral.nowyear
         TextBoxnowmonth.Text = Formtenka5.a.modifiedgeneral.nowmonth
-        ComboBoxcontrolnation.Text = Formtenka5.a.modifiedgeneral.controlnation & vbTab & Formtenka5.a.nation(Formtenka5.a.modifiedgeneral.controlnation).firstname
+        If Formtenka5.a.modifiedgeneral.controlnation < 102 Then
+            ComboBoxcontrolnation.Text = Formtenka5.a.modifiedgeneral.controlnation & vbTab & Formtenka5.a.nation(Formtenka5.a.modifiedgeneral.controlnation).firstname
+        Else
+            ComboBoxcontrolnation.Text = Formtenka5.a.modifiedgeneral.controlnation
+        End If
         ' The Text assignments above fire the change handlers, which set these flags; clearing
         ' them afterwards leaves only user edits marked.
         Formtenka5.a.general_controlnation_b = False

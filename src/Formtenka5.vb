@@ -885,7 +885,11 @@ Public Class Formtenka5
 
         ListViewtenka5.Items.Add(a.general.nowyear)
         ListViewtenka5.Items(0).SubItems.Add(a.general.nowmonth)
-        ListViewtenka5.Items(0).SubItems.Add(a.nation(a.general.controlnation).firstname)
+        If a.general.controlnation < 102 Then
+            ListViewtenka5.Items(0).SubItems.Add(a.nation(a.general.controlnation).firstname)
+        Else
+            ListViewtenka5.Items(0).SubItems.Add("")
+        End If
         ListViewtenka5.Items(0).SubItems.Add("")
         ListViewtenka5.Items(0).SubItems.Add("")
 

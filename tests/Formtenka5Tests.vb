@@ -216,6 +216,25 @@ Public Class Formtenka5Tests
         End Using
     End Sub
 
+    ' 控制大名 255, the last entry 全局修改 offers, shows without a nation name when 全局修改 opens again
+    ' and in 全局信息.
+    <Fact>
+    Public Sub GeneralEdit_ControlNation255_ShowsWithoutNationName()
+        Using g = StartGame()
+            Ui.Run(Sub()
+                       Read()
+                       Form.全局信息ToolStripMenuItem.PerformClick()
+                       Edit(Form.全局修改ToolStripMenuItem, Function() bellera.My.MyProject.Forms.Dialogtenka5general,
+                            Sub(d) bellera.My.MyProject.Forms.Dialogtenka5general.ComboBoxcontrolnation.SelectedIndex = 102)
+                       Form.全局修改ToolStripMenuItem.PerformClick()
+                       Assert.Equal("255", bellera.My.MyProject.Forms.Dialogtenka5general.ComboBoxcontrolnation.Text)
+                       bellera.My.MyProject.Forms.Dialogtenka5general.Cancel_Button.PerformClick()
+                       Form.全局信息ToolStripMenuItem.PerformClick()
+                       Assert.Equal({"1560", "5", ""}, Row(0).Take(3))
+                   End Sub)
+        End Using
+    End Sub
+
     ' 游戏进程 lists the running processes; OK stores the choice in game.txt (UTF-16) and in a, and
     ' the next read finds the game under that name. 内存写入 is offered only after a read.
     <Fact>
