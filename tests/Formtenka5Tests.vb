@@ -95,7 +95,8 @@ Public Class Formtenka5Tests
 
     ' Issue 3's chain: the stand-in game named as game.txt says is found through the WMI stand-in
     ' and read through the kernel32 stand-in at the addresses 内存读取 uses. Old age comes from +72
-    ' (not the lifespan's +71) and the maximum of farmer-soldiers from +110.
+    ' (not the lifespan's +71) and the maximum of farmer-soldiers from +110. GBK mode (the default)
+    ' shows the names in simplified characters.
     <Fact>
     Public Sub MemoryRead_FindsTheGameAndReadsEveryTable()
         Using g = StartGame()
@@ -103,16 +104,16 @@ Public Class Formtenka5Tests
                        Read()
                        Assert.Equal({3UI, 1560UI, 5UI}, {Form.a.general.controlnation, Form.a.general.nowyear, Form.a.general.nowmonth})
                        Assert.Equal({3000, 102, 1000, 600, 65}, {Form.a.man.Length, Form.a.nation.Length, Form.a.mangroup.Length, Form.a.city.Length, Form.a.country.Length})
-                       Assert.Equal("織田信長", Form.a.man(5).fullname)
+                       Assert.Equal("织田信长", Form.a.man(5).fullname)
                        Assert.Equal({95UI, 60UI, 50UI, 10000UI}, {Form.a.man(5).force, Form.a.man(5).dieage, Form.a.man(5).oldage, Form.a.man(5).maxquantityofsoldiers})
                        Assert.Equal({5UI, 12345UI, 9UI}, {Form.a.nation(3).host, Form.a.nation(3).money, Form.a.nation(3).cp})
                        Assert.Equal({80UI, 3UI}, {Form.a.country(4).soldierquality, Form.a.country(4).belongtonation})
                        Form.武将信息ToolStripMenuItem.PerformClick()
                        Assert.Equal(3000, Form.ListViewtenka5.Items.Count)
-                       Assert.Equal({"5", "織田", "信長", "織田家", "蜂須賀", "0", "0", "清洲", ""}, Row(5).Take(9))
+                       Assert.Equal({"5", "织田", "信长", "织田家", "蜂须贺", "0", "0", "清洲", ""}, Row(5).Take(9))
                        Assert.Equal({"95", "0", "0", "0", "0", "0", "0", "60", "50", "0", "10000", "", ""}, Row(5).Skip(11))
                        Form.城市信息ToolStripMenuItem.PerformClick()
-                       Assert.Equal({"7", "清洲", "尾張", "0", "0", "0", "織田家", "", "織田信長"}, Row(7).Take(9))
+                       Assert.Equal({"7", "清洲", "尾張", "0", "0", "0", "织田家", "", "织田信长"}, Row(7).Take(9))
                        Assert.Equal({"2", "0", "0", "0", "1000", "1234"}, Row(7).Skip(16).Take(6))
                    End Sub)
         End Using
@@ -121,6 +122,7 @@ Public Class Formtenka5Tests
     ' Each edit dialog's OK lets Timertenka5 apply the change to the selected row and mark the table
     ' (writetype 1); 内存写入 writes every marked table back into the game. Old age goes to +72 and
     ' the maximum of farmer-soldiers to +110; 水域 and the list's "no country" (255) can be chosen.
+    ' A name typed in simplified characters (GBK mode) is stored in traditional ones.
     <Fact>
     Public Sub EditsInEveryDialog_AreWrittenBackByMemoryWrite()
         Using g = StartGame()
@@ -129,7 +131,7 @@ Public Class Formtenka5Tests
                        Form.全局信息ToolStripMenuItem.PerformClick()
                        Edit(Form.全局修改ToolStripMenuItem, Function() bellera.My.MyProject.Forms.Dialogtenka5general,
                             Sub(d) bellera.My.MyProject.Forms.Dialogtenka5general.TextBoxnowyear.Text = "1570")
-                       Assert.Equal({"1570", "5", "織田家"}, Row(0).Take(3))
+                       Assert.Equal({"1570", "5", "织田家"}, Row(0).Take(3))
                        Form.武将信息ToolStripMenuItem.PerformClick()
                        SelectRows(5)
                        Edit(Form.武将修改ToolStripMenuItem, Function() bellera.My.MyProject.Forms.Dialogtenka5man,
@@ -146,7 +148,7 @@ Public Class Formtenka5Tests
                        Form.豪族信息ToolStripMenuItem.PerformClick()
                        SelectRows(2)
                        Edit(Form.豪族修改ToolStripMenuItem, Function() bellera.My.MyProject.Forms.Dialogtenka5mangroup, Sub(d) SetRow(d, "00 地位", 4UI))
-                       Assert.Equal({"2", "4", "蜂須賀"}, Row(2).Take(3))
+                       Assert.Equal({"2", "4", "蜂须贺"}, Row(2).Take(3))
                        Form.城市信息ToolStripMenuItem.PerformClick()
                        SelectRows(7)
                        Edit(Form.城市修改ToolStripMenuItem, Function() bellera.My.MyProject.Forms.Dialogtenka5city,
@@ -163,9 +165,9 @@ Public Class Formtenka5Tests
                        Edit(Form.国修改ToolStripMenuItem, Function() bellera.My.MyProject.Forms.Dialogtenka5country,
                             Sub(d)
                                 SetRow(d, "00 兵质", 90UI)
-                                SetRow(d, "01 国名", "美濃")
+                                SetRow(d, "01 国名", "美浓")
                             End Sub)
-                       Assert.Equal({"4", "美濃", "織田家", "90"}, Row(4).Take(4))
+                       Assert.Equal({"4", "美浓", "织田家", "90"}, Row(4).Take(4))
                        Form.内存写入ToolStripMenuItem.PerformClick()
                        Assert.False(Form.a.readtenka5)
                    End Sub)
