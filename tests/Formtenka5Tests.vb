@@ -46,14 +46,6 @@ Public Class Formtenka5Tests
         Assert.True(Form.a.readtenka5)
     End Sub
 
-    ' Shows a list through its 修改 menu item. Mono's ListView lays itself out again on every added
-    ' subitem (3000 officers take a minute), so the test holds the drawing while the list fills.
-    Private Shared Sub View(ByVal menu As ToolStripMenuItem)
-        Form.ListViewtenka5.BeginUpdate()
-        menu.PerformClick()
-        Form.ListViewtenka5.EndUpdate()
-    End Sub
-
     ' What the user's mouse does: a header click, the pointer entering a menu.
     Private Shared Sub Raise(ByVal target As Object, ByVal method As String, ByVal args As EventArgs)
         target.GetType().GetMethod(method, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(target, {args})
@@ -103,7 +95,8 @@ Public Class Formtenka5Tests
 
     ' Issue 3's chain: the stand-in game named as game.txt says is found through the WMI stand-in
     ' and read through the kernel32 stand-in at the addresses 内存读取 uses. Old age comes from +72
-    ' (not the lifespan's +71) and the maximum of farmer-soldiers from +110.
+    ' (not the lifespan's +71) and the maximum of farmer-soldiers from +110. GBK mode (the default)
+    ' shows the names in simplified characters.
     <Fact>
     Public Sub MemoryRead_FindsTheGameAndReadsEveryTable()
         Using g = StartGame()
@@ -111,16 +104,16 @@ Public Class Formtenka5Tests
                        Read()
                        Assert.Equal({3UI, 1560UI, 5UI}, {Form.a.general.controlnation, Form.a.general.nowyear, Form.a.general.nowmonth})
                        Assert.Equal({3000, 102, 1000, 600, 65}, {Form.a.man.Length, Form.a.nation.Length, Form.a.mangroup.Length, Form.a.city.Length, Form.a.country.Length})
-                       Assert.Equal("織田信長", Form.a.man(5).fullname)
+                       Assert.Equal("织田信长", Form.a.man(5).fullname)
                        Assert.Equal({95UI, 60UI, 50UI, 10000UI}, {Form.a.man(5).force, Form.a.man(5).dieage, Form.a.man(5).oldage, Form.a.man(5).maxquantityofsoldiers})
                        Assert.Equal({5UI, 12345UI, 9UI}, {Form.a.nation(3).host, Form.a.nation(3).money, Form.a.nation(3).cp})
                        Assert.Equal({80UI, 3UI}, {Form.a.country(4).soldierquality, Form.a.country(4).belongtonation})
-                       View(Form.武将信息ToolStripMenuItem)
+                       Form.武将信息ToolStripMenuItem.PerformClick()
                        Assert.Equal(3000, Form.ListViewtenka5.Items.Count)
-                       Assert.Equal({"5", "織田", "信長", "織田家", "蜂須賀", "0", "0", "清洲", ""}, Row(5).Take(9))
+                       Assert.Equal({"5", "织田", "信长", "织田家", "蜂须贺", "0", "0", "清洲", ""}, Row(5).Take(9))
                        Assert.Equal({"95", "0", "0", "0", "0", "0", "0", "60", "50", "0", "10000", "", ""}, Row(5).Skip(11))
-                       View(Form.城市信息ToolStripMenuItem)
-                       Assert.Equal({"7", "清洲", "尾張", "0", "0", "0", "織田家", "", "織田信長"}, Row(7).Take(9))
+                       Form.城市信息ToolStripMenuItem.PerformClick()
+                       Assert.Equal({"7", "清洲", "尾張", "0", "0", "0", "织田家", "", "织田信长"}, Row(7).Take(9))
                        Assert.Equal({"2", "0", "0", "0", "1000", "1234"}, Row(7).Skip(16).Take(6))
                    End Sub)
         End Using
@@ -129,16 +122,17 @@ Public Class Formtenka5Tests
     ' Each edit dialog's OK lets Timertenka5 apply the change to the selected row and mark the table
     ' (writetype 1); 内存写入 writes every marked table back into the game. Old age goes to +72 and
     ' the maximum of farmer-soldiers to +110; 水域 and the list's "no country" (255) can be chosen.
+    ' A name typed in simplified characters (GBK mode) is stored in traditional ones.
     <Fact>
     Public Sub EditsInEveryDialog_AreWrittenBackByMemoryWrite()
         Using g = StartGame()
             Ui.Run(Sub()
                        Read()
-                       View(Form.全局信息ToolStripMenuItem)
+                       Form.全局信息ToolStripMenuItem.PerformClick()
                        Edit(Form.全局修改ToolStripMenuItem, Function() bellera.My.MyProject.Forms.Dialogtenka5general,
                             Sub(d) bellera.My.MyProject.Forms.Dialogtenka5general.TextBoxnowyear.Text = "1570")
-                       Assert.Equal({"1570", "5", "織田家"}, Row(0).Take(3))
-                       View(Form.武将信息ToolStripMenuItem)
+                       Assert.Equal({"1570", "5", "织田家"}, Row(0).Take(3))
+                       Form.武将信息ToolStripMenuItem.PerformClick()
                        SelectRows(5)
                        Edit(Form.武将修改ToolStripMenuItem, Function() bellera.My.MyProject.Forms.Dialogtenka5man,
                             Sub(d)
@@ -147,15 +141,15 @@ Public Class Formtenka5Tests
                             End Sub)
                        Assert.Equal({"99", "0"}, Row(5).Skip(11).Take(2))
                        Assert.Equal({"60", "55"}, Row(5).Skip(18).Take(2))
-                       View(Form.势力信息ToolStripMenuItem)
+                       Form.势力信息ToolStripMenuItem.PerformClick()
                        SelectRows(3)
                        Edit(Form.势力修改ToolStripMenuItem, Function() bellera.My.MyProject.Forms.Dialogtenka5nation, Sub(d) SetRow(d, "02 资金", 54321UI))
                        Assert.Equal("54321", Row(3)(7))
-                       View(Form.豪族信息ToolStripMenuItem)
+                       Form.豪族信息ToolStripMenuItem.PerformClick()
                        SelectRows(2)
                        Edit(Form.豪族修改ToolStripMenuItem, Function() bellera.My.MyProject.Forms.Dialogtenka5mangroup, Sub(d) SetRow(d, "00 地位", 4UI))
-                       Assert.Equal({"2", "4", "蜂須賀"}, Row(2).Take(3))
-                       View(Form.城市信息ToolStripMenuItem)
+                       Assert.Equal({"2", "4", "蜂须贺"}, Row(2).Take(3))
+                       Form.城市信息ToolStripMenuItem.PerformClick()
                        SelectRows(7)
                        Edit(Form.城市修改ToolStripMenuItem, Function() bellera.My.MyProject.Forms.Dialogtenka5city,
                             Sub(d)
@@ -166,14 +160,14 @@ Public Class Formtenka5Tests
                             End Sub)
                        Assert.Equal({"7", "清洲", ""}, Row(7).Take(3))
                        Assert.Equal({"3", "0", "0", "0", "1000", "2000"}, Row(7).Skip(16).Take(6))
-                       View(Form.国信息ToolStripMenuItem)
+                       Form.国信息ToolStripMenuItem.PerformClick()
                        SelectRows(4)
                        Edit(Form.国修改ToolStripMenuItem, Function() bellera.My.MyProject.Forms.Dialogtenka5country,
                             Sub(d)
                                 SetRow(d, "00 兵质", 90UI)
-                                SetRow(d, "01 国名", "美濃")
+                                SetRow(d, "01 国名", "美浓")
                             End Sub)
-                       Assert.Equal({"4", "美濃", "織田家", "90"}, Row(4).Take(4))
+                       Assert.Equal({"4", "美浓", "织田家", "90"}, Row(4).Take(4))
                        Form.内存写入ToolStripMenuItem.PerformClick()
                        Assert.False(Form.a.readtenka5)
                    End Sub)
@@ -192,7 +186,8 @@ Public Class Formtenka5Tests
     End Sub
 
     ' Numeric columns sort by value (zero-padded copies), each click turning the order; 全选 then a
-    ' nation edit reaches every row. Closing the editor shows the start menu again.
+    ' nation edit reaches every row. Closing the editor shows the start menu again. Each list shows
+    ' in seconds.
     <Fact>
     Public Sub Lists_SortNumericColumnsSelectAllAndEditEverySelectedRow()
         Using g = StartGame()
@@ -202,7 +197,9 @@ Public Class Formtenka5Tests
                        For Each v In {Tuple.Create(Form.全局信息ToolStripMenuItem, "general", 3, 1), Tuple.Create(Form.武将信息ToolStripMenuItem, "man", 22, 3000),
                                       Tuple.Create(Form.豪族信息ToolStripMenuItem, "mangroup", 6, 1000), Tuple.Create(Form.城市信息ToolStripMenuItem, "city", 22, 600),
                                       Tuple.Create(Form.国信息ToolStripMenuItem, "country", 4, 65), Tuple.Create(Form.势力信息ToolStripMenuItem, "nation", 10, 102)}
-                           View(v.Item1)
+                           Dim shown = Stopwatch.StartNew()
+                           v.Item1.PerformClick()
+                           Assert.InRange(shown.ElapsedMilliseconds, 0, 10000)
                            Assert.Equal({v.Item2, CStr(v.Item3), CStr(v.Item4)}, {Form.a.modifytype, CStr(Form.ListViewtenka5.Columns.Count), CStr(Form.ListViewtenka5.Items.Count)})
                        Next
                        Raise(Form.ListViewtenka5, "OnColumnClick", New ColumnClickEventArgs(7))
@@ -217,6 +214,25 @@ Public Class Formtenka5Tests
                        Assert.Equal(12345UI, Form.a.nation(3).money)
                        Form.Close()
                        Assert.True(bellera.My.MyProject.Forms.SplashScreen1.Visible)
+                   End Sub)
+        End Using
+    End Sub
+
+    ' 控制大名 255, the last entry 全局修改 offers, shows without a nation name when 全局修改 opens again
+    ' and in 全局信息.
+    <Fact>
+    Public Sub GeneralEdit_ControlNation255_ShowsWithoutNationName()
+        Using g = StartGame()
+            Ui.Run(Sub()
+                       Read()
+                       Form.全局信息ToolStripMenuItem.PerformClick()
+                       Edit(Form.全局修改ToolStripMenuItem, Function() bellera.My.MyProject.Forms.Dialogtenka5general,
+                            Sub(d) bellera.My.MyProject.Forms.Dialogtenka5general.ComboBoxcontrolnation.SelectedIndex = 102)
+                       Form.全局修改ToolStripMenuItem.PerformClick()
+                       Assert.Equal("255", bellera.My.MyProject.Forms.Dialogtenka5general.ComboBoxcontrolnation.Text)
+                       bellera.My.MyProject.Forms.Dialogtenka5general.Cancel_Button.PerformClick()
+                       Form.全局信息ToolStripMenuItem.PerformClick()
+                       Assert.Equal({"1560", "5", ""}, Row(0).Take(3))
                    End Sub)
         End Using
     End Sub
