@@ -113,6 +113,7 @@ Partial Public Class Formpes2009
 
         ' Every team is shown with exactly 32 roster slots, 0 to 31. member_id must have at least
         ' 32 entries.
+        ListView2.BeginUpdate()
         For i1 = 0 To 31
             ListView2.Items.Add(i1)
             ' The roster cell is reached in three steps: the slot's member_id from the first
@@ -174,6 +175,7 @@ Partial Public Class Formpes2009
             ListView2.Items(i1).SubItems.Add("")
 
         Next i1
+        ListView2.EndUpdate()
     End Sub
 
     Private Sub 修改球员ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 修改球员ToolStripMenuItem.Click
@@ -246,6 +248,7 @@ Partial Public Class Formpes2009
 
         ' The bound is fixed at 341 rows, 0 to 340, so a.editteam must have at least that many
         ' entries.
+        ListView1.BeginUpdate()
         For i1 = 0 To 340
             ListView1.Items.Add(i1)
             ListView1.Items(i1).SubItems.Add(a.editteam(i1).team_id)
@@ -253,6 +256,7 @@ Partial Public Class Formpes2009
             ListView1.Items(i1).SubItems.Add("")
             ListView1.Items(i1).SubItems.Add("")
         Next i1
+        ListView1.EndUpdate()
     End Sub
 
     Private Sub 显示国籍ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 显示国籍ToolStripMenuItem.Click
@@ -273,6 +277,7 @@ Partial Public Class Formpes2009
         End Select
 
         ' The bound is fixed at 132 nations, 0 to 131.
+        ListView1.BeginUpdate()
         For i1 = 0 To 131
             ListView1.Items.Add(i1)
             ListView1.Items(i1).SubItems.Add(a.nation(i1).id)
@@ -288,6 +293,7 @@ Partial Public Class Formpes2009
             ListView1.Items(i1).SubItems.Add("")
 
         Next i1
+        ListView1.EndUpdate()
     End Sub
 
     Private Sub 显示球队名ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 显示球队名ToolStripMenuItem.Click
@@ -312,6 +318,7 @@ Partial Public Class Formpes2009
         End Select
 
         ' The bound is fixed at 323 teams, 0 to 322.
+        ListView2.BeginUpdate()
         For i1 = 0 To 322
             ListView2.Items.Add(i1)
             ListView2.Items(i1).SubItems.Add(a.team(i1).name)
@@ -321,6 +328,7 @@ Partial Public Class Formpes2009
             ListView2.Items(i1).SubItems.Add("")
             ListView2.Items(i1).SubItems.Add("")
         Next i1
+        ListView2.EndUpdate()
     End Sub
 
     Private Sub 队名修改ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 队名修改ToolStripMenuItem.Click

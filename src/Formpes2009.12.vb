@@ -214,6 +214,7 @@ Partial Public Class Formpes2009
                 ListView2.Columns.Add("Unhappy", 80)
         End Select
 
+        ListView2.BeginUpdate()
         For i = 0 To 8159
             ListView2.Items.Add(CStr(i))
             If a.mlman_number.ContainsKey(a.pes2010mlteam_menber(i).menber_id) Then
@@ -240,6 +241,7 @@ Partial Public Class Formpes2009
             ListView2.Items(i).SubItems.Add("")
             ListView2.Items(i).SubItems.Add("")
         Next
+        ListView2.EndUpdate()
     End Sub
 
     Private Sub 显示球队ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 显示球队ToolStripMenuItem1.Click
@@ -259,6 +261,7 @@ Partial Public Class Formpes2009
                 ListView1.Columns.Add("Team", 150)
         End Select
 
+        ListView1.BeginUpdate()
         For i = 0 To 170
             ListView1.Items.Add(CStr(i))
             ListView1.Items(i).SubItems.Add(a.pes2010mlteam(i).id)
@@ -266,6 +269,7 @@ Partial Public Class Formpes2009
             ListView1.Items(i).SubItems.Add("")
             ListView1.Items(i).SubItems.Add("")
         Next
+        ListView1.EndUpdate()
     End Sub
 
 End Class

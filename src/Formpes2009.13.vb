@@ -92,6 +92,7 @@ Partial Public Class Formpes2009
                         End Select
                         ' A club always has 32 slots here. Only the first selected club is listed,
                         ' even when several rows are selected.
+                        Me.ListView2.BeginUpdate()
                         For cycle_count1 = 0 To 31
                             ' The item text is the slot number, shown under the blank first
                             ' column.
@@ -124,6 +125,7 @@ Partial Public Class Formpes2009
                             Me.ListView2.Items(cycle_count1).SubItems.Add("")
                             Me.ListView2.Items(cycle_count1).SubItems.Add("")
                         Next
+                        Me.ListView2.EndUpdate()
                     ' All three team modes end up as "team edit players", so the "+" variant is
                     ' not kept after this click.
                     Case "edit team", "team edit players", "team edit players +"
@@ -220,6 +222,7 @@ Partial Public Class Formpes2009
                         End Select
                         ' Team lists also have a fixed 32 slots, taken from the first selected
                         ' team.
+                        Me.ListView2.BeginUpdate()
                         For count = 0 To 31
                             Me.ListView2.Items.Add(count)
                             ' player_number maps a member id to an index into man, and the text is
@@ -274,6 +277,7 @@ Partial Public Class Formpes2009
                             Me.ListView2.Items(count).SubItems.Add("")
                             Me.ListView2.Items(count).SubItems.Add("")
                         Next
+                        Me.ListView2.EndUpdate()
                     Case "edit nation", "nation edit players", "nation edit players +"
                         ' The nation list needs exactly one selected row. Otherwise the sub
                         ' returns before clearing, so the previous list and modifytype stay as
@@ -373,6 +377,7 @@ Partial Public Class Formpes2009
                         End Select
                         ' The row count follows the nation's member list rather than a fixed 32.
                         ' An empty list leaves only the headings.
+                        Me.ListView2.BeginUpdate()
                         For cycle_count = 0 To nation(userow(0)).menber_id.Length - 1
                             Me.ListView2.Items.Add(cycle_count)
                             ' This is the same id-to-man mapping as in the team list, with the
@@ -424,6 +429,7 @@ Partial Public Class Formpes2009
                             Me.ListView2.Items(cycle_count).SubItems.Add("")
                             Me.ListView2.Items(cycle_count).SubItems.Add("")
                         Next
+                        Me.ListView2.EndUpdate()
                     Case "ml team", "team ml players"
                         ' The league team list also needs exactly one selected row, and otherwise
                         ' returns with the old view intact.
@@ -467,6 +473,7 @@ Partial Public Class Formpes2009
                         End Select
                         ' Row count follows the team's member list. The Short counter limits it to
                         ' 32767 members.
+                        Me.ListView2.BeginUpdate()
                         For cycle_count2 = 0 To pes2010mlteam(userow(0)).menber_id.Length - 1
                             Me.ListView2.Items.Add(cycle_count2)
                             ' The name comes from mlman_number and pes2010mlman and is blanked
@@ -498,6 +505,7 @@ Partial Public Class Formpes2009
                             Me.ListView2.Items(cycle_count2).SubItems.Add("")
                             Me.ListView2.Items(cycle_count2).SubItems.Add("")
                         Next
+                        Me.ListView2.EndUpdate()
                 End Select
         End Select
 

@@ -249,6 +249,7 @@ Partial Public Class Formpes2009
 
                     ' The item index equals the team slot. The two empty subitems reserve cells
                     ' beyond the three declared columns.
+                    ListView1.BeginUpdate()
                     For i = 0 To 257
                         ListView1.Items.Add(i)
                         ListView1.Items(i).SubItems.Add(a.team(i).id)
@@ -256,6 +257,7 @@ Partial Public Class Formpes2009
                         ListView1.Items(i).SubItems.Add("")
                         ListView1.Items(i).SubItems.Add("")
                     Next
+                    ListView1.EndUpdate()
                     ' Slots 258..322 have no record in the block above. They get a zero-filled
                     ' 64-byte name buffer so that name_byte is set for every slot from 0 to 322.
                     For i = 258 To 322

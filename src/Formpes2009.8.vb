@@ -266,6 +266,7 @@ Partial Public Class Formpes2009
         End Select
         ' 192 clubs are listed. Column 0 holds the club index, which the edit handlers read back
         ' with Val.
+        ListView1.BeginUpdate()
         For i_ml = 0 To 191
             ListView1.Items.Add(i_ml)
             ListView1.Items(i_ml).SubItems.Add(mlclub(i_ml).fullname)
@@ -274,6 +275,7 @@ Partial Public Class Formpes2009
             ListView1.Items(i_ml).SubItems.Add("")
             ListView1.Items(i_ml).SubItems.Add("")
         Next
+        ListView1.EndUpdate()
     End Sub
 
     Private Sub 球队修改ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 球队修改ToolStripMenuItem.Click
@@ -326,6 +328,7 @@ Partial Public Class Formpes2009
         End Select
 
         ' Shows 32 squad slots of the first selected club only (userow(0)).
+        ListView2.BeginUpdate()
         For i_ml = 0 To 31
             ListView2.Items.Add(i_ml)
             ListView2.Items(i_ml).SubItems.Add(mlclub(userow(0)).id(i_ml))
@@ -346,6 +349,7 @@ Partial Public Class Formpes2009
             ListView2.Items(i_ml).SubItems.Add("")
             ListView2.Items(i_ml).SubItems.Add("")
         Next
+        ListView2.EndUpdate()
     End Sub
     Private Sub ML球员修改ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ML球员修改ToolStripMenuItem.Click
         Dim listview2_selectrow As Short

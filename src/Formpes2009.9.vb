@@ -109,6 +109,7 @@ Partial Public Class Formpes2009
 
                 ' a.mlclub must hold at least 322 entries, or this loop fails partway with some
                 ' rows already added.
+                ListView1.BeginUpdate()
                 For i = 0 To 321
                     ListView1.Items.Add(i)
                     ListView1.Items(i).SubItems.Add(a.mlclub(i).fullname)
@@ -117,6 +118,7 @@ Partial Public Class Formpes2009
                     ListView1.Items(i).SubItems.Add("")
                     ListView1.Items(i).SubItems.Add("")
                 Next
+                ListView1.EndUpdate()
 
         End Select
     End Sub
@@ -223,6 +225,7 @@ Partial Public Class Formpes2009
                 End Select
 
                 ' 1 + 6657 makes the last index 6658, giving 6659 rows in all.
+                ListView2.BeginUpdate()
                 For i = 0 To 1 + 6657
                     ' The item text is the row index. The suspension handler reads it back with
                     ' Val, so the text must stay a plain number.
@@ -279,6 +282,7 @@ Partial Public Class Formpes2009
 
 
                 Next
+                ListView2.EndUpdate()
             Case Is = "pes2010"
 
                 ' This branch stores "all edit players" in modifytype, not modifytype1 as the
@@ -366,6 +370,7 @@ Partial Public Class Formpes2009
                 End Select
 
                 ' 1 + 8156 makes the last index 8157, giving 8158 rows in all.
+                ListView2.BeginUpdate()
                 For i = 0 To 1 + 8156
                     ListView2.Items.Add(i)
                     ListView2.Items(i).SubItems.Add(a.man(i).name)
@@ -417,6 +422,7 @@ Partial Public Class Formpes2009
 
 
                 Next
+                ListView2.EndUpdate()
         End Select
     End Sub
 End Class

@@ -111,13 +111,9 @@ Public Class Formpes2009EditTests
         Ui.Run(Sub()
                    game_choice = "pes2010"
                    F.Show()
-                   F.ListView1.BeginUpdate()
-                   F.ListView2.BeginUpdate()
                    Choose(inf)
                    F.打开edit存档ToolStripMenuItem.PerformClick()
                    F.显示全体球员ToolStripMenuItem.PerformClick()
-                   F.ListView1.EndUpdate()
-                   F.ListView2.EndUpdate()                          ' Mono paints a list never laid out badly
                    F.ListView2.Focus()
                    F.ListView2.Items(0).Selected = True
                    F.Edit1aToolStripMenuItem.PerformClick()

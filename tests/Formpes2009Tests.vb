@@ -56,13 +56,6 @@ Public Class Formpes2009Tests
         End Get
     End Property
 
-    ''' <summary>Mono lays a shown ListView out again on every row added, which makes the
-    ''' 6659-row lists take minutes; inside BeginUpdate it doesn't.</summary>
-    Private Shared Sub Quick()
-        Formpes2009.ListView1.BeginUpdate()
-        Formpes2009.ListView2.BeginUpdate()
-    End Sub
-
     ''' <summary>What a pointer entering the item or a click on a column header raises.</summary>
     Private Shared Sub Raise(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
         target.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {e})
@@ -277,7 +270,6 @@ Public Class Formpes2009Tests
         Ui.Run(Sub()
                    game_choice = "pes2009"
                    Formpes2009.Show()
-                   Quick()
                    Choose(in09)
                    Formpes2009.打开edit存档ToolStripMenuItem.PerformClick()
                    Dim lv1 = Formpes2009.ListView1, lv2 = Formpes2009.ListView2
@@ -320,7 +312,6 @@ Public Class Formpes2009Tests
         Ui.Run(Sub()
                    game_choice = "pes2010"
                    Formpes2009.Show()
-                   Quick()
                    Choose(in10)
                    Formpes2009.打开edit存档ToolStripMenuItem.PerformClick()
                    Formpes2009.显示全体球员ToolStripMenuItem.PerformClick()
