@@ -368,7 +368,7 @@ Partial Public Class Formpes2009
     ''' from and with the same widths, then clears it.
     ''' </summary>
     Private Sub 内存写入ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 内存写入ToolStripMenuItem.Click
-        Dim i, j, k As Integer
+        Dim i, j, k As Integer, t As UInt32
         Dim bl As UInt32 = a.startaddr_bl
         If a.writetype.blman = 1 Then
             With a.blman
@@ -429,7 +429,8 @@ Partial Public Class Formpes2009
                         WriteProcessMemory(a.phandle, bl - 3498992 + i * 1232 + j * 32 + 128, .state(j), 1, 0)
                         WriteProcessMemory(a.phandle, bl - 3498992 + i * 1232 + j * 32 + 129, .physicalforce(j), 1, 0)
                         WriteProcessMemory(a.phandle, bl - 3498992 + i * 1232 + j * 32 + 130, .tire(j), 1, 0)
-                        WriteProcessMemory(a.phandle, bl - 3498992 + i * 1232 + j * 32 + 133, .compact(j) * 4, 1, 0)
+                        ReadProcessMemory(a.phandle, bl - 3498992 + i * 1232 + j * 32 + 133, t, 1, 0)
+                        WriteProcessMemory(a.phandle, bl - 3498992 + i * 1232 + j * 32 + 133, .compact(j) * 4 + t Mod 4, 1, 0)
                         WriteProcessMemory(a.phandle, bl - 3498992 + i * 1232 + j * 32 + 136, .wage(j), 2, 0)
                     Next
                 End With

@@ -26,6 +26,7 @@ Public Class Formpes2009EditTests
             g.WriteUInt32(S - 3498992 + 1232, 12345)
             g.Write(S - 2359296 + 1400, Encoding.Unicode.GetBytes("Hero"))
             g.Write(S + 16428 + 78, {200})                    ' attack 72 + GK
+            g.Write(S - 3498992 + 1232 + 133, {43})           ' club 1, slot 0: compact 10 above bits 3
             Ui.Run(Sub()
                        game_choice = "pes2009"
                        F.Show()
@@ -62,6 +63,7 @@ Public Class Formpes2009EditTests
             Assert.Equal(208, CInt(g.Read(S + 16428 + 78, 1)(0)))
             Assert.Equal("Neo" & New String(ChrW(0), 13), Encoding.Unicode.GetString(g.Read(S - 2359296 + 1400, 32)))
             Assert.Equal(500UI, g.ReadUInt32(S - 3498992 + 1232 + 2 * 32 + 136))
+            Assert.Equal(43, CInt(g.Read(S - 3498992 + 1232 + 133, 1)(0)))
         End Using
     End Sub
 
