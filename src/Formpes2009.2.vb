@@ -134,6 +134,7 @@ Partial Public Class Formpes2009
             Case False
                 listview.ListViewItemSorter = New ListViewItemComparer1(listview.Columns.Count)
         End Select
+        listview.ListViewItemSorter = Nothing
     End Sub
 
     Private Sub ListView1_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListView1.MouseDown

@@ -296,6 +296,9 @@ Public Class Formpes2009Tests
                    Dialogpes2009search_save.TextBox1.Text = "Alpha"
                    Dialogpes2009search_save.OK_Button.PerformClick()
                    Assert.Equal("Alpha", lv2.SelectedItems.Cast(Of ListViewItem).Single().SubItems(1).Text.TrimEnd(ChrW(0)))
+                   Raise(lv2, "OnColumnClick", New ColumnClickEventArgs(1))     ' a sort, then the list filled again
+                   Formpes2009.显示球队名ToolStripMenuItem.PerformClick()
+                   Assert.Equal(323, lv2.Items.Count)
                End Sub)
         Array.ForEach(Directory.GetFiles(dir), AddressOf File.Delete)  ' the folder stays: Mono's file dialog opens in the last one used
     End Sub
