@@ -142,9 +142,9 @@ Partial Public Class Formpes2009
                         ' below.
                         a.man(i).fitness_weak_foot_accuracy2 = a.man(i).weak_foot_frequency_consistancy1 \ 64 + 1
                         a.man(i).fitness = a.man(i).fitness_weak_foot_accuracy1 Mod 8 + 1
-                        a.man(i).weak_foot_accuracy = a.man(i).fitness_weak_foot_accuracy1 Mod 64 \ 8 + 1
+                        a.man(i).weak_foot_accuracy = (a.man(i).fitness_weak_foot_accuracy1 Mod 64) \ 8 + 1
                         a.man(i).weak_foot_frequency_consistancy2 = a.man(i).weak_foot_frequency_consistancy1 Mod 8 + 1
-                        a.man(i).weak_foot_frequency = a.man(i).weak_foot_frequency_consistancy1 Mod 64 \ 8 + 1
+                        a.man(i).weak_foot_frequency = (a.man(i).weak_foot_frequency_consistancy1 Mod 64) \ 8 + 1
                         a.man(i).consistancy = a.man(i).weak_foot_frequency_consistancy1 \ 64 + 1
                         a.man(i).specialability1 = a.savefile_byte(434 + i * 216)
                         a.man(i).specialability2 = a.savefile_byte(436 + i * 216)

@@ -75,6 +75,8 @@ Public Class Formpes2009EditTests
         BitConverter.GetBytes(1234UI).CopyTo(b, 288 + 3 * 216)
         Encoding.UTF8.GetBytes("Alpha").CopyTo(b, 338 + 3 * 216)
         b(406 + 3 * 216) = 200
+        b(432 + 3 * 216) = &H5A                              ' weak-foot frequency 4
+        b(433 + 3 * 216) = &H5A                              ' weak-foot accuracy 4
         BitConverter.GetBytes(5US).CopyTo(b, 1568432 + 2 * 576)
         BitConverter.GetBytes(1234UI).CopyTo(b, 1438848 + 2 * 128)
         Dim inf = Path.Combine(dir, "PES2009_EDIT01.bin")
@@ -86,6 +88,7 @@ Public Class Formpes2009EditTests
                    F.打开edit存档ToolStripMenuItem.PerformClick()
                    F.ListView1.Items(2).Selected = True
                    F.成员修改ToolStripMenuItem1.PerformClick()
+                   Assert.Equal({"4", "4"}, {F.ListView2.Items(0).SubItems(30).Text, F.ListView2.Items(0).SubItems(31).Text})
                    F.ListView2.Items(0).Selected = True
                    F.修改球员ToolStripMenuItem.PerformClick()
                    F.a.modifiedman.attack = 80
@@ -98,6 +101,7 @@ Public Class Formpes2009EditTests
                End Sub)
         Dim o = File.ReadAllBytes(Path.Combine(dir, "out.bin"))
         Assert.Equal(208, CInt(o(406 + 3 * 216)))
+        Assert.Equal({&H5A, &H5A}, {CInt(o(432 + 3 * 216)), CInt(o(433 + 3 * 216))})
         Array.ForEach(Directory.GetFiles(dir), AddressOf File.Delete)
     End Sub
     <Fact>
