@@ -226,7 +226,7 @@ Partial Public Class Formpes2009
         End If
     End Sub
     ''' <summary>
-    ''' Shows the menu set for the chosen game. In pes2010 list edit modes, copy and paste are
+    ''' Shows the menu set for the chosen game. In the player list modes, copy and paste are
     ''' enabled only when ListView2 has a selection.
     ''' </summary>
     Private Sub 编辑ToolStripMenuItem_MouseEnter(sender As Object, e As EventArgs) Handles 编辑ToolStripMenuItem.MouseEnter
@@ -235,6 +235,9 @@ Partial Public Class Formpes2009
             Case "pes2009"
                 BL信息ToolStripMenuItem.Visible = True : ML球队信息ToolStripMenuItem.Visible = True : ML其他信息ToolStripMenuItem.Visible = True : ML初始资金ToolStripMenuItem.Visible = True : 显示球队名ToolStripMenuItem.Visible = True
                 BLToolStripMenuItem.Visible = False : 显示球队ToolStripMenuItem.Visible = False : 显示国籍ToolStripMenuItem.Visible = False : MLToolStripMenuItem.Visible = False
+                If (a.modifytype1 = "all players" Or a.modifytype1 = "team players") AndAlso ListView2.Focus = True Then
+                    If ListView2.SelectedItems.Count > 0 Then 复制ToolStripMenuItem.Enabled = True : 粘贴ToolStripMenuItem.Enabled = True Else 复制ToolStripMenuItem.Enabled = False : 粘贴ToolStripMenuItem.Enabled = False
+                End If
             Case "pes2010"
                 BL信息ToolStripMenuItem.Visible = False : ML球队信息ToolStripMenuItem.Visible = False : ML其他信息ToolStripMenuItem.Visible = False : ML初始资金ToolStripMenuItem.Visible = False : 显示球队名ToolStripMenuItem.Visible = False
                 BLToolStripMenuItem.Visible = True : 显示球队ToolStripMenuItem.Visible = True : 显示国籍ToolStripMenuItem.Visible = True : MLToolStripMenuItem.Visible = True

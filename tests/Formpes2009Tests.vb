@@ -335,6 +335,32 @@ Public Class Formpes2009Tests
     End Sub
 
     <Fact>
+    Public Sub Pes2009_copy_and_paste_a_player()
+        Dim dir = TempDir()
+        Dim in09 = Edit2009(dir)
+        Dim b = File.ReadAllBytes(in09)
+        BitConverter.GetBytes(99UI).CopyTo(b, 288 + 5 * 216)       ' player 5, the target
+        File.WriteAllBytes(in09, b)
+        Ui.Run(Sub()
+                   game_choice = "pes2009"
+                   Formpes2009.Show()
+                   Choose(in09)
+                   Formpes2009.打开edit存档ToolStripMenuItem.PerformClick()
+                   Formpes2009.显示全体球员ToolStripMenuItem.PerformClick()
+                   Dim lv2 = Formpes2009.ListView2
+                   lv2.Items(3).Selected = True
+                   Raise(Formpes2009.编辑ToolStripMenuItem, "OnMouseEnter", EventArgs.Empty)
+                   Formpes2009.复制ToolStripMenuItem.PerformClick()
+                   lv2.Items(3).Selected = False
+                   lv2.Items(5).Selected = True
+                   Formpes2009.粘贴ToolStripMenuItem.PerformClick()
+                   Assert.Equal("Alpha", Formpes2009.a.man(5).name.TrimEnd(ChrW(0)))
+                   Assert.Equal(99UI, Formpes2009.a.man(5).id)
+               End Sub)
+        Array.ForEach(Directory.GetFiles(dir), AddressOf File.Delete)  ' the folder stays: Mono's file dialog opens in the last one used
+    End Sub
+
+    <Fact>
     Public Sub English_menu_switches_the_language()
         Ui.Run(Sub()
                    game_choice = "pes2009"
