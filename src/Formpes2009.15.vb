@@ -161,9 +161,11 @@ Partial Public Class Formpes2009
         End If
     End Sub
 
-    ''' <summary>Shows player m's name and abilities in ListView2 row r, in the columns the player lists fill.</summary>
+    ''' <summary>Shows player m's name and abilities in the ListView2 row whose first column shows
+    ''' r (row r until a sort or a search moves the rows), in the columns the player lists fill.</summary>
     Private Sub show_man(ByVal r As Integer, ByVal m As Classpessave.man1)
-        If r >= ListView2.Items.Count Then Exit Sub
+        If r < ListView2.Items.Count AndAlso ListView2.Items(r).Text <> CStr(r) Then r = ListView2.Items.IndexOf(ListView2.FindItemWithText(r, False, 0, False))
+        If r < 0 Or r >= ListView2.Items.Count Then Exit Sub
         ListView2.Items(r).SubItems(1).Text = m.name
         ListView2.Items(r).SubItems(3).Text = m.attack
         ListView2.Items(r).SubItems(4).Text = m.defence

@@ -295,7 +295,14 @@ Public Class Formpes2009Tests
                    Dialogpes2009search_save.ComboBoxarea.SelectedIndex = 0
                    Dialogpes2009search_save.TextBox1.Text = "Alpha"
                    Dialogpes2009search_save.OK_Button.PerformClick()
-                   Assert.Equal("Alpha", lv2.SelectedItems.Cast(Of ListViewItem).Single().SubItems(1).Text.TrimEnd(ChrW(0)))
+                   Dim alpha = lv2.SelectedItems.Cast(Of ListViewItem).Single()
+                   Assert.Equal("Alpha", alpha.SubItems(1).Text.TrimEnd(ChrW(0)))
+                   Formpes2009.修改球员ToolStripMenuItem.PerformClick()           ' the search moved Alpha's row
+                   Formpes2009.a.modifiedman.attack = 90
+                   Formpes2009.a.saveman_b.man_attack_b = True
+                   Global.bellera.My.MyProject.Forms.Dialogpes2009saveplayer.OK_Button.PerformClick()
+                   Ui.WaitFor(Function() Formpes2009.a.savetype.players_ability = 1)
+                   Assert.Equal("90", alpha.SubItems(3).Text)
                    Raise(lv2, "OnColumnClick", New ColumnClickEventArgs(1))     ' a sort, then the list filled again
                    Formpes2009.显示球队名ToolStripMenuItem.PerformClick()
                    Assert.Equal(323, lv2.Items.Count)
