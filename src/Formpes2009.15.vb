@@ -155,6 +155,8 @@ Partial Public Class Formpes2009
                     If a.team_b.name0_b Then .name0 = a.modifiedteam.name0 : .name0_byte = Encoding.UTF8.GetBytes(.name0)
                     If a.team_b.abbreviate_b Then .abbreviate = a.modifiedteam.abbreviate : .abbreviate_byte = Encoding.ASCII.GetBytes(.abbreviate.PadRight(3, Chr(0)))
                     If a.team_b.abbreviate0_b Then .abbreviate0 = a.modifiedteam.abbreviate0 : .abbreviate0_byte = Encoding.ASCII.GetBytes(.abbreviate0.PadRight(3, Chr(0)))
+                    Dim row As ListViewItem = If(ListView2.Items.Count > 0, ListView2.FindItemWithText(a.userow1(i), False, 0, False), Nothing)
+                    If row IsNot Nothing Then row.SubItems(1).Text = .name : row.SubItems(2).Text = .abbreviate : row.SubItems(3).Text = .name0 : row.SubItems(4).Text = .abbreviate0
                 End With
             Next
             a.savetype.teamname = 1

@@ -368,6 +368,27 @@ Public Class Formpes2009Tests
     End Sub
 
     <Fact>
+    Public Sub Team_name_edit_shows_in_the_list()
+        Dim dir = TempDir()
+        Dim in09 = Edit2009(dir)
+        Ui.Run(Sub()
+                   game_choice = "pes2009"
+                   Formpes2009.Show()
+                   Choose(in09)
+                   Formpes2009.打开edit存档ToolStripMenuItem.PerformClick()
+                   Formpes2009.显示球队名ToolStripMenuItem.PerformClick()
+                   Formpes2009.ListView2.Items(2).Selected = True
+                   Formpes2009.队名修改ToolStripMenuItem.PerformClick()
+                   Formpes2009.a_teamname.u_teamname_team = "Team Z"
+                   Formpes2009.a.team_b.name_b = True
+                   Global.bellera.My.MyProject.Forms.Dialogpes2009teamname.OK_Button.PerformClick()
+                   Ui.WaitFor(Function() Formpes2009.a.savetype.teamname = 1)
+                   Assert.Equal("Team Z", Formpes2009.ListView2.Items(2).SubItems(1).Text)
+               End Sub)
+        Array.ForEach(Directory.GetFiles(dir), AddressOf File.Delete)  ' the folder stays: Mono's file dialog opens in the last one used
+    End Sub
+
+    <Fact>
     Public Sub English_menu_switches_the_language()
         Ui.Run(Sub()
                    game_choice = "pes2009"
