@@ -83,6 +83,7 @@ Public Class Dialogpes2010_card
         ' so types other than "blman" and the edit player modes still get a zero-filled array for the
         ' tick loop.
         ReDim Formpes2009.a.modifiedman.player_index(41)
+        Formpes2009.a.man_b = New Classpessave.man1_b
         Select Case Formpes2009.a.modifytype
             Case "blman"
                 ' From here the array read and written is the one on blman, and it must hold at

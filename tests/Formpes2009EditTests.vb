@@ -129,6 +129,11 @@ Public Class Formpes2009EditTests
                    Ui.WaitFor(Function() F.a.writetype.alleditman = 1)
                    Assert.Equal(208UI, F.a.man(0).lp(118))
                    Assert.Equal("80", F.ListView2.Items(0).SubItems(3).Text)
+                   F.ListView2.Items(1).Selected = True
+                   F.Edit2aToolStripMenuItem.PerformClick()                 ' 技能卡 on players 0 and 1
+                   Global.bellera.My.MyProject.Forms.Dialogpes2010_card.OK_Button.PerformClick()
+                   Ui.WaitFor(Function() F.a.writetype.alleditman = 1)
+                   Assert.Equal("0", F.ListView2.Items(1).SubItems(3).Text)
                    Choose(Path.Combine(dir, "out.bin"))
                    F.保存edit存档ToolStripMenuItem.PerformClick()
                End Sub)
