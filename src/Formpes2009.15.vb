@@ -87,6 +87,7 @@ Partial Public Class Formpes2009
             For i = 0 To a.userow1.Length - 1
                 show_man(a.userow1(i), a.man(a.userow3(0, i)))
             Next
+            If a.writetype.alleditman_add = 2 Then a.modifytype = Replace(a.modifytype, " +", "")
             a.writetype.alleditman = If(a.writetype.alleditman = 2, 1, a.writetype.alleditman)
             a.writetype.teameditman = If(a.writetype.teameditman = 2, 1, a.writetype.teameditman)
             a.writetype.nationeditman = If(a.writetype.nationeditman = 2, 1, a.writetype.nationeditman)

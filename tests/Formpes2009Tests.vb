@@ -389,6 +389,27 @@ Public Class Formpes2009Tests
     End Sub
 
     <Fact>
+    Public Sub Group_increase_returns_the_list_to_its_plain_mode()
+        Dim dir = TempDir()
+        Dim in10 = Edit2010(dir)
+        Ui.Run(Sub()
+                   game_choice = "pes2010"
+                   Formpes2009.Show()
+                   Choose(in10)
+                   Formpes2009.打开edit存档ToolStripMenuItem.PerformClick()
+                   Formpes2009.显示全体球员ToolStripMenuItem.PerformClick()
+                   Formpes2009.ListView2.Items(0).Selected = True
+                   Formpes2009.Edit3aToolStripMenuItem.PerformClick()            ' 集体加数
+                   Formpes2009.a_man_add.u_man_attack = 5
+                   Global.bellera.My.MyProject.Forms.Dialogpes2010.OK_Button.PerformClick()
+                   Ui.WaitFor(Function() Formpes2009.a.writetype.alleditman_add = 1)
+                   Raise(Formpes2009.编辑ToolStripMenuItem, "OnMouseEnter", EventArgs.Empty)
+                   Assert.True(Formpes2009.复制ToolStripMenuItem.Enabled)
+               End Sub)
+        Array.ForEach(Directory.GetFiles(dir), AddressOf File.Delete)  ' the folder stays: Mono's file dialog opens in the last one used
+    End Sub
+
+    <Fact>
     Public Sub English_menu_switches_the_language()
         Ui.Run(Sub()
                    game_choice = "pes2009"
