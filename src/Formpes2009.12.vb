@@ -124,10 +124,11 @@ Partial Public Class Formpes2009
                                 a.savefile2_byte(416 + a.userow2(i) * 220 + j) = a.copyman_byte(i, j)
                             Next
                             a.man(a.userow2(i)) = a.copyman(i)
-                            a.man(a.userow2(i)).lp(0) = a.copyman(i).id Mod 256
-                            a.man(a.userow2(i)).lp(1) = (a.copyman(i).id Mod 65536) \ 256
-                            a.man(a.userow2(i)).lp(2) = a.copyman(i).id \ 65536 Mod 256
-                            a.man(a.userow2(i)).lp(3) = a.copyman(i).id \ 16777216
+                            a.man(a.userow2(i)).lp = a.copyman(i).lp.Clone()
+                            a.man(a.userow2(i)).lp(0) = a.id_old(i) Mod 256
+                            a.man(a.userow2(i)).lp(1) = (a.id_old(i) Mod 65536) \ 256
+                            a.man(a.userow2(i)).lp(2) = a.id_old(i) \ 65536 Mod 256
+                            a.man(a.userow2(i)).lp(3) = a.id_old(i) \ 16777216
                             a.man(a.userow2(i)).id = a.id_old(i)
                             ListView2.Items(ListView2.SelectedItems(i).Index).SubItems(1).Text = a.copyman(i).name
                             ListView2.Items(ListView2.SelectedItems(i).Index).SubItems(3).Text = a.copyman(i).attack

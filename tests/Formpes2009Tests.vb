@@ -337,7 +337,17 @@ Public Class Formpes2009Tests
                    Assert.Equal("Gamma", Encoding.UTF8.GetString(f, 416 + 220 + 50, 5))
                    Assert.Equal(400UI, BitConverter.ToUInt32(f, 416 + 220))
                    Assert.Equal("Gamma", lv2.Items(1).SubItems(1).Text.TrimEnd(ChrW(0)))
+                   Formpes2009.Edit1aToolStripMenuItem.PerformClick()           ' then Delta's attack is edited and the file saved
+                   Formpes2009.a_2010man.u_man_attack = 80
+                   Formpes2009.a.man_b.man_attack_b = True
+                   Global.bellera.My.MyProject.Forms.Dialogpes2010.OK_Button.PerformClick()
+                   Ui.WaitFor(Function() Formpes2009.a.writetype.alleditman = 1)
+                   Choose(Path.Combine(dir, "out.bin"))
+                   Formpes2009.保存edit存档ToolStripMenuItem.PerformClick()
                End Sub)
+        Dim o = File.ReadAllBytes(Path.Combine(dir, "out.bin"))
+        Assert.Equal(400UI, BitConverter.ToUInt32(o, 416 + 220))
+        Assert.Equal(0, CInt(o(416 + 440 + 118)))                        ' Gamma's attack
         Array.ForEach(Directory.GetFiles(dir), AddressOf File.Delete)  ' the folder stays: Mono's file dialog opens in the last one used
     End Sub
 
