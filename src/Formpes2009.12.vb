@@ -124,10 +124,11 @@ Partial Public Class Formpes2009
                                 a.savefile2_byte(416 + a.userow2(i) * 220 + j) = a.copyman_byte(i, j)
                             Next
                             a.man(a.userow2(i)) = a.copyman(i)
-                            a.man(a.userow2(i)).lp(0) = a.copyman(i).id Mod 256
-                            a.man(a.userow2(i)).lp(1) = (a.copyman(i).id Mod 65536) \ 256
-                            a.man(a.userow2(i)).lp(2) = a.copyman(i).id \ 65536 Mod 256
-                            a.man(a.userow2(i)).lp(3) = a.copyman(i).id \ 16777216
+                            a.man(a.userow2(i)).lp = a.copyman(i).lp.Clone()
+                            a.man(a.userow2(i)).lp(0) = a.id_old(i) Mod 256
+                            a.man(a.userow2(i)).lp(1) = (a.id_old(i) Mod 65536) \ 256
+                            a.man(a.userow2(i)).lp(2) = a.id_old(i) \ 65536 Mod 256
+                            a.man(a.userow2(i)).lp(3) = a.id_old(i) \ 16777216
                             a.man(a.userow2(i)).id = a.id_old(i)
                             ListView2.Items(ListView2.SelectedItems(i).Index).SubItems(1).Text = a.copyman(i).name
                             ListView2.Items(ListView2.SelectedItems(i).Index).SubItems(3).Text = a.copyman(i).attack
@@ -214,6 +215,7 @@ Partial Public Class Formpes2009
                 ListView2.Columns.Add("Unhappy", 80)
         End Select
 
+        ListView2.BeginUpdate()
         For i = 0 To 8159
             ListView2.Items.Add(CStr(i))
             If a.mlman_number.ContainsKey(a.pes2010mlteam_menber(i).menber_id) Then
@@ -240,6 +242,7 @@ Partial Public Class Formpes2009
             ListView2.Items(i).SubItems.Add("")
             ListView2.Items(i).SubItems.Add("")
         Next
+        ListView2.EndUpdate()
     End Sub
 
     Private Sub 显示球队ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 显示球队ToolStripMenuItem1.Click
@@ -259,6 +262,7 @@ Partial Public Class Formpes2009
                 ListView1.Columns.Add("Team", 150)
         End Select
 
+        ListView1.BeginUpdate()
         For i = 0 To 170
             ListView1.Items.Add(CStr(i))
             ListView1.Items(i).SubItems.Add(a.pes2010mlteam(i).id)
@@ -266,6 +270,7 @@ Partial Public Class Formpes2009
             ListView1.Items(i).SubItems.Add("")
             ListView1.Items(i).SubItems.Add("")
         Next
+        ListView1.EndUpdate()
     End Sub
 
 End Class

@@ -87,6 +87,7 @@ Partial Public Class Formpes2009
             For i = 0 To a.userow1.Length - 1
                 show_man(a.userow1(i), a.man(a.userow3(0, i)))
             Next
+            If a.writetype.alleditman_add = 2 Then a.modifytype = Replace(a.modifytype, " +", "")
             a.writetype.alleditman = If(a.writetype.alleditman = 2, 1, a.writetype.alleditman)
             a.writetype.teameditman = If(a.writetype.teameditman = 2, 1, a.writetype.teameditman)
             a.writetype.nationeditman = If(a.writetype.nationeditman = 2, 1, a.writetype.nationeditman)
@@ -155,15 +156,19 @@ Partial Public Class Formpes2009
                     If a.team_b.name0_b Then .name0 = a.modifiedteam.name0 : .name0_byte = Encoding.UTF8.GetBytes(.name0)
                     If a.team_b.abbreviate_b Then .abbreviate = a.modifiedteam.abbreviate : .abbreviate_byte = Encoding.ASCII.GetBytes(.abbreviate.PadRight(3, Chr(0)))
                     If a.team_b.abbreviate0_b Then .abbreviate0 = a.modifiedteam.abbreviate0 : .abbreviate0_byte = Encoding.ASCII.GetBytes(.abbreviate0.PadRight(3, Chr(0)))
+                    Dim row As ListViewItem = If(ListView2.Items.Count > 0, ListView2.FindItemWithText(a.userow1(i), False, 0, False), Nothing)
+                    If row IsNot Nothing Then row.SubItems(1).Text = .name : row.SubItems(2).Text = .abbreviate : row.SubItems(3).Text = .name0 : row.SubItems(4).Text = .abbreviate0
                 End With
             Next
             a.savetype.teamname = 1
         End If
     End Sub
 
-    ''' <summary>Shows player m's name and abilities in ListView2 row r, in the columns the player lists fill.</summary>
+    ''' <summary>Shows player m's name and abilities in the ListView2 row whose first column shows
+    ''' r (row r until a sort or a search moves the rows), in the columns the player lists fill.</summary>
     Private Sub show_man(ByVal r As Integer, ByVal m As Classpessave.man1)
-        If r >= ListView2.Items.Count Then Exit Sub
+        If r < ListView2.Items.Count AndAlso ListView2.Items(r).Text <> CStr(r) Then r = ListView2.Items.IndexOf(ListView2.FindItemWithText(r, False, 0, False))
+        If r < 0 Or r >= ListView2.Items.Count Then Exit Sub
         ListView2.Items(r).SubItems(1).Text = m.name
         ListView2.Items(r).SubItems(3).Text = m.attack
         ListView2.Items(r).SubItems(4).Text = m.defence
@@ -368,7 +373,7 @@ Partial Public Class Formpes2009
     ''' from and with the same widths, then clears it.
     ''' </summary>
     Private Sub 内存写入ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 内存写入ToolStripMenuItem.Click
-        Dim i, j, k As Integer
+        Dim i, j, k As Integer, t As UInt32
         Dim bl As UInt32 = a.startaddr_bl
         If a.writetype.blman = 1 Then
             With a.blman
@@ -429,7 +434,8 @@ Partial Public Class Formpes2009
                         WriteProcessMemory(a.phandle, bl - 3498992 + i * 1232 + j * 32 + 128, .state(j), 1, 0)
                         WriteProcessMemory(a.phandle, bl - 3498992 + i * 1232 + j * 32 + 129, .physicalforce(j), 1, 0)
                         WriteProcessMemory(a.phandle, bl - 3498992 + i * 1232 + j * 32 + 130, .tire(j), 1, 0)
-                        WriteProcessMemory(a.phandle, bl - 3498992 + i * 1232 + j * 32 + 133, .compact(j) * 4, 1, 0)
+                        ReadProcessMemory(a.phandle, bl - 3498992 + i * 1232 + j * 32 + 133, t, 1, 0)
+                        WriteProcessMemory(a.phandle, bl - 3498992 + i * 1232 + j * 32 + 133, .compact(j) * 4 + t Mod 4, 1, 0)
                         WriteProcessMemory(a.phandle, bl - 3498992 + i * 1232 + j * 32 + 136, .wage(j), 2, 0)
                     Next
                 End With

@@ -226,7 +226,7 @@ Partial Public Class Formpes2009
         End If
     End Sub
     ''' <summary>
-    ''' Shows the menu set for the chosen game. In pes2010 list edit modes, copy and paste are
+    ''' Shows the menu set for the chosen game. In the player list modes, copy and paste are
     ''' enabled only when ListView2 has a selection.
     ''' </summary>
     Private Sub 编辑ToolStripMenuItem_MouseEnter(sender As Object, e As EventArgs) Handles 编辑ToolStripMenuItem.MouseEnter
@@ -235,6 +235,9 @@ Partial Public Class Formpes2009
             Case "pes2009"
                 BL信息ToolStripMenuItem.Visible = True : ML球队信息ToolStripMenuItem.Visible = True : ML其他信息ToolStripMenuItem.Visible = True : ML初始资金ToolStripMenuItem.Visible = True : 显示球队名ToolStripMenuItem.Visible = True
                 BLToolStripMenuItem.Visible = False : 显示球队ToolStripMenuItem.Visible = False : 显示国籍ToolStripMenuItem.Visible = False : MLToolStripMenuItem.Visible = False
+                If (a.modifytype1 = "all players" Or a.modifytype1 = "team players") AndAlso ListView2.Focus = True Then
+                    If ListView2.SelectedItems.Count > 0 Then 复制ToolStripMenuItem.Enabled = True : 粘贴ToolStripMenuItem.Enabled = True Else 复制ToolStripMenuItem.Enabled = False : 粘贴ToolStripMenuItem.Enabled = False
+                End If
             Case "pes2010"
                 BL信息ToolStripMenuItem.Visible = False : ML球队信息ToolStripMenuItem.Visible = False : ML其他信息ToolStripMenuItem.Visible = False : ML初始资金ToolStripMenuItem.Visible = False : 显示球队名ToolStripMenuItem.Visible = False
                 BLToolStripMenuItem.Visible = True : 显示球队ToolStripMenuItem.Visible = True : 显示国籍ToolStripMenuItem.Visible = True : MLToolStripMenuItem.Visible = True
@@ -266,6 +269,7 @@ Partial Public Class Formpes2009
         End Select
         ' 192 clubs are listed. Column 0 holds the club index, which the edit handlers read back
         ' with Val.
+        ListView1.BeginUpdate()
         For i_ml = 0 To 191
             ListView1.Items.Add(i_ml)
             ListView1.Items(i_ml).SubItems.Add(mlclub(i_ml).fullname)
@@ -274,6 +278,7 @@ Partial Public Class Formpes2009
             ListView1.Items(i_ml).SubItems.Add("")
             ListView1.Items(i_ml).SubItems.Add("")
         Next
+        ListView1.EndUpdate()
     End Sub
 
     Private Sub 球队修改ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 球队修改ToolStripMenuItem.Click
@@ -326,6 +331,7 @@ Partial Public Class Formpes2009
         End Select
 
         ' Shows 32 squad slots of the first selected club only (userow(0)).
+        ListView2.BeginUpdate()
         For i_ml = 0 To 31
             ListView2.Items.Add(i_ml)
             ListView2.Items(i_ml).SubItems.Add(mlclub(userow(0)).id(i_ml))
@@ -346,6 +352,7 @@ Partial Public Class Formpes2009
             ListView2.Items(i_ml).SubItems.Add("")
             ListView2.Items(i_ml).SubItems.Add("")
         Next
+        ListView2.EndUpdate()
     End Sub
     Private Sub ML球员修改ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ML球员修改ToolStripMenuItem.Click
         Dim listview2_selectrow As Short

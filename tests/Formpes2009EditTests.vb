@@ -26,6 +26,7 @@ Public Class Formpes2009EditTests
             g.WriteUInt32(S - 3498992 + 1232, 12345)
             g.Write(S - 2359296 + 1400, Encoding.Unicode.GetBytes("Hero"))
             g.Write(S + 16428 + 78, {200})                    ' attack 72 + GK
+            g.Write(S - 3498992 + 1232 + 133, {43})           ' club 1, slot 0: compact 10 above bits 3
             Ui.Run(Sub()
                        game_choice = "pes2009"
                        F.Show()
@@ -62,6 +63,7 @@ Public Class Formpes2009EditTests
             Assert.Equal(208, CInt(g.Read(S + 16428 + 78, 1)(0)))
             Assert.Equal("Neo" & New String(ChrW(0), 13), Encoding.Unicode.GetString(g.Read(S - 2359296 + 1400, 32)))
             Assert.Equal(500UI, g.ReadUInt32(S - 3498992 + 1232 + 2 * 32 + 136))
+            Assert.Equal(43, CInt(g.Read(S - 3498992 + 1232 + 133, 1)(0)))
         End Using
     End Sub
 
@@ -73,6 +75,8 @@ Public Class Formpes2009EditTests
         BitConverter.GetBytes(1234UI).CopyTo(b, 288 + 3 * 216)
         Encoding.UTF8.GetBytes("Alpha").CopyTo(b, 338 + 3 * 216)
         b(406 + 3 * 216) = 200
+        b(432 + 3 * 216) = &H5A                              ' weak-foot frequency 4
+        b(433 + 3 * 216) = &H5A                              ' weak-foot accuracy 4
         BitConverter.GetBytes(5US).CopyTo(b, 1568432 + 2 * 576)
         BitConverter.GetBytes(1234UI).CopyTo(b, 1438848 + 2 * 128)
         Dim inf = Path.Combine(dir, "PES2009_EDIT01.bin")
@@ -84,6 +88,7 @@ Public Class Formpes2009EditTests
                    F.打开edit存档ToolStripMenuItem.PerformClick()
                    F.ListView1.Items(2).Selected = True
                    F.成员修改ToolStripMenuItem1.PerformClick()
+                   Assert.Equal({"4", "4"}, {F.ListView2.Items(0).SubItems(30).Text, F.ListView2.Items(0).SubItems(31).Text})
                    F.ListView2.Items(0).Selected = True
                    F.修改球员ToolStripMenuItem.PerformClick()
                    F.a.modifiedman.attack = 80
@@ -96,6 +101,7 @@ Public Class Formpes2009EditTests
                End Sub)
         Dim o = File.ReadAllBytes(Path.Combine(dir, "out.bin"))
         Assert.Equal(208, CInt(o(406 + 3 * 216)))
+        Assert.Equal({&H5A, &H5A}, {CInt(o(432 + 3 * 216)), CInt(o(433 + 3 * 216))})
         Array.ForEach(Directory.GetFiles(dir), AddressOf File.Delete)
     End Sub
     <Fact>
@@ -111,13 +117,9 @@ Public Class Formpes2009EditTests
         Ui.Run(Sub()
                    game_choice = "pes2010"
                    F.Show()
-                   F.ListView1.BeginUpdate()
-                   F.ListView2.BeginUpdate()
                    Choose(inf)
                    F.打开edit存档ToolStripMenuItem.PerformClick()
                    F.显示全体球员ToolStripMenuItem.PerformClick()
-                   F.ListView1.EndUpdate()
-                   F.ListView2.EndUpdate()                          ' Mono paints a list never laid out badly
                    F.ListView2.Focus()
                    F.ListView2.Items(0).Selected = True
                    F.Edit1aToolStripMenuItem.PerformClick()
@@ -127,6 +129,11 @@ Public Class Formpes2009EditTests
                    Ui.WaitFor(Function() F.a.writetype.alleditman = 1)
                    Assert.Equal(208UI, F.a.man(0).lp(118))
                    Assert.Equal("80", F.ListView2.Items(0).SubItems(3).Text)
+                   F.ListView2.Items(1).Selected = True
+                   F.Edit2aToolStripMenuItem.PerformClick()                 ' 技能卡 on players 0 and 1
+                   Global.bellera.My.MyProject.Forms.Dialogpes2010_card.OK_Button.PerformClick()
+                   Ui.WaitFor(Function() F.a.writetype.alleditman = 1)
+                   Assert.Equal("0", F.ListView2.Items(1).SubItems(3).Text)
                    Choose(Path.Combine(dir, "out.bin"))
                    F.保存edit存档ToolStripMenuItem.PerformClick()
                End Sub)

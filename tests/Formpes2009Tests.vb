@@ -56,13 +56,6 @@ Public Class Formpes2009Tests
         End Get
     End Property
 
-    ''' <summary>Mono lays a shown ListView out again on every row added, which makes the
-    ''' 6659-row lists take minutes; inside BeginUpdate it doesn't.</summary>
-    Private Shared Sub Quick()
-        Formpes2009.ListView1.BeginUpdate()
-        Formpes2009.ListView2.BeginUpdate()
-    End Sub
-
     ''' <summary>What a pointer entering the item or a click on a column header raises.</summary>
     Private Shared Sub Raise(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
         target.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {e})
@@ -277,7 +270,6 @@ Public Class Formpes2009Tests
         Ui.Run(Sub()
                    game_choice = "pes2009"
                    Formpes2009.Show()
-                   Quick()
                    Choose(in09)
                    Formpes2009.打开edit存档ToolStripMenuItem.PerformClick()
                    Dim lv1 = Formpes2009.ListView1, lv2 = Formpes2009.ListView2
@@ -303,7 +295,17 @@ Public Class Formpes2009Tests
                    Dialogpes2009search_save.ComboBoxarea.SelectedIndex = 0
                    Dialogpes2009search_save.TextBox1.Text = "Alpha"
                    Dialogpes2009search_save.OK_Button.PerformClick()
-                   Assert.Equal("Alpha", lv2.SelectedItems.Cast(Of ListViewItem).Single().SubItems(1).Text.TrimEnd(ChrW(0)))
+                   Dim alpha = lv2.SelectedItems.Cast(Of ListViewItem).Single()
+                   Assert.Equal("Alpha", alpha.SubItems(1).Text.TrimEnd(ChrW(0)))
+                   Formpes2009.修改球员ToolStripMenuItem.PerformClick()           ' the search moved Alpha's row
+                   Formpes2009.a.modifiedman.attack = 90
+                   Formpes2009.a.saveman_b.man_attack_b = True
+                   Global.bellera.My.MyProject.Forms.Dialogpes2009saveplayer.OK_Button.PerformClick()
+                   Ui.WaitFor(Function() Formpes2009.a.savetype.players_ability = 1)
+                   Assert.Equal("90", alpha.SubItems(3).Text)
+                   Raise(lv2, "OnColumnClick", New ColumnClickEventArgs(1))     ' a sort, then the list filled again
+                   Formpes2009.显示球队名ToolStripMenuItem.PerformClick()
+                   Assert.Equal(323, lv2.Items.Count)
                End Sub)
         Array.ForEach(Directory.GetFiles(dir), AddressOf File.Delete)  ' the folder stays: Mono's file dialog opens in the last one used
     End Sub
@@ -320,7 +322,6 @@ Public Class Formpes2009Tests
         Ui.Run(Sub()
                    game_choice = "pes2010"
                    Formpes2009.Show()
-                   Quick()
                    Choose(in10)
                    Formpes2009.打开edit存档ToolStripMenuItem.PerformClick()
                    Formpes2009.显示全体球员ToolStripMenuItem.PerformClick()
@@ -336,6 +337,84 @@ Public Class Formpes2009Tests
                    Assert.Equal("Gamma", Encoding.UTF8.GetString(f, 416 + 220 + 50, 5))
                    Assert.Equal(400UI, BitConverter.ToUInt32(f, 416 + 220))
                    Assert.Equal("Gamma", lv2.Items(1).SubItems(1).Text.TrimEnd(ChrW(0)))
+                   Formpes2009.Edit1aToolStripMenuItem.PerformClick()           ' then Delta's attack is edited and the file saved
+                   Formpes2009.a_2010man.u_man_attack = 80
+                   Formpes2009.a.man_b.man_attack_b = True
+                   Global.bellera.My.MyProject.Forms.Dialogpes2010.OK_Button.PerformClick()
+                   Ui.WaitFor(Function() Formpes2009.a.writetype.alleditman = 1)
+                   Choose(Path.Combine(dir, "out.bin"))
+                   Formpes2009.保存edit存档ToolStripMenuItem.PerformClick()
+               End Sub)
+        Dim o = File.ReadAllBytes(Path.Combine(dir, "out.bin"))
+        Assert.Equal(400UI, BitConverter.ToUInt32(o, 416 + 220))
+        Assert.Equal(0, CInt(o(416 + 440 + 118)))                        ' Gamma's attack
+        Array.ForEach(Directory.GetFiles(dir), AddressOf File.Delete)  ' the folder stays: Mono's file dialog opens in the last one used
+    End Sub
+
+    <Fact>
+    Public Sub Pes2009_copy_and_paste_a_player()
+        Dim dir = TempDir()
+        Dim in09 = Edit2009(dir)
+        Dim b = File.ReadAllBytes(in09)
+        BitConverter.GetBytes(99UI).CopyTo(b, 288 + 5 * 216)       ' player 5, the target
+        File.WriteAllBytes(in09, b)
+        Ui.Run(Sub()
+                   game_choice = "pes2009"
+                   Formpes2009.Show()
+                   Choose(in09)
+                   Formpes2009.打开edit存档ToolStripMenuItem.PerformClick()
+                   Formpes2009.显示全体球员ToolStripMenuItem.PerformClick()
+                   Dim lv2 = Formpes2009.ListView2
+                   lv2.Items(3).Selected = True
+                   Raise(Formpes2009.编辑ToolStripMenuItem, "OnMouseEnter", EventArgs.Empty)
+                   Formpes2009.复制ToolStripMenuItem.PerformClick()
+                   lv2.Items(3).Selected = False
+                   lv2.Items(5).Selected = True
+                   Formpes2009.粘贴ToolStripMenuItem.PerformClick()
+                   Assert.Equal("Alpha", Formpes2009.a.man(5).name.TrimEnd(ChrW(0)))
+                   Assert.Equal(99UI, Formpes2009.a.man(5).id)
+               End Sub)
+        Array.ForEach(Directory.GetFiles(dir), AddressOf File.Delete)  ' the folder stays: Mono's file dialog opens in the last one used
+    End Sub
+
+    <Fact>
+    Public Sub Team_name_edit_shows_in_the_list()
+        Dim dir = TempDir()
+        Dim in09 = Edit2009(dir)
+        Ui.Run(Sub()
+                   game_choice = "pes2009"
+                   Formpes2009.Show()
+                   Choose(in09)
+                   Formpes2009.打开edit存档ToolStripMenuItem.PerformClick()
+                   Formpes2009.显示球队名ToolStripMenuItem.PerformClick()
+                   Formpes2009.ListView2.Items(2).Selected = True
+                   Formpes2009.队名修改ToolStripMenuItem.PerformClick()
+                   Formpes2009.a_teamname.u_teamname_team = "Team Z"
+                   Formpes2009.a.team_b.name_b = True
+                   Global.bellera.My.MyProject.Forms.Dialogpes2009teamname.OK_Button.PerformClick()
+                   Ui.WaitFor(Function() Formpes2009.a.savetype.teamname = 1)
+                   Assert.Equal("Team Z", Formpes2009.ListView2.Items(2).SubItems(1).Text)
+               End Sub)
+        Array.ForEach(Directory.GetFiles(dir), AddressOf File.Delete)  ' the folder stays: Mono's file dialog opens in the last one used
+    End Sub
+
+    <Fact>
+    Public Sub Group_increase_returns_the_list_to_its_plain_mode()
+        Dim dir = TempDir()
+        Dim in10 = Edit2010(dir)
+        Ui.Run(Sub()
+                   game_choice = "pes2010"
+                   Formpes2009.Show()
+                   Choose(in10)
+                   Formpes2009.打开edit存档ToolStripMenuItem.PerformClick()
+                   Formpes2009.显示全体球员ToolStripMenuItem.PerformClick()
+                   Formpes2009.ListView2.Items(0).Selected = True
+                   Formpes2009.Edit3aToolStripMenuItem.PerformClick()            ' 集体加数
+                   Formpes2009.a_man_add.u_man_attack = 5
+                   Global.bellera.My.MyProject.Forms.Dialogpes2010.OK_Button.PerformClick()
+                   Ui.WaitFor(Function() Formpes2009.a.writetype.alleditman_add = 1)
+                   Raise(Formpes2009.编辑ToolStripMenuItem, "OnMouseEnter", EventArgs.Empty)
+                   Assert.True(Formpes2009.复制ToolStripMenuItem.Enabled)
                End Sub)
         Array.ForEach(Directory.GetFiles(dir), AddressOf File.Delete)  ' the folder stays: Mono's file dialog opens in the last one used
     End Sub
