@@ -75,10 +75,8 @@ Partial Public Class Formpes
 	End Sub
 
 	Private Sub Formpes_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' The process handle is closed before a is cleared, because clearing it first would
-        ' lose the handle.
+        ' a is not cleared: disposing the grid raises its SelectionChanged, which reads a.
         CloseHandle(a.phandle)
-        a = Nothing
         SplashScreen1.Show()
     End Sub
 End Class

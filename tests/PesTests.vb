@@ -293,4 +293,15 @@ Public Class PesTests
         Next
         Assert.True(File.Exists(Path.Combine(root, "about.txt")) AndAlso File.Exists(Path.Combine(root, "history.txt")))
     End Sub
+
+    <Fact>
+    Public Sub ClosingTheEditorShowsTheMenuAgain()
+        Using g = Pes6()
+            Ui.Run(Sub()
+                       Read("pes6")
+                       F.Formpes.Close()
+                       Assert.True(F.SplashScreen1.Visible)
+                   End Sub)
+        End Using
+    End Sub
 End Class
