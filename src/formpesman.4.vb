@@ -45,15 +45,15 @@ Partial Public Class formpesman
                             ' be made in all of them.
                             If My.Forms.Formpes.pesdata.userow2(i) > 4999 Then
                                 My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).attack = My.Forms.Formpes.pesdata.modifiedman.attack
-                                ' The "1" field gets the same value as the plain field, so both
-                                ' copies agree after an individual edit. The position and special
+                                ' The "1" field gets the plain value and keeps its own bit 7 (the
+                                ' position or special ability flag). The position and special
                                 ' ability blocks further down can overwrite these "1" fields again
                                 ' in the same pass.
-                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).attack1 = My.Forms.Formpes.pesdata.modifiedman.attack
+                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).attack1 = (My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).attack1 And 128) + My.Forms.Formpes.pesdata.modifiedman.attack
                             Else
                                 ' Record numbers below 5000 index oldman directly, with no offset.
                                 My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).attack = My.Forms.Formpes.pesdata.modifiedman.attack
-                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).attack1 = My.Forms.Formpes.pesdata.modifiedman.attack
+                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).attack1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).attack1 And 128) + My.Forms.Formpes.pesdata.modifiedman.attack
                             End If
 
                         End If
@@ -61,10 +61,10 @@ Partial Public Class formpesman
                             DataGridViewpesman.Item(5, DataGridViewpesman.SelectedRows.Item(i).Index).Value = My.Forms.Formpes.pesdata.modifiedman.defence
                             If My.Forms.Formpes.pesdata.userow2(i) > 4999 Then
                                 My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).defence = My.Forms.Formpes.pesdata.modifiedman.defence
-                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).defence1 = My.Forms.Formpes.pesdata.modifiedman.defence
+                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).defence1 = (My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).defence1 And 128) + My.Forms.Formpes.pesdata.modifiedman.defence
                             Else
                                 My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).defence = My.Forms.Formpes.pesdata.modifiedman.defence
-                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).defence1 = My.Forms.Formpes.pesdata.modifiedman.defence
+                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).defence1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).defence1 And 128) + My.Forms.Formpes.pesdata.modifiedman.defence
                             End If
 
                         End If
@@ -72,10 +72,10 @@ Partial Public Class formpesman
                             DataGridViewpesman.Item(6, DataGridViewpesman.SelectedRows.Item(i).Index).Value = My.Forms.Formpes.pesdata.modifiedman.balance
                             If My.Forms.Formpes.pesdata.userow2(i) > 4999 Then
                                 My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).balance = My.Forms.Formpes.pesdata.modifiedman.balance
-                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).balance1 = My.Forms.Formpes.pesdata.modifiedman.balance
+                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).balance1 = (My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).balance1 And 128) + My.Forms.Formpes.pesdata.modifiedman.balance
                             Else
                                 My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).balance = My.Forms.Formpes.pesdata.modifiedman.balance
-                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).balance1 = My.Forms.Formpes.pesdata.modifiedman.balance
+                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).balance1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).balance1 And 128) + My.Forms.Formpes.pesdata.modifiedman.balance
                             End If
 
                         End If
@@ -83,10 +83,10 @@ Partial Public Class formpesman
                             DataGridViewpesman.Item(7, DataGridViewpesman.SelectedRows.Item(i).Index).Value = My.Forms.Formpes.pesdata.modifiedman.stamina
                             If My.Forms.Formpes.pesdata.userow2(i) > 4999 Then
                                 My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).stamina = My.Forms.Formpes.pesdata.modifiedman.stamina
-                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).stamina1 = My.Forms.Formpes.pesdata.modifiedman.stamina
+                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).stamina1 = (My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).stamina1 And 128) + My.Forms.Formpes.pesdata.modifiedman.stamina
                             Else
                                 My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).stamina = My.Forms.Formpes.pesdata.modifiedman.stamina
-                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).stamina1 = My.Forms.Formpes.pesdata.modifiedman.stamina
+                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).stamina1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).stamina1 And 128) + My.Forms.Formpes.pesdata.modifiedman.stamina
                             End If
 
                         End If
@@ -94,10 +94,10 @@ Partial Public Class formpesman
                             DataGridViewpesman.Item(8, DataGridViewpesman.SelectedRows.Item(i).Index).Value = My.Forms.Formpes.pesdata.modifiedman.topspeed
                             If My.Forms.Formpes.pesdata.userow2(i) > 4999 Then
                                 My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).topspeed = My.Forms.Formpes.pesdata.modifiedman.topspeed
-                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).topspeed1 = My.Forms.Formpes.pesdata.modifiedman.topspeed
+                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).topspeed1 = (My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).topspeed1 And 128) + My.Forms.Formpes.pesdata.modifiedman.topspeed
                             Else
                                 My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).topspeed = My.Forms.Formpes.pesdata.modifiedman.topspeed
-                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).topspeed1 = My.Forms.Formpes.pesdata.modifiedman.topspeed
+                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).topspeed1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).topspeed1 And 128) + My.Forms.Formpes.pesdata.modifiedman.topspeed
                             End If
 
                         End If
@@ -105,10 +105,10 @@ Partial Public Class formpesman
                             DataGridViewpesman.Item(9, DataGridViewpesman.SelectedRows.Item(i).Index).Value = My.Forms.Formpes.pesdata.modifiedman.acceleration
                             If My.Forms.Formpes.pesdata.userow2(i) > 4999 Then
                                 My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).acceleration = My.Forms.Formpes.pesdata.modifiedman.acceleration
-                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).acceleration1 = My.Forms.Formpes.pesdata.modifiedman.acceleration
+                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).acceleration1 = (My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).acceleration1 And 128) + My.Forms.Formpes.pesdata.modifiedman.acceleration
                             Else
                                 My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).acceleration = My.Forms.Formpes.pesdata.modifiedman.acceleration
-                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).acceleration1 = My.Forms.Formpes.pesdata.modifiedman.acceleration
+                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).acceleration1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).acceleration1 And 128) + My.Forms.Formpes.pesdata.modifiedman.acceleration
                             End If
 
                         End If
@@ -116,10 +116,10 @@ Partial Public Class formpesman
                             DataGridViewpesman.Item(10, DataGridViewpesman.SelectedRows.Item(i).Index).Value = My.Forms.Formpes.pesdata.modifiedman.response
                             If My.Forms.Formpes.pesdata.userow2(i) > 4999 Then
                                 My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).response = My.Forms.Formpes.pesdata.modifiedman.response
-                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).response1 = My.Forms.Formpes.pesdata.modifiedman.response
+                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).response1 = (My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).response1 And 128) + My.Forms.Formpes.pesdata.modifiedman.response
                             Else
                                 My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).response = My.Forms.Formpes.pesdata.modifiedman.response
-                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).response1 = My.Forms.Formpes.pesdata.modifiedman.response
+                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).response1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).response1 And 128) + My.Forms.Formpes.pesdata.modifiedman.response
                             End If
 
                         End If
@@ -127,10 +127,10 @@ Partial Public Class formpesman
                             DataGridViewpesman.Item(11, DataGridViewpesman.SelectedRows.Item(i).Index).Value = My.Forms.Formpes.pesdata.modifiedman.agility
                             If My.Forms.Formpes.pesdata.userow2(i) > 4999 Then
                                 My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).agility = My.Forms.Formpes.pesdata.modifiedman.agility
-                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).agility1 = My.Forms.Formpes.pesdata.modifiedman.agility
+                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).agility1 = (My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).agility1 And 128) + My.Forms.Formpes.pesdata.modifiedman.agility
                             Else
                                 My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).agility = My.Forms.Formpes.pesdata.modifiedman.agility
-                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).agility1 = My.Forms.Formpes.pesdata.modifiedman.agility
+                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).agility1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).agility1 And 128) + My.Forms.Formpes.pesdata.modifiedman.agility
                             End If
 
                         End If
@@ -138,10 +138,10 @@ Partial Public Class formpesman
                             DataGridViewpesman.Item(12, DataGridViewpesman.SelectedRows.Item(i).Index).Value = My.Forms.Formpes.pesdata.modifiedman.dribble_accuracy
                             If My.Forms.Formpes.pesdata.userow2(i) > 4999 Then
                                 My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).dribble_accuracy = My.Forms.Formpes.pesdata.modifiedman.dribble_accuracy
-                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).dribble_accuracy1 = My.Forms.Formpes.pesdata.modifiedman.dribble_accuracy
+                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).dribble_accuracy1 = (My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).dribble_accuracy1 And 128) + My.Forms.Formpes.pesdata.modifiedman.dribble_accuracy
                             Else
                                 My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).dribble_accuracy = My.Forms.Formpes.pesdata.modifiedman.dribble_accuracy
-                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).dribble_accuracy1 = My.Forms.Formpes.pesdata.modifiedman.dribble_accuracy
+                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).dribble_accuracy1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).dribble_accuracy1 And 128) + My.Forms.Formpes.pesdata.modifiedman.dribble_accuracy
                             End If
 
                         End If
@@ -149,10 +149,10 @@ Partial Public Class formpesman
                             DataGridViewpesman.Item(13, DataGridViewpesman.SelectedRows.Item(i).Index).Value = My.Forms.Formpes.pesdata.modifiedman.dribble_speed
                             If My.Forms.Formpes.pesdata.userow2(i) > 4999 Then
                                 My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).dribble_speed = My.Forms.Formpes.pesdata.modifiedman.dribble_speed
-                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).dribble_speed1 = My.Forms.Formpes.pesdata.modifiedman.dribble_speed
+                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).dribble_speed1 = (My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).dribble_speed1 And 128) + My.Forms.Formpes.pesdata.modifiedman.dribble_speed
                             Else
                                 My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).dribble_speed = My.Forms.Formpes.pesdata.modifiedman.dribble_speed
-                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).dribble_speed1 = My.Forms.Formpes.pesdata.modifiedman.dribble_speed
+                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).dribble_speed1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).dribble_speed1 And 128) + My.Forms.Formpes.pesdata.modifiedman.dribble_speed
                             End If
 
                         End If
@@ -160,10 +160,10 @@ Partial Public Class formpesman
                             DataGridViewpesman.Item(14, DataGridViewpesman.SelectedRows.Item(i).Index).Value = My.Forms.Formpes.pesdata.modifiedman.short_pass_accuracy
                             If My.Forms.Formpes.pesdata.userow2(i) > 4999 Then
                                 My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).short_pass_accuracy = My.Forms.Formpes.pesdata.modifiedman.short_pass_accuracy
-                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).short_pass_accuracy1 = My.Forms.Formpes.pesdata.modifiedman.short_pass_accuracy
+                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).short_pass_accuracy1 = (My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).short_pass_accuracy1 And 128) + My.Forms.Formpes.pesdata.modifiedman.short_pass_accuracy
                             Else
                                 My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).short_pass_accuracy = My.Forms.Formpes.pesdata.modifiedman.short_pass_accuracy
-                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).short_pass_accuracy1 = My.Forms.Formpes.pesdata.modifiedman.short_pass_accuracy
+                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).short_pass_accuracy1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).short_pass_accuracy1 And 128) + My.Forms.Formpes.pesdata.modifiedman.short_pass_accuracy
                             End If
 
                         End If
@@ -171,10 +171,10 @@ Partial Public Class formpesman
                             DataGridViewpesman.Item(15, DataGridViewpesman.SelectedRows.Item(i).Index).Value = My.Forms.Formpes.pesdata.modifiedman.short_pass_speed
                             If My.Forms.Formpes.pesdata.userow2(i) > 4999 Then
                                 My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).short_pass_speed = My.Forms.Formpes.pesdata.modifiedman.short_pass_speed
-                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).short_pass_speed1 = My.Forms.Formpes.pesdata.modifiedman.short_pass_speed
+                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).short_pass_speed1 = (My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).short_pass_speed1 And 128) + My.Forms.Formpes.pesdata.modifiedman.short_pass_speed
                             Else
                                 My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).short_pass_speed = My.Forms.Formpes.pesdata.modifiedman.short_pass_speed
-                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).short_pass_speed1 = My.Forms.Formpes.pesdata.modifiedman.short_pass_speed
+                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).short_pass_speed1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).short_pass_speed1 And 128) + My.Forms.Formpes.pesdata.modifiedman.short_pass_speed
                             End If
 
                         End If
@@ -182,10 +182,10 @@ Partial Public Class formpesman
                             DataGridViewpesman.Item(16, DataGridViewpesman.SelectedRows.Item(i).Index).Value = My.Forms.Formpes.pesdata.modifiedman.long_pass_accuracy
                             If My.Forms.Formpes.pesdata.userow2(i) > 4999 Then
                                 My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).long_pass_accuracy = My.Forms.Formpes.pesdata.modifiedman.long_pass_accuracy
-                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).long_pass_accuracy1 = My.Forms.Formpes.pesdata.modifiedman.long_pass_accuracy
+                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).long_pass_accuracy1 = (My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).long_pass_accuracy1 And 128) + My.Forms.Formpes.pesdata.modifiedman.long_pass_accuracy
                             Else
                                 My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).long_pass_accuracy = My.Forms.Formpes.pesdata.modifiedman.long_pass_accuracy
-                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).long_pass_accuracy1 = My.Forms.Formpes.pesdata.modifiedman.long_pass_accuracy
+                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).long_pass_accuracy1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).long_pass_accuracy1 And 128) + My.Forms.Formpes.pesdata.modifiedman.long_pass_accuracy
                             End If
 
                         End If
@@ -193,10 +193,10 @@ Partial Public Class formpesman
                             DataGridViewpesman.Item(17, DataGridViewpesman.SelectedRows.Item(i).Index).Value = My.Forms.Formpes.pesdata.modifiedman.long_pass_speed
                             If My.Forms.Formpes.pesdata.userow2(i) > 4999 Then
                                 My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).long_pass_speed = My.Forms.Formpes.pesdata.modifiedman.long_pass_speed
-                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).long_pass_speed1 = My.Forms.Formpes.pesdata.modifiedman.long_pass_speed
+                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).long_pass_speed1 = (My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).long_pass_speed1 And 128) + My.Forms.Formpes.pesdata.modifiedman.long_pass_speed
                             Else
                                 My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).long_pass_speed = My.Forms.Formpes.pesdata.modifiedman.long_pass_speed
-                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).long_pass_speed1 = My.Forms.Formpes.pesdata.modifiedman.long_pass_speed
+                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).long_pass_speed1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).long_pass_speed1 And 128) + My.Forms.Formpes.pesdata.modifiedman.long_pass_speed
                             End If
 
                         End If
@@ -204,10 +204,10 @@ Partial Public Class formpesman
                             DataGridViewpesman.Item(18, DataGridViewpesman.SelectedRows.Item(i).Index).Value = My.Forms.Formpes.pesdata.modifiedman.shot_accuracy
                             If My.Forms.Formpes.pesdata.userow2(i) > 4999 Then
                                 My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).shot_accuracy = My.Forms.Formpes.pesdata.modifiedman.shot_accuracy
-                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).shot_accuracy1 = My.Forms.Formpes.pesdata.modifiedman.shot_accuracy
+                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).shot_accuracy1 = (My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).shot_accuracy1 And 128) + My.Forms.Formpes.pesdata.modifiedman.shot_accuracy
                             Else
                                 My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).shot_accuracy = My.Forms.Formpes.pesdata.modifiedman.shot_accuracy
-                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).shot_accuracy1 = My.Forms.Formpes.pesdata.modifiedman.shot_accuracy
+                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).shot_accuracy1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).shot_accuracy1 And 128) + My.Forms.Formpes.pesdata.modifiedman.shot_accuracy
                             End If
 
                         End If
@@ -215,10 +215,10 @@ Partial Public Class formpesman
                             DataGridViewpesman.Item(19, DataGridViewpesman.SelectedRows.Item(i).Index).Value = My.Forms.Formpes.pesdata.modifiedman.shot_power
                             If My.Forms.Formpes.pesdata.userow2(i) > 4999 Then
                                 My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).shot_power = My.Forms.Formpes.pesdata.modifiedman.shot_power
-                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).shot_power1 = My.Forms.Formpes.pesdata.modifiedman.shot_power
+                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).shot_power1 = (My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).shot_power1 And 128) + My.Forms.Formpes.pesdata.modifiedman.shot_power
                             Else
                                 My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).shot_power = My.Forms.Formpes.pesdata.modifiedman.shot_power
-                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).shot_power1 = My.Forms.Formpes.pesdata.modifiedman.shot_power
+                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).shot_power1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).shot_power1 And 128) + My.Forms.Formpes.pesdata.modifiedman.shot_power
                             End If
 
                         End If
@@ -226,10 +226,10 @@ Partial Public Class formpesman
                             DataGridViewpesman.Item(20, DataGridViewpesman.SelectedRows.Item(i).Index).Value = My.Forms.Formpes.pesdata.modifiedman.shot_technique
                             If My.Forms.Formpes.pesdata.userow2(i) > 4999 Then
                                 My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).shot_technique = My.Forms.Formpes.pesdata.modifiedman.shot_technique
-                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).shot_technique1 = My.Forms.Formpes.pesdata.modifiedman.shot_technique
+                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).shot_technique1 = (My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).shot_technique1 And 128) + My.Forms.Formpes.pesdata.modifiedman.shot_technique
                             Else
                                 My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).shot_technique = My.Forms.Formpes.pesdata.modifiedman.shot_technique
-                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).shot_technique1 = My.Forms.Formpes.pesdata.modifiedman.shot_technique
+                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).shot_technique1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).shot_technique1 And 128) + My.Forms.Formpes.pesdata.modifiedman.shot_technique
                             End If
 
                         End If
@@ -237,10 +237,10 @@ Partial Public Class formpesman
                             DataGridViewpesman.Item(21, DataGridViewpesman.SelectedRows.Item(i).Index).Value = My.Forms.Formpes.pesdata.modifiedman.free_kick_accuracy
                             If My.Forms.Formpes.pesdata.userow2(i) > 4999 Then
                                 My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).free_kick_accuracy = My.Forms.Formpes.pesdata.modifiedman.free_kick_accuracy
-                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).free_kick_accuracy1 = My.Forms.Formpes.pesdata.modifiedman.free_kick_accuracy
+                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).free_kick_accuracy1 = (My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).free_kick_accuracy1 And 128) + My.Forms.Formpes.pesdata.modifiedman.free_kick_accuracy
                             Else
                                 My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).free_kick_accuracy = My.Forms.Formpes.pesdata.modifiedman.free_kick_accuracy
-                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).free_kick_accuracy1 = My.Forms.Formpes.pesdata.modifiedman.free_kick_accuracy
+                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).free_kick_accuracy1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).free_kick_accuracy1 And 128) + My.Forms.Formpes.pesdata.modifiedman.free_kick_accuracy
                             End If
 
                         End If
@@ -248,10 +248,10 @@ Partial Public Class formpesman
                             DataGridViewpesman.Item(22, DataGridViewpesman.SelectedRows.Item(i).Index).Value = My.Forms.Formpes.pesdata.modifiedman.curling
                             If My.Forms.Formpes.pesdata.userow2(i) > 4999 Then
                                 My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).curling = My.Forms.Formpes.pesdata.modifiedman.curling
-                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).curling1 = My.Forms.Formpes.pesdata.modifiedman.curling
+                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).curling1 = (My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).curling1 And 128) + My.Forms.Formpes.pesdata.modifiedman.curling
                             Else
                                 My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).curling = My.Forms.Formpes.pesdata.modifiedman.curling
-                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).curling1 = My.Forms.Formpes.pesdata.modifiedman.curling
+                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).curling1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).curling1 And 128) + My.Forms.Formpes.pesdata.modifiedman.curling
                             End If
 
                         End If
@@ -259,10 +259,10 @@ Partial Public Class formpesman
                             DataGridViewpesman.Item(23, DataGridViewpesman.SelectedRows.Item(i).Index).Value = My.Forms.Formpes.pesdata.modifiedman.header
                             If My.Forms.Formpes.pesdata.userow2(i) > 4999 Then
                                 My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).header = My.Forms.Formpes.pesdata.modifiedman.header
-                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).header1 = My.Forms.Formpes.pesdata.modifiedman.header
+                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).header1 = (My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).header1 And 128) + My.Forms.Formpes.pesdata.modifiedman.header
                             Else
                                 My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).header = My.Forms.Formpes.pesdata.modifiedman.header
-                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).header1 = My.Forms.Formpes.pesdata.modifiedman.header
+                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).header1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).header1 And 128) + My.Forms.Formpes.pesdata.modifiedman.header
                             End If
 
                         End If
@@ -270,10 +270,10 @@ Partial Public Class formpesman
                             DataGridViewpesman.Item(24, DataGridViewpesman.SelectedRows.Item(i).Index).Value = My.Forms.Formpes.pesdata.modifiedman.jump
                             If My.Forms.Formpes.pesdata.userow2(i) > 4999 Then
                                 My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).jump = My.Forms.Formpes.pesdata.modifiedman.jump
-                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).jump1 = My.Forms.Formpes.pesdata.modifiedman.jump
+                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).jump1 = (My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).jump1 And 128) + My.Forms.Formpes.pesdata.modifiedman.jump
                             Else
                                 My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).jump = My.Forms.Formpes.pesdata.modifiedman.jump
-                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).jump1 = My.Forms.Formpes.pesdata.modifiedman.jump
+                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).jump1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).jump1 And 128) + My.Forms.Formpes.pesdata.modifiedman.jump
                             End If
 
                         End If
@@ -281,10 +281,10 @@ Partial Public Class formpesman
                             DataGridViewpesman.Item(25, DataGridViewpesman.SelectedRows.Item(i).Index).Value = My.Forms.Formpes.pesdata.modifiedman.team_work_ability
                             If My.Forms.Formpes.pesdata.userow2(i) > 4999 Then
                                 My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).team_work_ability = My.Forms.Formpes.pesdata.modifiedman.team_work_ability
-                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).team_work_ability1 = My.Forms.Formpes.pesdata.modifiedman.team_work_ability
+                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).team_work_ability1 = (My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).team_work_ability1 And 128) + My.Forms.Formpes.pesdata.modifiedman.team_work_ability
                             Else
                                 My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).team_work_ability = My.Forms.Formpes.pesdata.modifiedman.team_work_ability
-                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).team_work_ability1 = My.Forms.Formpes.pesdata.modifiedman.team_work_ability
+                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).team_work_ability1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).team_work_ability1 And 128) + My.Forms.Formpes.pesdata.modifiedman.team_work_ability
                             End If
 
                         End If
@@ -292,10 +292,10 @@ Partial Public Class formpesman
                             DataGridViewpesman.Item(26, DataGridViewpesman.SelectedRows.Item(i).Index).Value = My.Forms.Formpes.pesdata.modifiedman.technique
                             If My.Forms.Formpes.pesdata.userow2(i) > 4999 Then
                                 My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).technique = My.Forms.Formpes.pesdata.modifiedman.technique
-                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).technique1 = My.Forms.Formpes.pesdata.modifiedman.technique
+                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).technique1 = (My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).technique1 And 128) + My.Forms.Formpes.pesdata.modifiedman.technique
                             Else
                                 My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).technique = My.Forms.Formpes.pesdata.modifiedman.technique
-                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).technique1 = My.Forms.Formpes.pesdata.modifiedman.technique
+                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).technique1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).technique1 And 128) + My.Forms.Formpes.pesdata.modifiedman.technique
                             End If
 
                         End If
@@ -303,10 +303,10 @@ Partial Public Class formpesman
                             DataGridViewpesman.Item(27, DataGridViewpesman.SelectedRows.Item(i).Index).Value = My.Forms.Formpes.pesdata.modifiedman.aggression
                             If My.Forms.Formpes.pesdata.userow2(i) > 4999 Then
                                 My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).aggression = My.Forms.Formpes.pesdata.modifiedman.aggression
-                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).aggression1 = My.Forms.Formpes.pesdata.modifiedman.aggression
+                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).aggression1 = (My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).aggression1 And 128) + My.Forms.Formpes.pesdata.modifiedman.aggression
                             Else
                                 My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).aggression = My.Forms.Formpes.pesdata.modifiedman.aggression
-                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).aggression1 = My.Forms.Formpes.pesdata.modifiedman.aggression
+                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).aggression1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).aggression1 And 128) + My.Forms.Formpes.pesdata.modifiedman.aggression
                             End If
 
                         End If
@@ -314,10 +314,10 @@ Partial Public Class formpesman
                             DataGridViewpesman.Item(28, DataGridViewpesman.SelectedRows.Item(i).Index).Value = My.Forms.Formpes.pesdata.modifiedman.mentality
                             If My.Forms.Formpes.pesdata.userow2(i) > 4999 Then
                                 My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).mentality = My.Forms.Formpes.pesdata.modifiedman.mentality
-                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).mentality1 = My.Forms.Formpes.pesdata.modifiedman.mentality
+                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).mentality1 = (My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).mentality1 And 128) + My.Forms.Formpes.pesdata.modifiedman.mentality
                             Else
                                 My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).mentality = My.Forms.Formpes.pesdata.modifiedman.mentality
-                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).mentality1 = My.Forms.Formpes.pesdata.modifiedman.mentality
+                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).mentality1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).mentality1 And 128) + My.Forms.Formpes.pesdata.modifiedman.mentality
                             End If
 
                         End If
@@ -325,10 +325,10 @@ Partial Public Class formpesman
                             DataGridViewpesman.Item(29, DataGridViewpesman.SelectedRows.Item(i).Index).Value = My.Forms.Formpes.pesdata.modifiedman.goal_keeping_skill
                             If My.Forms.Formpes.pesdata.userow2(i) > 4999 Then
                                 My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).goal_keeping_skill = My.Forms.Formpes.pesdata.modifiedman.goal_keeping_skill
-                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).goal_keeping_skill1 = My.Forms.Formpes.pesdata.modifiedman.goal_keeping_skill
+                                My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).goal_keeping_skill1 = (My.Forms.Formpes.pesdata.newman(My.Forms.Formpes.pesdata.userow2(i) - 5000).goal_keeping_skill1 And 128) + My.Forms.Formpes.pesdata.modifiedman.goal_keeping_skill
                             Else
                                 My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).goal_keeping_skill = My.Forms.Formpes.pesdata.modifiedman.goal_keeping_skill
-                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).goal_keeping_skill1 = My.Forms.Formpes.pesdata.modifiedman.goal_keeping_skill
+                                My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).goal_keeping_skill1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(i)).goal_keeping_skill1 And 128) + My.Forms.Formpes.pesdata.modifiedman.goal_keeping_skill
                             End If
 
                         End If
@@ -524,22 +524,22 @@ Partial Public Class formpesman
                             ' group, 34 is grow, 35 height, 36 country and 37 age.
                             DataGridViewpesman.Item(4, DataGridViewpesman.SelectedRows.Item(j).Index).Value = My.Forms.Formpes.pesdata.modifiedman.attack
                             My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).attack = My.Forms.Formpes.pesdata.modifiedman.attack
-                            ' As in the earlier layout, the "1" field takes the plain value here
-                            ' and may be overwritten by the position block later in the same pass.
-                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).attack1 = My.Forms.Formpes.pesdata.modifiedman.attack
+                            ' As in the earlier layout, the "1" field takes the plain value and
+                            ' keeps its bit 7 here, and may be overwritten by the position block.
+                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).attack1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).attack1 And 128) + My.Forms.Formpes.pesdata.modifiedman.attack
                         End If
                         If My.Forms.Formpes.pesdata.man_defence_b Then
 
                             DataGridViewpesman.Item(5, DataGridViewpesman.SelectedRows.Item(j).Index).Value = My.Forms.Formpes.pesdata.modifiedman.defence
                             My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).defence = My.Forms.Formpes.pesdata.modifiedman.defence
-                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).defence1 = My.Forms.Formpes.pesdata.modifiedman.defence
+                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).defence1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).defence1 And 128) + My.Forms.Formpes.pesdata.modifiedman.defence
 
                         End If
                         If My.Forms.Formpes.pesdata.man_balance_b Then
 
                             DataGridViewpesman.Item(6, DataGridViewpesman.SelectedRows.Item(j).Index).Value = My.Forms.Formpes.pesdata.modifiedman.balance
                             My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).balance = My.Forms.Formpes.pesdata.modifiedman.balance
-                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).balance1 = My.Forms.Formpes.pesdata.modifiedman.balance
+                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).balance1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).balance1 And 128) + My.Forms.Formpes.pesdata.modifiedman.balance
 
                         End If
                         If My.Forms.Formpes.pesdata.man_stamina_b Then
@@ -547,63 +547,63 @@ Partial Public Class formpesman
                             DataGridViewpesman.Item(7, DataGridViewpesman.SelectedRows.Item(j).Index).Value = My.Forms.Formpes.pesdata.modifiedman.stamina
 
                             My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).stamina = My.Forms.Formpes.pesdata.modifiedman.stamina
-                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).stamina1 = My.Forms.Formpes.pesdata.modifiedman.stamina
+                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).stamina1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).stamina1 And 128) + My.Forms.Formpes.pesdata.modifiedman.stamina
 
                         End If
                         If My.Forms.Formpes.pesdata.man_topspeed_b Then
 
                             DataGridViewpesman.Item(8, DataGridViewpesman.SelectedRows.Item(j).Index).Value = My.Forms.Formpes.pesdata.modifiedman.topspeed
                             My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).topspeed = My.Forms.Formpes.pesdata.modifiedman.topspeed
-                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).topspeed1 = My.Forms.Formpes.pesdata.modifiedman.topspeed
+                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).topspeed1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).topspeed1 And 128) + My.Forms.Formpes.pesdata.modifiedman.topspeed
 
                         End If
                         If My.Forms.Formpes.pesdata.man_acceleration_b Then
 
                             DataGridViewpesman.Item(9, DataGridViewpesman.SelectedRows.Item(j).Index).Value = My.Forms.Formpes.pesdata.modifiedman.acceleration
                             My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).acceleration = My.Forms.Formpes.pesdata.modifiedman.acceleration
-                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).acceleration1 = My.Forms.Formpes.pesdata.modifiedman.acceleration
+                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).acceleration1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).acceleration1 And 128) + My.Forms.Formpes.pesdata.modifiedman.acceleration
 
                         End If
                         If My.Forms.Formpes.pesdata.man_response_b Then
 
                             DataGridViewpesman.Item(10, DataGridViewpesman.SelectedRows.Item(j).Index).Value = My.Forms.Formpes.pesdata.modifiedman.response
                             My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).response = My.Forms.Formpes.pesdata.modifiedman.response
-                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).response1 = My.Forms.Formpes.pesdata.modifiedman.response
+                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).response1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).response1 And 128) + My.Forms.Formpes.pesdata.modifiedman.response
 
                         End If
                         If My.Forms.Formpes.pesdata.man_agility_b Then
 
                             DataGridViewpesman.Item(11, DataGridViewpesman.SelectedRows.Item(j).Index).Value = My.Forms.Formpes.pesdata.modifiedman.agility
                             My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).agility = My.Forms.Formpes.pesdata.modifiedman.agility
-                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).agility1 = My.Forms.Formpes.pesdata.modifiedman.agility
+                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).agility1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).agility1 And 128) + My.Forms.Formpes.pesdata.modifiedman.agility
 
                         End If
                         If My.Forms.Formpes.pesdata.man_dribble_accuracy_b Then
 
                             DataGridViewpesman.Item(12, DataGridViewpesman.SelectedRows.Item(j).Index).Value = My.Forms.Formpes.pesdata.modifiedman.dribble_accuracy
                             My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).dribble_accuracy = My.Forms.Formpes.pesdata.modifiedman.dribble_accuracy
-                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).dribble_accuracy1 = My.Forms.Formpes.pesdata.modifiedman.dribble_accuracy
+                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).dribble_accuracy1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).dribble_accuracy1 And 128) + My.Forms.Formpes.pesdata.modifiedman.dribble_accuracy
 
                         End If
                         If My.Forms.Formpes.pesdata.man_dribble_speed_b Then
 
                             DataGridViewpesman.Item(13, DataGridViewpesman.SelectedRows.Item(j).Index).Value = My.Forms.Formpes.pesdata.modifiedman.dribble_speed
                             My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).dribble_speed = My.Forms.Formpes.pesdata.modifiedman.dribble_speed
-                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).dribble_speed1 = My.Forms.Formpes.pesdata.modifiedman.dribble_speed
+                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).dribble_speed1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).dribble_speed1 And 128) + My.Forms.Formpes.pesdata.modifiedman.dribble_speed
 
                         End If
                         If My.Forms.Formpes.pesdata.man_short_pass_accuracy_b Then
 
                             DataGridViewpesman.Item(14, DataGridViewpesman.SelectedRows.Item(j).Index).Value = My.Forms.Formpes.pesdata.modifiedman.short_pass_accuracy
                             My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).short_pass_accuracy = My.Forms.Formpes.pesdata.modifiedman.short_pass_accuracy
-                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).short_pass_accuracy1 = My.Forms.Formpes.pesdata.modifiedman.short_pass_accuracy
+                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).short_pass_accuracy1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).short_pass_accuracy1 And 128) + My.Forms.Formpes.pesdata.modifiedman.short_pass_accuracy
 
                         End If
                         If My.Forms.Formpes.pesdata.man_short_pass_speed_b Then
 
                             DataGridViewpesman.Item(15, DataGridViewpesman.SelectedRows.Item(j).Index).Value = My.Forms.Formpes.pesdata.modifiedman.short_pass_speed
                             My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).short_pass_speed = My.Forms.Formpes.pesdata.modifiedman.short_pass_speed
-                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).short_pass_speed1 = My.Forms.Formpes.pesdata.modifiedman.short_pass_speed
+                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).short_pass_speed1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).short_pass_speed1 And 128) + My.Forms.Formpes.pesdata.modifiedman.short_pass_speed
 
                         End If
                         If My.Forms.Formpes.pesdata.man_long_pass_accuracy_b Then
@@ -612,98 +612,98 @@ Partial Public Class formpesman
                             ' The "1" field set here may be overwritten by the special ability
                             ' block later in the same pass.
                             My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).long_pass_accuracy = My.Forms.Formpes.pesdata.modifiedman.long_pass_accuracy
-                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).long_pass_accuracy1 = My.Forms.Formpes.pesdata.modifiedman.long_pass_accuracy
+                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).long_pass_accuracy1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).long_pass_accuracy1 And 128) + My.Forms.Formpes.pesdata.modifiedman.long_pass_accuracy
 
                         End If
                         If My.Forms.Formpes.pesdata.man_long_pass_speed_b Then
 
                             DataGridViewpesman.Item(17, DataGridViewpesman.SelectedRows.Item(j).Index).Value = My.Forms.Formpes.pesdata.modifiedman.long_pass_speed
                             My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).long_pass_speed = My.Forms.Formpes.pesdata.modifiedman.long_pass_speed
-                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).long_pass_speed1 = My.Forms.Formpes.pesdata.modifiedman.long_pass_speed
+                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).long_pass_speed1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).long_pass_speed1 And 128) + My.Forms.Formpes.pesdata.modifiedman.long_pass_speed
 
                         End If
                         If My.Forms.Formpes.pesdata.man_shot_accuracy_b Then
 
                             DataGridViewpesman.Item(18, DataGridViewpesman.SelectedRows.Item(j).Index).Value = My.Forms.Formpes.pesdata.modifiedman.shot_accuracy
                             My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).shot_accuracy = My.Forms.Formpes.pesdata.modifiedman.shot_accuracy
-                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).shot_accuracy1 = My.Forms.Formpes.pesdata.modifiedman.shot_accuracy
+                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).shot_accuracy1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).shot_accuracy1 And 128) + My.Forms.Formpes.pesdata.modifiedman.shot_accuracy
 
                         End If
                         If My.Forms.Formpes.pesdata.man_shot_power_b Then
 
                             DataGridViewpesman.Item(19, DataGridViewpesman.SelectedRows.Item(j).Index).Value = My.Forms.Formpes.pesdata.modifiedman.shot_power
                             My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).shot_power = My.Forms.Formpes.pesdata.modifiedman.shot_power
-                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).shot_power1 = My.Forms.Formpes.pesdata.modifiedman.shot_power
+                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).shot_power1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).shot_power1 And 128) + My.Forms.Formpes.pesdata.modifiedman.shot_power
 
                         End If
                         If My.Forms.Formpes.pesdata.man_shot_technique_b Then
 
                             DataGridViewpesman.Item(20, DataGridViewpesman.SelectedRows.Item(j).Index).Value = My.Forms.Formpes.pesdata.modifiedman.shot_technique
                             My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).shot_technique = My.Forms.Formpes.pesdata.modifiedman.shot_technique
-                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).shot_technique1 = My.Forms.Formpes.pesdata.modifiedman.shot_technique
+                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).shot_technique1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).shot_technique1 And 128) + My.Forms.Formpes.pesdata.modifiedman.shot_technique
 
                         End If
                         If My.Forms.Formpes.pesdata.man_free_kick_accuracy_b Then
 
                             DataGridViewpesman.Item(21, DataGridViewpesman.SelectedRows.Item(j).Index).Value = My.Forms.Formpes.pesdata.modifiedman.free_kick_accuracy
                             My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).free_kick_accuracy = My.Forms.Formpes.pesdata.modifiedman.free_kick_accuracy
-                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).free_kick_accuracy1 = My.Forms.Formpes.pesdata.modifiedman.free_kick_accuracy
+                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).free_kick_accuracy1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).free_kick_accuracy1 And 128) + My.Forms.Formpes.pesdata.modifiedman.free_kick_accuracy
 
                         End If
                         If My.Forms.Formpes.pesdata.man_curling_b Then
 
                             DataGridViewpesman.Item(22, DataGridViewpesman.SelectedRows.Item(j).Index).Value = My.Forms.Formpes.pesdata.modifiedman.curling
                             My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).curling = My.Forms.Formpes.pesdata.modifiedman.curling
-                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).curling1 = My.Forms.Formpes.pesdata.modifiedman.curling
+                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).curling1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).curling1 And 128) + My.Forms.Formpes.pesdata.modifiedman.curling
 
                         End If
                         If My.Forms.Formpes.pesdata.man_header_b Then
 
                             DataGridViewpesman.Item(23, DataGridViewpesman.SelectedRows.Item(j).Index).Value = My.Forms.Formpes.pesdata.modifiedman.header
                             My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).header = My.Forms.Formpes.pesdata.modifiedman.header
-                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).header1 = My.Forms.Formpes.pesdata.modifiedman.header
+                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).header1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).header1 And 128) + My.Forms.Formpes.pesdata.modifiedman.header
 
                         End If
                         If My.Forms.Formpes.pesdata.man_jump_b Then
 
                             DataGridViewpesman.Item(24, DataGridViewpesman.SelectedRows.Item(j).Index).Value = My.Forms.Formpes.pesdata.modifiedman.jump
                             My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).jump = My.Forms.Formpes.pesdata.modifiedman.jump
-                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).jump1 = My.Forms.Formpes.pesdata.modifiedman.jump
+                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).jump1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).jump1 And 128) + My.Forms.Formpes.pesdata.modifiedman.jump
 
                         End If
                         If My.Forms.Formpes.pesdata.man_team_work_ability_b Then
 
                             DataGridViewpesman.Item(25, DataGridViewpesman.SelectedRows.Item(j).Index).Value = My.Forms.Formpes.pesdata.modifiedman.team_work_ability
                             My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).team_work_ability = My.Forms.Formpes.pesdata.modifiedman.team_work_ability
-                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).team_work_ability1 = My.Forms.Formpes.pesdata.modifiedman.team_work_ability
+                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).team_work_ability1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).team_work_ability1 And 128) + My.Forms.Formpes.pesdata.modifiedman.team_work_ability
 
                         End If
                         If My.Forms.Formpes.pesdata.man_technique_b Then
 
                             DataGridViewpesman.Item(26, DataGridViewpesman.SelectedRows.Item(j).Index).Value = My.Forms.Formpes.pesdata.modifiedman.technique
                             My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).technique = My.Forms.Formpes.pesdata.modifiedman.technique
-                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).technique1 = My.Forms.Formpes.pesdata.modifiedman.technique
+                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).technique1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).technique1 And 128) + My.Forms.Formpes.pesdata.modifiedman.technique
 
                         End If
                         If My.Forms.Formpes.pesdata.man_aggression_b Then
 
                             DataGridViewpesman.Item(27, DataGridViewpesman.SelectedRows.Item(j).Index).Value = My.Forms.Formpes.pesdata.modifiedman.aggression
                             My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).aggression = My.Forms.Formpes.pesdata.modifiedman.aggression
-                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).aggression1 = My.Forms.Formpes.pesdata.modifiedman.aggression
+                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).aggression1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).aggression1 And 128) + My.Forms.Formpes.pesdata.modifiedman.aggression
 
                         End If
                         If My.Forms.Formpes.pesdata.man_mentality_b Then
 
                             DataGridViewpesman.Item(28, DataGridViewpesman.SelectedRows.Item(j).Index).Value = My.Forms.Formpes.pesdata.modifiedman.mentality
                             My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).mentality = My.Forms.Formpes.pesdata.modifiedman.mentality
-                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).mentality1 = My.Forms.Formpes.pesdata.modifiedman.mentality
+                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).mentality1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).mentality1 And 128) + My.Forms.Formpes.pesdata.modifiedman.mentality
 
                         End If
                         If My.Forms.Formpes.pesdata.man_goal_keeping_skill_b Then
 
                             DataGridViewpesman.Item(29, DataGridViewpesman.SelectedRows.Item(j).Index).Value = My.Forms.Formpes.pesdata.modifiedman.goal_keeping_skill
                             My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).goal_keeping_skill = My.Forms.Formpes.pesdata.modifiedman.goal_keeping_skill
-                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).goal_keeping_skill1 = My.Forms.Formpes.pesdata.modifiedman.goal_keeping_skill
+                            My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).goal_keeping_skill1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).goal_keeping_skill1 And 128) + My.Forms.Formpes.pesdata.modifiedman.goal_keeping_skill
 
                         End If
                         If My.Forms.Formpes.pesdata.man_fitness_b Then

@@ -304,4 +304,25 @@ Public Class PesTests
                    End Sub)
         End Using
     End Sub
-End Class
+
+    <Fact>
+    Public Sub MLAbilityValueEditKeepsThePositionFlag()
+        Using g = Pes6()
+            g.Write(ABILITY + 75, {&HBC})
+            Ui.Run(Sub()
+                       Read("pes6")
+                       F.Formpes.ML能力ToolStripMenuItem.PerformClick()
+                       Select0(F.formpesman.DataGridViewpesman)
+                       F.formpesman.ML能力修改ToolStripMenuItem.PerformClick()
+                       Assert.True(F.Dialogpesman.CheckedListBoxposition.GetItemChecked(1))
+                       F.Dialogpesman.TextBoxdefence.Text = "65"
+                       F.Dialogpesman.OK_Button.PerformClick()
+                       Assert.True(Ui.WaitFor(Function() F.Formpes.a.writetype.pesman = 1))
+                       F.formpesman.Close()
+                       WriteMemory()
+                   End Sub)
+            Assert.Equal(New Byte() {&HC1}, g.Read(ABILITY + 75, 1))
+        End Using
+    End Sub
+
+    ' The flagged defence byte is the pes2008 case of the test above.End Class
