@@ -706,10 +706,11 @@ Partial Public Class formpesman
                             My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).goal_keeping_skill1 = (My.Forms.Formpes.pesdata.oldman(My.Forms.Formpes.pesdata.userow2(j)).goal_keeping_skill1 And 128) + My.Forms.Formpes.pesdata.modifiedman.goal_keeping_skill
 
                         End If
-                        If My.Forms.Formpes.pesdata.man_fitness_b Then
+                        If My.Forms.Formpes.pesdata.man_fitness_b Or My.Forms.Formpes.pesdata.man_wek_foot_frequency_b Then
 
                             ' Unlike the earlier layout, fitness here fills four grid columns, 30
-                            ' to 33. It copies both the two combined fields and the four separate
+                            ' to 33, and a weak-foot frequency or consistency edit copies them too.
+                            ' It copies both the two combined fields and the four separate
                             ' fields, so both forms end with modifiedman's values. Copying only
                             ' one form would leave them disagreeing for the edited players.
                             DataGridViewpesman.Item(30, DataGridViewpesman.SelectedRows.Item(j).Index).Value = My.Forms.Formpes.pesdata.modifiedman.fitness

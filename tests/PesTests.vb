@@ -11,6 +11,8 @@ Public Class PesTests
     ' pes6 addresses as Formpes.5.vb reads them.
     Const NAMES As Integer = &H2000000, ABILITY As Integer = &H3000000
     Const MONEY As Integer = 63761820, MEMBER As Integer = 63762252, WHOLE As Integer = 6878995, MLDATE As Integer = 63584820
+    ' pes2008 v1.0: the club block found at BASEPTR, the player records at OLDMAN.
+    Const BASEPTR As Integer = &H1000000, OLDMAN As Integer = &H4000000
 
     ''' <summary>A pes6 game: player 0 "Tester" (attack 70), club 0 "ABC" with money 123456 and
     ''' player 0 in member slot 0 (wage 300), whole training 40, league date bytes &amp;H11 &amp;H10.</summary>
@@ -26,6 +28,19 @@ Public Class PesTests
         g.Write(MEMBER + 18, BitConverter.GetBytes(CUShort(300)))
         g.Write(WHOLE, {40})
         g.Write(MLDATE - 1, {&H11, &H10})
+        Return g
+    End Function
+
+    ''' <summary>A pes2008 v1.0 game: player 0 (id 1) "Star Uno", back name "UNO" at +54.</summary>
+    Private Shared Function Pes2008() As GameHost
+        Dim g As New GameHost("PES2008.exe")
+        g.Write(19082274, {0, 1})
+        g.WriteUInt32(BASEPTR + 27516, 50462976)
+        g.WriteUInt32(BASEPTR + 27520, 117835012)
+        g.WriteUInt32(19209580, OLDMAN)
+        g.WriteUInt32(OLDMAN + 4, 1)
+        g.Write(OLDMAN + 8, Encoding.UTF8.GetBytes("Star Uno"))
+        g.Write(OLDMAN + 54, Encoding.UTF8.GetBytes("UNO"))
         Return g
     End Function
 
@@ -198,7 +213,6 @@ Public Class PesTests
 
     <Fact>
     Public Sub Pes2008PlayerEditKeepsOneBasedCombosAndNewClubMoneyIsSet()
-        Const BASEPTR As Integer = &H1000000, OLDMAN As Integer = &H4000000
         Using g As New GameHost("PES2008.exe")
             g.Write(19082274, {0, 1})
             g.WriteUInt32(BASEPTR + 27516, 50462976)
@@ -325,4 +339,28 @@ Public Class PesTests
         End Using
     End Sub
 
-    ' The flagged defence byte is the pes2008 case of the test above.End Class
+    ' The flagged defence byte is the pes2008 case of the test above.
+    <Fact>
+    Public Sub Pes2008WeakFootFrequencyEditAndFlaggedValueEditAreWritten()
+        Using g = Pes2008()
+            g.Write(OLDMAN + 79, {&HBC})
+            g.Write(OLDMAN + 104, {145})
+            Ui.Run(Sub()
+                       Read("pes2008 v1.0")
+                       F.Formpes.ML能力ToolStripMenuItem.PerformClick()
+                       Select0(F.formpesman.DataGridViewpesman)
+                       F.formpesman.ML能力修改ToolStripMenuItem.PerformClick()
+                       F.Dialogpesman2008.TextBoxdefence.Text = "65"
+                       F.Dialogpesman2008.ComboBoxwffrequency.SelectedIndex = 4
+                       F.Dialogpesman2008.ComboBoxconsistancy.SelectedIndex = 0
+                       F.Dialogpesman2008.OK_Button.PerformClick()
+                       Assert.True(Ui.WaitFor(Function() F.Formpes.a.writetype.pesman = 1))
+                       Assert.Equal(5UI, F.formpesman.DataGridViewpesman.Item(32, 0).Value)
+                       F.formpesman.Close()
+                       WriteMemory()
+                   End Sub)
+            Assert.Equal(New Byte() {&HC1}, g.Read(OLDMAN + 79, 1))
+            Assert.Equal(New Byte() {33}, g.Read(OLDMAN + 104, 1))
+        End Using
+    End Sub
+End Class
