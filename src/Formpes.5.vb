@@ -731,9 +731,9 @@ Partial Public Class Formpes
                     For j As Int16 = 0 To 53
                         ReadProcessMemory(pes.phandle, pes.addr_pes2008_oldman + 8 + 168 * i + j, pes.oldman(i).name_byte(j), 1, 0)
                     Next
-                    ' All 54 bytes are decoded as UTF-8 without stopping at a zero byte, so any
-                    ' zero bytes end up as U+0000 characters in the name.
-                    pes.oldman(i).name = Encoding.GetEncoding(65001).GetString(pes.oldman(i).name_byte)
+                    ' The 54 bytes run on into the back name at +54, so the name ends at its first
+                    ' zero byte.
+                    pes.oldman(i).name = Encoding.GetEncoding(65001).GetString(pes.oldman(i).name_byte).Split(ChrW(0))(0)
 
                     pes.oldman(i).backname = ""
                     ReDim pes.oldman(i).backname_byte(15)
@@ -941,7 +941,7 @@ Partial Public Class Formpes
                     For j As Int16 = 0 To 53
                         ReadProcessMemory(pes.phandle, pes.addr_pes2008_oldman + 8 + 168 * i + j, pes.oldman(i).name_byte(j), 1, 0)
                     Next
-                    pes.oldman(i).name = Encoding.GetEncoding(65001).GetString(pes.oldman(i).name_byte)
+                    pes.oldman(i).name = Encoding.GetEncoding(65001).GetString(pes.oldman(i).name_byte).Split(ChrW(0))(0)
 
                     pes.oldman(i).backname = ""
                     ReDim pes.oldman(i).backname_byte(15)
@@ -1128,7 +1128,7 @@ Partial Public Class Formpes
                     For j As Int16 = 0 To 53
                         ReadProcessMemory(pes.phandle, pes.addr_pes2008_oldman + 8 + 168 * i + j, pes.oldman(i).name_byte(j), 1, 0)
                     Next
-                    pes.oldman(i).name = Encoding.GetEncoding(65001).GetString(pes.oldman(i).name_byte)
+                    pes.oldman(i).name = Encoding.GetEncoding(65001).GetString(pes.oldman(i).name_byte).Split(ChrW(0))(0)
 
                     pes.oldman(i).backname = ""
                     ReDim pes.oldman(i).backname_byte(15)

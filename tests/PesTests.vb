@@ -363,4 +363,18 @@ Public Class PesTests
             Assert.Equal(New Byte() {33}, g.Read(OLDMAN + 104, 1))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub Pes2008NameEndsAtItsFirstZero()
+        Using g = Pes2008()
+            Ui.Run(Sub()
+                       Read("pes2008 v1.0")
+                       F.Formpes.ML能力ToolStripMenuItem.PerformClick()
+                       Assert.Equal("Star Uno", F.formpesman.DataGridViewpesman.Item(1, 0).Value)
+                       Select0(F.formpesman.DataGridViewpesman)
+                       F.formpesman.ML能力修改ToolStripMenuItem.PerformClick()
+                       Assert.Equal("Star Uno", F.Dialogpesman2008.TextBoxman.Text)
+                   End Sub)
+        End Using
+    End Sub
 End Class
