@@ -14,6 +14,8 @@ Partial Public Class Formpes
         ' readpes is cleared first and set again only once a process handle is obtained. It stays
         ' False when game_choice matches no case or when the game is not found.
         pes.readpes = False
+        ' pid is found anew on each read, so a name that no process has finds no game.
+        pes.pid = 0
         ' zero1 and zero2 hold the two words compared during the pes2008 base search.
         Dim zero1, zero2 As UInt32
         ' The WMI process list is queried once here and enumerated inside whichever branch runs.

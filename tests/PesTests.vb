@@ -377,4 +377,24 @@ Public Class PesTests
                    End Sub)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub ReadOfAProcessNameNothingRunsFindsNoGame()
+        Dim txt = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "res", "KONAMI", "pes6", "game.txt")
+        Dim shipped = File.ReadAllBytes(txt)
+        Try
+            Using g = Pes6()
+                Ui.Run(Sub()
+                           Read("pes6")
+                           F.Formpes.游戏进程ToolStripMenuItem.PerformClick()
+                           F.Dialogprocessofgame.ComboBox1.Text = "nothing-runs.exe"
+                           F.Dialogprocessofgame.OK_Button.PerformClick()
+                           F.Formpes.内存读取ToolStripMenuItem.PerformClick()
+                           Assert.False(F.Formpes.a.readpes)
+                       End Sub)
+            End Using
+        Finally
+            File.WriteAllBytes(txt, shipped)
+        End Try
+    End Sub
 End Class
