@@ -14,6 +14,8 @@ Partial Public Class Formpes
         ' readpes is cleared first and set again only once a process handle is obtained. It stays
         ' False when game_choice matches no case or when the game is not found.
         pes.readpes = False
+        ' pid is found anew on each read, so a name that no process has finds no game.
+        pes.pid = 0
         ' zero1 and zero2 hold the two words compared during the pes2008 base search.
         Dim zero1, zero2 As UInt32
         ' The WMI process list is queried once here and enumerated inside whichever branch runs.
@@ -731,9 +733,9 @@ Partial Public Class Formpes
                     For j As Int16 = 0 To 53
                         ReadProcessMemory(pes.phandle, pes.addr_pes2008_oldman + 8 + 168 * i + j, pes.oldman(i).name_byte(j), 1, 0)
                     Next
-                    ' All 54 bytes are decoded as UTF-8 without stopping at a zero byte, so any
-                    ' zero bytes end up as U+0000 characters in the name.
-                    pes.oldman(i).name = Encoding.GetEncoding(65001).GetString(pes.oldman(i).name_byte)
+                    ' The 54 bytes run on into the back name at +54, so the name ends at its first
+                    ' zero byte.
+                    pes.oldman(i).name = Encoding.GetEncoding(65001).GetString(pes.oldman(i).name_byte).Split(ChrW(0))(0)
 
                     pes.oldman(i).backname = ""
                     ReDim pes.oldman(i).backname_byte(15)
@@ -941,7 +943,7 @@ Partial Public Class Formpes
                     For j As Int16 = 0 To 53
                         ReadProcessMemory(pes.phandle, pes.addr_pes2008_oldman + 8 + 168 * i + j, pes.oldman(i).name_byte(j), 1, 0)
                     Next
-                    pes.oldman(i).name = Encoding.GetEncoding(65001).GetString(pes.oldman(i).name_byte)
+                    pes.oldman(i).name = Encoding.GetEncoding(65001).GetString(pes.oldman(i).name_byte).Split(ChrW(0))(0)
 
                     pes.oldman(i).backname = ""
                     ReDim pes.oldman(i).backname_byte(15)
@@ -1128,7 +1130,7 @@ Partial Public Class Formpes
                     For j As Int16 = 0 To 53
                         ReadProcessMemory(pes.phandle, pes.addr_pes2008_oldman + 8 + 168 * i + j, pes.oldman(i).name_byte(j), 1, 0)
                     Next
-                    pes.oldman(i).name = Encoding.GetEncoding(65001).GetString(pes.oldman(i).name_byte)
+                    pes.oldman(i).name = Encoding.GetEncoding(65001).GetString(pes.oldman(i).name_byte).Split(ChrW(0))(0)
 
                     pes.oldman(i).backname = ""
                     ReDim pes.oldman(i).backname_byte(15)
