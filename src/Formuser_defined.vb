@@ -84,13 +84,14 @@ Public Class Formuser_defined
                     a.user_defined(index_row).value_index(a.user_defined(index_row).value_count1 - 2) = a.index_space
                     a.user_defined(index_row).value_count1 = a.user_defined(index_row).value_count1 - 1
                 Loop
-                For count_value = 0 To a.user_defined(index_row).value_count - 2
+                For count_value = a.user_defined(index_row).value_count - 2 To 0 Step -1
                     ' The gap between two neighbouring spaces is one more than the length of the
                     ' token between them. Gap 3 is a two-digit token and is left as is. Gap 2 is a
                     ' one-digit token and gets a leading "0". Gap 1 is an empty token from two
                     ' spaces in a row and becomes "00". A gap above 3 aborts the rebuild. For
                     ' example "12 5 FF " has spaces at 3, 5 and 8, so gap 2 turns it into "12 05
-                    ' FF ".
+                    ' FF ". Tokens are taken from the last, so a padding moves no position still to
+                    ' be read; the first token, ending at value_index(0), is padded after the loop.
                     Select Case a.user_defined(index_row).value_index(count_value + 1) - a.user_defined(index_row).value_index(count_value)
                         Case 2
                             a.user_defined(index_row).value_str = _
@@ -108,6 +109,7 @@ Public Class Formuser_defined
                             Exit Sub
                     End Select
                 Next
+                If a.user_defined(index_row).value_index(0) = 2 Then a.user_defined(index_row).value_str = "0" & a.user_defined(index_row).value_str
                 ReDim a.user_defined(index_row).value(0 To a.user_defined(index_row).value_str.Length / 3 - 1)
                 For count_value = 0 To a.user_defined(index_row).value_str.Length / 3 - 1
                     ' Spaced values keep the order they were typed in, unlike the packed form

@@ -113,6 +113,27 @@ Public Class ToolsTests
         End Using
     End Sub
 
+    ''' <summary>Issue 20: each single-digit byte is padded in its place, the first one too.</summary>
+    <Fact>
+    Public Sub UserDefined_writes_and_saves_single_digit_bytes_padded()
+        Dim p As String = Nothing
+        Using g As New GameHost("udpad")
+            Ui.Run(Sub()
+                       p = OpenUserDefined("1" & vbTab & "pad" & vbTab & "2A040" & vbTab & "12 5 F" & vbTab & vbCrLf &
+                                           "1" & vbTab & "lead" & vbTab & "2A050" & vbTab & "5 12" & vbTab & vbCrLf)
+                       Forms.Formuser_defined.寻找进程ToolStripMenuItem.PerformClick()
+                       Forms.Formuser_defined.ToolStripComboBox1.SelectedItem = "udpad"
+                       Forms.Formuser_defined.写入ToolStripMenuItem.PerformClick()
+                   End Sub)
+            Assert.Equal({CByte(&H12), CByte(5), CByte(&HF)}, g.Read(&H2A040, 3))
+            Assert.Equal({CByte(5), CByte(&H12)}, g.Read(&H2A050, 2))
+        End Using
+        Dim saved = File.ReadAllText(p, Encoding.Unicode)
+        File.Delete(p)
+        Assert.Contains(vbTab & "12 05 0F " & vbTab, saved)
+        Assert.Contains(vbTab & "05 12 " & vbTab, saved)
+    End Sub
+
     <Fact>
     Public Sub UserDefined_select_all_tick_and_untick()
         Ui.Run(Sub()
