@@ -134,6 +134,29 @@ Public Class ToolsTests
         Assert.Contains(vbTab & "05 12 " & vbTab, saved)
     End Sub
 
+    Private Declare Function dup Lib "libc" (ByVal fd As Integer) As Integer
+    Private Declare Function dup2 Lib "libc" (ByVal fd As Integer, ByVal fd2 As Integer) As Integer
+
+    ''' <summary>Issue 20: with no process chosen the handle is 0, and on Windows the write fails.
+    ''' Standard input is made a read-write file here; nothing may land in it.</summary>
+    <Fact>
+    Public Sub UserDefined_write_with_no_process_chosen_leaves_standard_input_alone()
+        Dim stdin = Temp("stdin"), saved = dup(0)
+        Using f As New FileStream(stdin, FileMode.Create, FileAccess.ReadWrite)
+            dup2(f.SafeFileHandle.DangerousGetHandle().ToInt32(), 0)
+            Try
+                Ui.Run(Sub()
+                           File.Delete(OpenUserDefined())
+                           Forms.Formuser_defined.写入ToolStripMenuItem.PerformClick()
+                       End Sub)
+            Finally
+                dup2(saved, 0)
+            End Try
+        End Using
+        Assert.Equal(0L, New FileInfo(stdin).Length)
+        File.Delete(stdin)
+    End Sub
+
     <Fact>
     Public Sub UserDefined_select_all_tick_and_untick()
         Ui.Run(Sub()
