@@ -36,7 +36,8 @@ Partial Public Class Formpes2009
             For i = 0 To a.userow.Length - 1
                 If a.mlclub_b.mlmoney_b Then a.mlclub(a.userow(i)).mlmoney = a.modifiedmlclub.mlmoney
                 If a.mlclub_b.transfer_b Then a.mlclub(a.userow(i)).transfer = a.modifiedmlclub.transfer
-                If a.userow(i) < ListView1.Items.Count Then ListView1.Items(a.userow(i)).SubItems(2).Text = a.mlclub(a.userow(i)).mlmoney : ListView1.Items(a.userow(i)).SubItems(3).Text = a.mlclub(a.userow(i)).transfer
+                Dim row As ListViewItem = row_of(ListView1, a.userow(i))
+                If row IsNot Nothing Then row.SubItems(2).Text = a.mlclub(a.userow(i)).mlmoney : row.SubItems(3).Text = a.mlclub(a.userow(i)).transfer
             Next
             a.writetype.mlclub = 1
         End If
@@ -56,16 +57,17 @@ Partial Public Class Formpes2009
                 Next
             Next
             For Each r As Integer In a.userow1
-                If r >= ListView2.Items.Count Then Continue For
+                Dim row As ListViewItem = row_of(ListView2, r)
+                If row Is Nothing Then Continue For
                 With a.mlclub(a.userow(0))
-                    ListView2.Items(r).SubItems(1).Text = .id(r)
-                    ListView2.Items(r).SubItems(2).Text = If(a.writetype.blclubplayer = 2, If(a.player_name.Contains(.id(r)), a.player_name(.id(r)), ""), a.mlman(a.id(.id(r))).name)
-                    ListView2.Items(r).SubItems(3).Text = .number(r)
-                    ListView2.Items(r).SubItems(4).Text = If(a.writetype.blclubplayer = 2, .state(r), .state(r) Mod 16)
-                    ListView2.Items(r).SubItems(5).Text = .physicalforce(r)
-                    ListView2.Items(r).SubItems(6).Text = .tire(r)
-                    ListView2.Items(r).SubItems(7).Text = .compact(r)
-                    ListView2.Items(r).SubItems(8).Text = .wage(r)
+                    row.SubItems(1).Text = .id(r)
+                    row.SubItems(2).Text = If(a.writetype.blclubplayer = 2, If(a.player_name.Contains(.id(r)), a.player_name(.id(r)), ""), a.mlman(a.id(.id(r))).name)
+                    row.SubItems(3).Text = .number(r)
+                    row.SubItems(4).Text = If(a.writetype.blclubplayer = 2, .state(r), .state(r) Mod 16)
+                    row.SubItems(5).Text = .physicalforce(r)
+                    row.SubItems(6).Text = .tire(r)
+                    row.SubItems(7).Text = .compact(r)
+                    row.SubItems(8).Text = .wage(r)
                 End With
             Next
             If a.writetype.mlclubplayer = 2 Then a.writetype.mlclubplayer = 1
@@ -115,16 +117,17 @@ Partial Public Class Formpes2009
                 End With
             Next
             For i = 0 To a.userow1.Length - 1
-                If a.userow1(i) >= ListView2.Items.Count Then Continue For
+                Dim row As ListViewItem = row_of(ListView2, a.userow1(i))
+                If row Is Nothing Then Continue For
                 With a.pes2010mlteam_menber(a.userow3(0, i))
-                    If a.modifytype = "all ml players" Then ListView2.Items(a.userow1(i)).SubItems(1).Text = If(a.mlman_number.ContainsKey(.menber_id), a.pes2010mlman(Val(a.mlman_number(.menber_id).ToString)).name, "") : ListView2.Items(a.userow1(i)).SubItems(2).Text = .menber_id
-                    ListView2.Items(a.userow1(i)).SubItems(4).Text = .number
-                    ListView2.Items(a.userow1(i)).SubItems(5).Text = .condition
-                    ListView2.Items(a.userow1(i)).SubItems(6).Text = .stamina
-                    ListView2.Items(a.userow1(i)).SubItems(7).Text = .fatigue
-                    ListView2.Items(a.userow1(i)).SubItems(8).Text = .salary
-                    ListView2.Items(a.userow1(i)).SubItems(9).Text = .loyalty
-                    ListView2.Items(a.userow1(i)).SubItems(10).Text = .unhappy
+                    If a.modifytype = "all ml players" Then row.SubItems(1).Text = If(a.mlman_number.ContainsKey(.menber_id), a.pes2010mlman(Val(a.mlman_number(.menber_id).ToString)).name, "") : row.SubItems(2).Text = .menber_id
+                    row.SubItems(4).Text = .number
+                    row.SubItems(5).Text = .condition
+                    row.SubItems(6).Text = .stamina
+                    row.SubItems(7).Text = .fatigue
+                    row.SubItems(8).Text = .salary
+                    row.SubItems(9).Text = .loyalty
+                    row.SubItems(10).Text = .unhappy
                 End With
             Next
             a.writetype.pes2010mlteammenber = 1
@@ -135,7 +138,8 @@ Partial Public Class Formpes2009
                     If a.pes2010mlteam_b.fans(0) Then .fans(0) = a.modifiedpes2010mlteam.fans(0)
                     If a.pes2010mlteam_b.fans(1) Then .fans(1) = a.modifiedpes2010mlteam.fans(1)
                     If a.pes2010mlteam_b.name Then .name = a.modifiedpes2010mlteam.name : .name_byte = Encoding.UTF8.GetBytes(.name)
-                    If p < ListView1.Items.Count Then ListView1.Items(p).SubItems(2).Text = .name
+                    Dim row As ListViewItem = row_of(ListView1, p)
+                    If row IsNot Nothing Then row.SubItems(2).Text = .name
                 End With
             Next
             a.writetype.pes2010mlteam = 1
@@ -163,6 +167,13 @@ Partial Public Class Formpes2009
             a.savetype.teamname = 1
         End If
     End Sub
+
+    ''' <summary>The row of lv whose first column shows n (row n until a sort or a search moves
+    ''' the rows), or Nothing.</summary>
+    Private Function row_of(ByVal lv As ListView, ByVal n As Integer) As ListViewItem
+        If n >= 0 AndAlso n < lv.Items.Count AndAlso lv.Items(n).Text = CStr(n) Then Return lv.Items(n)
+        Return If(lv.Items.Count > 0, lv.FindItemWithText(n, False, 0, False), Nothing)
+    End Function
 
     ''' <summary>Shows player m's name and abilities in the ListView2 row whose first column shows
     ''' r (row r until a sort or a search moves the rows), in the columns the player lists fill.</summary>

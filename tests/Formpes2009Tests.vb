@@ -420,6 +420,39 @@ Public Class Formpes2009Tests
     End Sub
 
     <Fact>
+    Public Sub Ml_member_edit_after_a_sort_shows_in_the_members_row()
+        Dim dir = TempDir()
+        Dim in10 = Edit2010(dir)
+        Dim ml(3431500) As Byte
+        BitConverter.GetBytes(321UI).CopyTo(ml, 734944 + 296 * 8159)      ' the last member is Beta
+        File.WriteAllBytes(Path.Combine(dir, "PES2010_ML01.bin"), ml)
+        Ui.Run(Sub()
+                   game_choice = "pes2010"
+                   Formpes2009.Show()
+                   Choose(in10)
+                   Formpes2009.打开edit存档ToolStripMenuItem.PerformClick()
+                   Choose(Path.Combine(dir, "PES2010_ML01.bin"))
+                   Formpes2009.打开ML存档ToolStripMenuItem.PerformClick()
+                   Formpes2009.显示全体球员ToolStripMenuItem1.PerformClick()
+                   Dim lv2 = Formpes2009.ListView2
+                   Raise(lv2, "OnColumnClick", New ColumnClickEventArgs(1))     ' 球员, rising
+                   Raise(lv2, "OnColumnClick", New ColumnClickEventArgs(1))     ' then falling
+                   Dim beta = lv2.Items.Cast(Of ListViewItem).Single(Function(r) r.SubItems(1).Text.TrimEnd(ChrW(0)) = "Beta")
+                   Dim other = lv2.Items(8159)
+                   Assert.NotSame(beta, other)
+                   beta.Selected = True
+                   Formpes2009.Edit1aToolStripMenuItem.PerformClick()
+                   Formpes2009.a_pes2010mlteammenber.u_mlteamplayer_loyalty = 77
+                   Formpes2009.a.pes2010mlteam_menber_b.loyalty = True
+                   Global.bellera.My.MyProject.Forms.Dialogpes2010.OK_Button.PerformClick()
+                   Ui.WaitFor(Function() Formpes2009.a.writetype.pes2010mlteammenber = 1)
+                   Assert.Equal({"77", "0"}, {beta.SubItems(9).Text, other.SubItems(9).Text})
+                   Assert.Equal("", other.SubItems(1).Text.TrimEnd(ChrW(0)))
+               End Sub)
+        Array.ForEach(Directory.GetFiles(dir), AddressOf File.Delete)  ' the folder stays: Mono's file dialog opens in the last one used
+    End Sub
+
+    <Fact>
     Public Sub English_menu_switches_the_language()
         Ui.Run(Sub()
                    game_choice = "pes2009"
