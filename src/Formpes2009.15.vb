@@ -160,7 +160,7 @@ Partial Public Class Formpes2009
                     If a.team_b.name0_b Then .name0 = a.modifiedteam.name0 : .name0_byte = Encoding.UTF8.GetBytes(.name0)
                     If a.team_b.abbreviate_b Then .abbreviate = a.modifiedteam.abbreviate : .abbreviate_byte = Encoding.ASCII.GetBytes(.abbreviate.PadRight(3, Chr(0)))
                     If a.team_b.abbreviate0_b Then .abbreviate0 = a.modifiedteam.abbreviate0 : .abbreviate0_byte = Encoding.ASCII.GetBytes(.abbreviate0.PadRight(3, Chr(0)))
-                    Dim row As ListViewItem = If(ListView2.Items.Count > 0, ListView2.FindItemWithText(a.userow1(i), False, 0, False), Nothing)
+                    Dim row As ListViewItem = row_of(ListView2, a.userow1(i))
                     If row IsNot Nothing Then row.SubItems(1).Text = .name : row.SubItems(2).Text = .abbreviate : row.SubItems(3).Text = .name0 : row.SubItems(4).Text = .abbreviate0
                 End With
             Next
@@ -178,8 +178,8 @@ Partial Public Class Formpes2009
     ''' <summary>Shows player m's name and abilities in the ListView2 row whose first column shows
     ''' r (row r until a sort or a search moves the rows), in the columns the player lists fill.</summary>
     Private Sub show_man(ByVal r As Integer, ByVal m As Classpessave.man1)
-        If r < ListView2.Items.Count AndAlso ListView2.Items(r).Text <> CStr(r) Then r = ListView2.Items.IndexOf(ListView2.FindItemWithText(r, False, 0, False))
-        If r < 0 Or r >= ListView2.Items.Count Then Exit Sub
+        r = ListView2.Items.IndexOf(row_of(ListView2, r))
+        If r < 0 Then Exit Sub
         ListView2.Items(r).SubItems(1).Text = m.name
         ListView2.Items(r).SubItems(3).Text = m.attack
         ListView2.Items(r).SubItems(4).Text = m.defence
