@@ -61,25 +61,6 @@ Public Class Formpes2008saveTests
         Assert.True(Form.Enabled)
     End Sub
 
-    ' Sets a grid row as the user does (the grid raises PropertyValueChanged).
-    Private Shared Sub SetRow(ByVal grid As PropertyGrid, ByVal label As String, ByVal value As Object)
-        Dim root = grid.SelectedGridItem
-        Do While root.Parent IsNot Nothing
-            root = root.Parent
-        Loop
-        Dim all As New List(Of GridItem)
-        Dim walk As Action(Of GridItem) = Sub(g)
-                                              all.Add(g)
-                                              For Each c As GridItem In g.GridItems
-                                                  walk(c)
-                                              Next
-                                          End Sub
-        walk(root)
-        Dim item = all.First(Function(g) g.Label = label)
-        Dim args = New Object() {value, Nothing}
-        Assert.True(CBool(item.GetType().GetMethod("SetValue", New Type() {GetType(Object), GetType(String).MakeByRefType()}).Invoke(item, args)), CStr(args(1)))
-    End Sub
-
     <Fact>
     Public Sub Open_DecodesPlayersAndTeamsAndListsThem()
         Dim path = MakeSave()

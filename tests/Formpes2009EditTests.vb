@@ -9,16 +9,6 @@ Public Class Formpes2009EditTests
         End Get
     End Property
 
-    ''' <summary>Ui.ChooseFile, with Ui's record of answered windows cleared (the form reuses its
-    ''' dialogs) and the form's dialogs opening in the file's folder.</summary>
-    Private Shared Sub Choose(ByVal file As String)
-        CType(GetType(Ui).GetField("seen", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), HashSet(Of Form)).Clear()
-        For Each name In {"openfiledialog", "savefiledialog"}
-            CType(GetType(Formpes2009).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(F), FileDialog).InitialDirectory = Path.GetDirectoryName(file)
-        Next
-        Ui.ChooseFile(file)
-    End Sub
-
     <Fact>
     Public Sub Bl_player_club_and_member_edits_reach_the_game()
         Using g As New GameHost("PES2009.exe")
@@ -84,7 +74,7 @@ Public Class Formpes2009EditTests
         Ui.Run(Sub()
                    game_choice = "pes2009"
                    F.Show()
-                   Choose(inf)
+                   Formpes2009Tests.Choose(inf)
                    F.打开edit存档ToolStripMenuItem.PerformClick()
                    F.ListView1.Items(2).Selected = True
                    F.成员修改ToolStripMenuItem1.PerformClick()
@@ -96,7 +86,7 @@ Public Class Formpes2009EditTests
                    Global.bellera.My.MyProject.Forms.Dialogpes2009saveplayer.OK_Button.PerformClick()
                    Ui.WaitFor(Function() F.a.savetype.players_ability = 1)
                    Assert.Equal("80", F.ListView2.Items(0).SubItems(3).Text)
-                   Choose(Path.Combine(dir, "out.bin"))
+                   Formpes2009Tests.Choose(Path.Combine(dir, "out.bin"))
                    F.保存edit存档ToolStripMenuItem.PerformClick()
                End Sub)
         Dim o = File.ReadAllBytes(Path.Combine(dir, "out.bin"))
@@ -117,7 +107,7 @@ Public Class Formpes2009EditTests
         Ui.Run(Sub()
                    game_choice = "pes2010"
                    F.Show()
-                   Choose(inf)
+                   Formpes2009Tests.Choose(inf)
                    F.打开edit存档ToolStripMenuItem.PerformClick()
                    F.显示全体球员ToolStripMenuItem.PerformClick()
                    F.ListView2.Focus()
@@ -134,7 +124,7 @@ Public Class Formpes2009EditTests
                    Global.bellera.My.MyProject.Forms.Dialogpes2010_card.OK_Button.PerformClick()
                    Ui.WaitFor(Function() F.a.writetype.alleditman = 1)
                    Assert.Equal("0", F.ListView2.Items(1).SubItems(3).Text)
-                   Choose(Path.Combine(dir, "out.bin"))
+                   Formpes2009Tests.Choose(Path.Combine(dir, "out.bin"))
                    F.保存edit存档ToolStripMenuItem.PerformClick()
                End Sub)
         Dim o = File.ReadAllBytes(Path.Combine(dir, "out.bin"))

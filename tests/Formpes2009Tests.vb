@@ -38,12 +38,10 @@ Public Class Formpes2009Tests
         Assert.Equal(Crc(o, 256), BitConverter.ToUInt32(o, 264))
     End Sub
 
-    ''' <summary>Ui.ChooseFile for the form's file dialogs: the form shows one dialog window of
-    ''' each kind again and again, which Ui answers only once, so its record of answered windows is
-    ''' cleared first. The dialogs open in the file's folder; Mono's would open in the last folder
-    ''' any program used (often /tmp, crowded by the other tests) and list it first.</summary>
-    Private Shared Sub Choose(ByVal file As String)
-        CType(GetType(Ui).GetField("seen", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), HashSet(Of Form)).Clear()
+    ''' <summary>Ui.ChooseFile for the form's file dialogs, which open in the file's folder; Mono's
+    ''' would open in the last folder any program used (often /tmp, crowded by the other tests) and
+    ''' list it first.</summary>
+    Friend Shared Sub Choose(ByVal file As String)
         For Each name In {"openfiledialog", "savefiledialog"}
             CType(GetType(Formpes2009).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Formpes2009), FileDialog).InitialDirectory = Path.GetDirectoryName(file)
         Next
@@ -55,11 +53,6 @@ Public Class Formpes2009Tests
             Return Global.bellera.My.MyProject.Forms.Dialogpes2009search_save
         End Get
     End Property
-
-    ''' <summary>What a pointer entering the item or a click on a column header raises.</summary>
-    Private Shared Sub Raise(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
-        target.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {e})
-    End Sub
 
     ''' <summary>A PES2009_EDIT01.bin: player 3 is id 1234 "Alpha" with attack 72, team 2 is
     ''' "Team B" with Alpha in its first roster slot.</summary>

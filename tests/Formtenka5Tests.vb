@@ -46,11 +46,6 @@ Public Class Formtenka5Tests
         Assert.True(Form.a.readtenka5)
     End Sub
 
-    ' What the user's mouse does: a header click, the pointer entering a menu.
-    Private Shared Sub Raise(ByVal target As Object, ByVal method As String, ByVal args As EventArgs)
-        target.GetType().GetMethod(method, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(target, {args})
-    End Sub
-
     Private Shared Function Row(ByVal i As Integer) As String()
         Return Form.ListViewtenka5.Items(i).SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text.TrimEnd(ChrW(0))).ToArray()
     End Function
@@ -73,24 +68,9 @@ Public Class Formtenka5Tests
         Assert.True(Form.Enabled)
     End Sub
 
-    ' Sets a grid row as the user does (the grid raises PropertyValueChanged).
+    ' Sets a row of the dialog's grid as the user does.
     Private Shared Sub SetRow(ByVal d As Form, ByVal label As String, ByVal value As Object)
-        Dim grid = CType(d.Controls.Find("PropertyGrid1", True)(0), PropertyGrid)
-        Dim root = grid.SelectedGridItem
-        Do While root.Parent IsNot Nothing
-            root = root.Parent
-        Loop
-        Dim all As New List(Of GridItem)
-        Dim walk As Action(Of GridItem) = Sub(g)
-                                              all.Add(g)
-                                              For Each c As GridItem In g.GridItems
-                                                  walk(c)
-                                              Next
-                                          End Sub
-        walk(root)
-        Dim item = all.First(Function(g) g.Label = label)
-        Dim args = New Object() {value, Nothing}
-        Assert.True(CBool(item.GetType().GetMethod("SetValue", New Type() {GetType(Object), GetType(String).MakeByRefType()}).Invoke(item, args)), CStr(args(1)))
+        Ui.SetRow(CType(d.Controls.Find("PropertyGrid1", True)(0), PropertyGrid), label, value)
     End Sub
 
     ' Issue 3's chain: the stand-in game named as game.txt says is found through the WMI stand-in

@@ -174,10 +174,6 @@ Public Class Nobu11pkTests
             Put1(g, addr + j, codec(If(j < text.Length, AscW(text(j)), 0)))
         Next
     End Sub
-    Private Shared Sub Raise(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
-        Dim m = target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing)
-        m.Invoke(target, {e})
-    End Sub
 
     <Fact>
     Public Sub ProcessPickerSavesGameTxtAsUtf16()

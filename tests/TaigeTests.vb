@@ -74,29 +74,6 @@ Public Class TaigeTests
         Assert.True(Ui.WaitFor(Function() Not Formtaige.Timer1.Enabled))
     End Sub
 
-    ' Sets a grid row as the user does (the grid raises PropertyValueChanged).
-    Private Shared Sub SetRow(ByVal grid As PropertyGrid, ByVal label As String, ByVal value As Object)
-        Dim item = GridItems(grid).First(Function(g) g.Label = label)
-        Dim args = New Object() {value, Nothing}
-        Assert.True(CBool(item.GetType().GetMethod("SetValue", New Type() {GetType(Object), GetType(String).MakeByRefType()}).Invoke(item, args)), CStr(args(1)))
-    End Sub
-
-    Private Shared Function GridItems(ByVal grid As PropertyGrid) As IEnumerable(Of GridItem)
-        Dim root = grid.SelectedGridItem
-        Do While root.Parent IsNot Nothing
-            root = root.Parent
-        Loop
-        Dim all As New List(Of GridItem)
-        Dim walk As Action(Of GridItem) = Sub(g)
-                                              all.Add(g)
-                                              For Each c As GridItem In g.GridItems
-                                                  walk(c)
-                                              Next
-                                          End Sub
-        walk(root)
-        Return all
-    End Function
-
     Private Shared Function Row(ByVal i As Integer) As String()
         Return Formtaige.ListView1.Items(i).SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text).ToArray()
     End Function

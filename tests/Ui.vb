@@ -74,6 +74,8 @@ Public Module Ui
 
     ''' <summary>The next modal form that opens (dialog, file dialog) is handed to handler.</summary>
     Public Sub Modal(ByVal handler As Action(Of Form))
+        ' A closed form that is shown again (a file dialog a form keeps) is answered again.
+        seen.RemoveWhere(Function(f) Not f.Visible)
         answers.Enqueue(handler)
     End Sub
 
@@ -104,6 +106,35 @@ Public Module Ui
                 End If
             End If
         Next
+    End Sub
+
+    ''' <summary>What the user's mouse does: a header click, the pointer entering a menu.</summary>
+    Public Sub Raise(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
+        target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
+    End Sub
+
+    ''' <summary>Every row of grid, its categories included.</summary>
+    Public Function GridItems(ByVal grid As PropertyGrid) As IEnumerable(Of GridItem)
+        Dim root = grid.SelectedGridItem
+        Do While root.Parent IsNot Nothing
+            root = root.Parent
+        Loop
+        Dim all As New List(Of GridItem)
+        Dim walk As Action(Of GridItem) = Sub(g)
+                                              all.Add(g)
+                                              For Each c As GridItem In g.GridItems
+                                                  walk(c)
+                                              Next
+                                          End Sub
+        walk(root)
+        Return all
+    End Function
+
+    ''' <summary>Sets a grid row as the user does (the grid raises PropertyValueChanged).</summary>
+    Public Sub SetRow(ByVal grid As PropertyGrid, ByVal label As String, ByVal value As Object)
+        Dim item = GridItems(grid).First(Function(g) g.Label = label)
+        Dim args = New Object() {value, Nothing}
+        Assert.True(CBool(item.GetType().GetMethod("SetValue", New Type() {GetType(Object), GetType(String).MakeByRefType()}).Invoke(item, args)), CStr(args(1)))
     End Sub
 
     Public Function All(ByVal root As Control) As IEnumerable(Of Control)
