@@ -114,28 +114,35 @@ Public Class Dialognobu11pk_general
     Private Sub TextBoxnowyear_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxnowyear.TextChanged
 
         ' Val returns 0 for empty or non-numeric text, so clearing the box stores 0.
-        Formnobu11pk.a.modifiedgeneral.nowyear = CUInt(Val(TextBoxnowyear.Text))
+        Formnobu11pk.a.modifiedgeneral.nowyear = ValToUInt(TextBoxnowyear.Text, Formnobu11pk.a.modifiedgeneral.nowyear)
         Formnobu11pk.a.general_b.nowyear_b = True
 
     End Sub
 
     Private Sub TextBoxnowseason_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxnowseason.TextChanged
-        Formnobu11pk.a.modifiedgeneral.nowseason = CUInt(Val(TextBoxnowseason.Text))
+        Formnobu11pk.a.modifiedgeneral.nowseason = ValToUInt(TextBoxnowseason.Text, Formnobu11pk.a.modifiedgeneral.nowseason)
         Formnobu11pk.a.general_b.nowseason_b = True
 
     End Sub
 
     Private Sub TextBoxchaodiseason_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxchaodiseason.TextChanged
-        Formnobu11pk.a.modifiedgeneral.chaodiseason = CUInt(Val(TextBoxchaodiseason.Text))
+        Formnobu11pk.a.modifiedgeneral.chaodiseason = ValToUInt(TextBoxchaodiseason.Text, Formnobu11pk.a.modifiedgeneral.chaodiseason)
         Formnobu11pk.a.general_b.chaodiseason_b = True
 
     End Sub
 
     Private Sub TextBoxfodiseason_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxfodiseason.TextChanged
-        Formnobu11pk.a.modifiedgeneral.fodiseason = CUInt(Val(TextBoxfodiseason.Text))
+        Formnobu11pk.a.modifiedgeneral.fodiseason = ValToUInt(TextBoxfodiseason.Text, Formnobu11pk.a.modifiedgeneral.fodiseason)
         Formnobu11pk.a.general_b.fodiseason_b = True
 
     End Sub
+
+    ' Returns the text's value as UInteger, or the current value when it does not fit.
+    Private Shared Function ValToUInt(ByVal s As String, ByVal current As UInteger) As UInteger
+        Dim v As Double = Val(s)
+        If v < 0 OrElse v > UInteger.MaxValue Then Return current
+        Return CUInt(v)
+    End Function
 
     Private Sub ComboBoxnownation_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxnownation.SelectedIndexChanged
         ' Val reads only the leading digits and stops at the tab, so "80<tab>name" gives 80 and
