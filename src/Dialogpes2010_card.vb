@@ -6,6 +6,10 @@ Public Class Dialogpes2010_card
 
         Dim ix As Integer
 
+        If CheckedListBox1.CheckedItems.Count > 11 OrElse (CheckedListBox1.GetItemChecked(35) AndAlso CheckedListBox1.GetItemChecked(36)) Then
+            MessageBox.Show(Label1.Text)
+            Exit Sub
+        End If
         Select Case Formpes2009.a.modifytype
             Case "blman"
                 ' Writes every slot as 1 or 0 from the tick state, in the same index order the
