@@ -275,77 +275,77 @@ Partial Class Dialogpesman2008
         ' other index makes SelectedIndex throw.
         ComboBoxcountry.SelectedIndex = Formpes.a.oldman(Formpes.a.userow2(0)).country
 
-        ' Position boxes 0-11 are each driven by the matching "1" byte. Only values above 128
-        ' check a box, so 129 checks it and 128 leaves it unchecked. Each box is set both ways, so
+        ' Position boxes 0-11 are each driven by the matching "1" byte. Values of 128 and above
+        ' check a box, so 128 checks it and 127 leaves it unchecked. Each box is set both ways, so
         ' its state always matches the data.
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).attack1 > 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).attack1 >= 128 Then
             CheckedListBoxposition.SetItemChecked(0, True)
         Else
             CheckedListBoxposition.SetItemChecked(0, False)
         End If
 
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).defence1 > 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).defence1 >= 128 Then
             CheckedListBoxposition.SetItemChecked(1, True)
         Else
             CheckedListBoxposition.SetItemChecked(1, False)
         End If
 
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).balance1 > 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).balance1 >= 128 Then
             CheckedListBoxposition.SetItemChecked(2, True)
         Else
             CheckedListBoxposition.SetItemChecked(2, False)
         End If
 
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).stamina1 > 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).stamina1 >= 128 Then
             CheckedListBoxposition.SetItemChecked(3, True)
         Else
             CheckedListBoxposition.SetItemChecked(3, False)
         End If
 
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).topspeed1 > 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).topspeed1 >= 128 Then
             CheckedListBoxposition.SetItemChecked(4, True)
         Else
             CheckedListBoxposition.SetItemChecked(4, False)
         End If
 
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).acceleration1 > 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).acceleration1 >= 128 Then
             CheckedListBoxposition.SetItemChecked(5, True)
         Else
             CheckedListBoxposition.SetItemChecked(5, False)
         End If
 
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).response1 > 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).response1 >= 128 Then
             CheckedListBoxposition.SetItemChecked(6, True)
         Else
             CheckedListBoxposition.SetItemChecked(6, False)
         End If
 
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).agility1 > 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).agility1 >= 128 Then
             CheckedListBoxposition.SetItemChecked(7, True)
         Else
             CheckedListBoxposition.SetItemChecked(7, False)
         End If
 
 
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).dribble_accuracy1 > 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).dribble_accuracy1 >= 128 Then
             CheckedListBoxposition.SetItemChecked(8, True)
         Else
             CheckedListBoxposition.SetItemChecked(8, False)
         End If
 
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).dribble_speed1 > 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).dribble_speed1 >= 128 Then
             CheckedListBoxposition.SetItemChecked(9, True)
         Else
             CheckedListBoxposition.SetItemChecked(9, False)
         End If
 
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).short_pass_accuracy1 > 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).short_pass_accuracy1 >= 128 Then
             CheckedListBoxposition.SetItemChecked(10, True)
         Else
             CheckedListBoxposition.SetItemChecked(10, False)
         End If
 
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).short_pass_speed1 > 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).short_pass_speed1 >= 128 Then
             CheckedListBoxposition.SetItemChecked(11, True)
         Else
             CheckedListBoxposition.SetItemChecked(11, False)
@@ -355,62 +355,62 @@ Partial Class Dialogpesman2008
         ' From here on, ability boxes are only ever checked, never cleared. A box whose flag is
         ' off keeps whatever state it had before. Note the crossed mapping: long_pass_accuracy1
         ' drives item 13 and long_pass_speed1 drives item 12.
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).long_pass_accuracy1 > 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).long_pass_accuracy1 >= 128 Then
             CheckedListBoxspecialability.SetItemChecked(13, True)
         End If
 
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).long_pass_speed1 > 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).long_pass_speed1 >= 128 Then
             CheckedListBoxspecialability.SetItemChecked(12, True)
         End If
 
 
         ' Ability items 0-11 follow the stat order from shot_accuracy1 to goal_keeping_skill1,
-        ' each using the same above-128 test as the positions.
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).shot_accuracy1 > 128 Then
+        ' each using the same 128-and-above test as the positions.
+        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).shot_accuracy1 >= 128 Then
             CheckedListBoxspecialability.SetItemChecked(0, True)
         End If
 
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).shot_power1 > 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).shot_power1 >= 128 Then
             CheckedListBoxspecialability.SetItemChecked(1, True)
         End If
 
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).shot_technique1 > 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).shot_technique1 >= 128 Then
             CheckedListBoxspecialability.SetItemChecked(2, True)
         End If
 
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).free_kick_accuracy1 > 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).free_kick_accuracy1 >= 128 Then
             CheckedListBoxspecialability.SetItemChecked(3, True)
         End If
 
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).curling1 > 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).curling1 >= 128 Then
             CheckedListBoxspecialability.SetItemChecked(4, True)
         End If
 
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).header1 > 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).header1 >= 128 Then
             CheckedListBoxspecialability.SetItemChecked(5, True)
         End If
 
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).jump1 > 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).jump1 >= 128 Then
             CheckedListBoxspecialability.SetItemChecked(6, True)
         End If
 
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).team_work_ability1 > 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).team_work_ability1 >= 128 Then
             CheckedListBoxspecialability.SetItemChecked(7, True)
         End If
 
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).technique1 > 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).technique1 >= 128 Then
             CheckedListBoxspecialability.SetItemChecked(8, True)
         End If
 
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).aggression1 > 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).aggression1 >= 128 Then
             CheckedListBoxspecialability.SetItemChecked(9, True)
         End If
 
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).mentality1 > 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).mentality1 >= 128 Then
             CheckedListBoxspecialability.SetItemChecked(10, True)
         End If
 
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).goal_keeping_skill1 > 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).goal_keeping_skill1 >= 128 Then
             CheckedListBoxspecialability.SetItemChecked(11, True)
         End If
 
@@ -425,7 +425,7 @@ Partial Class Dialogpesman2008
             End If
         Next ii3
 
-        ' Unlike the tests above, this one includes 128. Any value from 128 up checks item 22.
+        ' Like the tests above, this one includes 128. Any value from 128 up checks item 22.
         If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).specialability2 >= 128 Then
             CheckedListBoxspecialability.SetItemChecked(22, True)
         End If
