@@ -17,6 +17,9 @@ Partial Public Class Formnobu11pk
             If Not My.Computer.FileSystem.FileExists(openfiledialog.FileName) Then
                 Exit Sub
             End If
+            If My.Computer.FileSystem.GetFileInfo(openfiledialog.FileName).Length < &H126 + &H11B * &H3B5 + 1 Then
+                Exit Sub
+            End If
             a.save_newman_byte = My.Computer.FileSystem.ReadAllBytes(openfiledialog.FileName)   '将文件读取到这个数组中
 
             Dim i, j As Integer
@@ -26,7 +29,7 @@ Partial Public Class Formnobu11pk
             ' Records are &H11B (283) bytes apart, and every offset below is from the file start
             ' for record 0, so a field of record i at offset X sits at X + 283 * i. The last
             ' record reads up to &H126 + 283 * 949 = 268,861, so a file shorter than 268,862 bytes
-            ' throws IndexOutOfRangeException partway through this loop.
+            ' is turned away before it is read.
             For i = 0 To &H3B5
                 a.save_newmen(i).appearstate = a.save_newman_byte(&H20 + &H11B * i) '登场武将1
                 ' Two-byte fields are little-endian: the low byte plus the high byte * 256. For
