@@ -169,7 +169,7 @@ Partial Public Class Formpes
                 nameofcountry_cn(99) = "格林纳达"
                 nameofcountry_cn(100) = "瓜德罗普"
                 nameofcountry_cn(101) = "马提尼克岛"
-                nameofcountry_cn(102) = "印尼"
+                nameofcountry_cn(102) = "荷属安的列斯"
                 nameofcountry_cn(103) = "阿曼"
                 nameofcountry_cn(104) = "新西兰"
                 ' The pes6/we2007 table runs from 0 to 105, so it has 106 entries.
@@ -388,7 +388,7 @@ Partial Public Class Formpes
                 nameofcountry_cn(95) = "洪都拉斯"
                 nameofcountry_cn(96) = "牙买加"
                 nameofcountry_cn(97) = "马提尼克"
-                nameofcountry_cn(98) = "印尼"
+                nameofcountry_cn(98) = "荷属安的列斯"
                 nameofcountry_cn(99) = "委内瑞拉"
                 nameofcountry_cn(100) = "中国"
                 nameofcountry_cn(101) = "阿曼"
