@@ -244,6 +244,7 @@ Partial Public Class Formpes
                         DataGridViewpes.Columns(4).HeaderCell.Value = "Tire"
                         DataGridViewpes.Columns(4).Visible = True
                         DataGridViewpes.Columns(5).HeaderCell.Value = "Physicalforce"
+                        DataGridViewpes.Columns(5).Visible = True
                         DataGridViewpes.Columns(6).HeaderCell.Value = "Compact"
                         DataGridViewpes.Columns(6).Visible = True
                         DataGridViewpes.Columns(7).HeaderCell.Value = "Wage"
