@@ -25,6 +25,7 @@ Partial Public Class Formpes
         ReDim a.football(11)
         ' Only the table base offsets differ between versions. If game_choice matches no case,
         ' nothing is read but the editing window still opens.
+        Try
         Select Case game_choice
             Case "pes2008 v1.0"
                 ' b counts zero words from 1. array1_b(0) is not written here, so the first
@@ -177,6 +178,10 @@ Partial Public Class Formpes
                     a.football(k).name = System.Text.Encoding.UTF8.GetString(a.football(k).name_byte)
                 Next
         End Select
+        Catch ex As Exception
+            MsgBox("The selected file does not have the expected layout.")
+            Exit Sub
+        End Try
 
 
         ' The editing window is opened only after the tables in a have been filled.
