@@ -21,20 +21,19 @@ Partial Public Class Formpes
                 ' continent_byte, country_byte and city_byte must hold at least the slot length
                 ' minus one bytes, or the copy throws.
                 For j As Int16 = 0 To 14
-                    xxx = System.Text.Encoding.UTF8.GetBytes(clubhouse(j).name)
+                    xxx = TrimUtf8(System.Text.Encoding.UTF8.GetBytes(clubhouse(j).name), CInt((array1_b(j * 4 + 1) - array1_b(j * 4)) * 4 - 1))
                     ' Each slot's length comes from two consecutive entries of array1_b, counted
                     ' in 4-byte units, so a gap of 3 gives a 12-byte slot. A longer encoded name
-                    ' keeps only its first 11 bytes. No loop here ever writes the slot's last
-                    ' byte, so whatever the file already holds there stays. Truncation counts
-                    ' UTF-8 bytes, not characters.
+                    ' keeps at most its first 11 bytes, cut back to a whole character. No loop
+                    ' here ever writes the slot's last byte, so whatever the file already holds
+                    ' there stays. Truncation counts UTF-8 bytes, not characters.
                     If xxx.Length > (array1_b(j * 4 + 1) - array1_b(j * 4)) * 4 Then
                         For n1 = 0 To (array1_b(j * 4 + 1) - array1_b(j * 4)) * 4 - 2
                             clubhouse(j).name_byte(n1) = xxx(n1)
                         Next
                     Else
-                        ' An encoded name exactly as long as the slot also takes this branch. Its
-                        ' last byte is stored in name_byte, but the write loop below stops one
-                        ' byte short, so that byte never reaches the file.
+                        ' TrimUtf8 has cut the name to at most the slot's length minus one byte,
+                        ' ending on a whole character, so every name takes this branch.
                         For n1 = 0 To xxx.Length - 1
                             clubhouse(j).name_byte(n1) = xxx(n1)
                         Next
@@ -46,7 +45,7 @@ Partial Public Class Formpes
                             clubhouse(j).name_byte(n1) = 0
                         Next
                     End If
-                    xxx = System.Text.Encoding.UTF8.GetBytes(clubhouse(j).continent)
+                    xxx = TrimUtf8(System.Text.Encoding.UTF8.GetBytes(clubhouse(j).continent), CInt((array1_b(j * 4 + 2) - array1_b(j * 4 + 1)) * 4 - 1))
                     If xxx.Length > (array1_b(j * 4 + 2) - array1_b(j * 4 + 1)) * 4 Then
                         For n13 = 0 To (array1_b(j * 4 + 2) - array1_b(j * 4 + 1)) * 4 - 2
                             clubhouse(j).continent_byte(n13) = xxx(n13)
@@ -59,7 +58,7 @@ Partial Public Class Formpes
                             clubhouse(j).continent_byte(n13) = 0
                         Next
                     End If
-                    xxx = System.Text.Encoding.UTF8.GetBytes(clubhouse(j).country)
+                    xxx = TrimUtf8(System.Text.Encoding.UTF8.GetBytes(clubhouse(j).country), CInt((array1_b(j * 4 + 3) - array1_b(j * 4 + 2)) * 4 - 1))
                     If xxx.Length > (array1_b(j * 4 + 3) - array1_b(j * 4 + 2)) * 4 Then
                         For n14 = 0 To (array1_b(j * 4 + 3) - array1_b(j * 4 + 2)) * 4 - 2
                             clubhouse(j).country_byte(n14) = xxx(n14)
@@ -72,7 +71,7 @@ Partial Public Class Formpes
                             clubhouse(j).country_byte(n14) = 0
                         Next
                     End If
-                    xxx = System.Text.Encoding.UTF8.GetBytes(clubhouse(j).city)
+                    xxx = TrimUtf8(System.Text.Encoding.UTF8.GetBytes(clubhouse(j).city), CInt((array1_b(j * 4 + 4) - array1_b(j * 4 + 3)) * 4 - 1))
                     If xxx.Length > (array1_b(j * 4 + 4) - array1_b(j * 4 + 3)) * 4 Then
                         For n15 = 0 To (array1_b(j * 4 + 4) - array1_b(j * 4 + 3)) * 4 - 2
                             clubhouse(j).city_byte(n15) = xxx(n15)
@@ -106,7 +105,7 @@ Partial Public Class Formpes
                 ' neighbouring entries. The twelve names need at least 13 boundaries and lie back
                 ' to back from the competition base.
                 For j As Int16 = 0 To 11
-                    xxx = System.Text.Encoding.UTF8.GetBytes(football(j).name)
+                    xxx = TrimUtf8(System.Text.Encoding.UTF8.GetBytes(football(j).name), CInt((array2_b(j + 1) - array2_b(j)) * 4 - 1))
                     If xxx.Length > (array2_b(j + 1) - array2_b(j)) * 4 Then
                         For n1 = 0 To (array2_b(j + 1) - array2_b(j)) * 4 - 2
                             football(j).name_byte(n1) = xxx(n1)
@@ -128,7 +127,7 @@ Partial Public Class Formpes
             Case Is = "pes2008 v1.1"
                 Dim n1, n2, n3, n4, n5, n6, n7, n8, n9, n10, n11, n12, n13, n14, n15, n16, n17 As Int16
                 For j As Int16 = 0 To 14
-                    xxx = System.Text.Encoding.UTF8.GetBytes(clubhouse(j).name)
+                    xxx = TrimUtf8(System.Text.Encoding.UTF8.GetBytes(clubhouse(j).name), CInt((array1_b(j * 4 + 1) - array1_b(j * 4)) * 4 - 1))
                     If xxx.Length > (array1_b(j * 4 + 1) - array1_b(j * 4)) * 4 Then
                         For n1 = 0 To (array1_b(j * 4 + 1) - array1_b(j * 4)) * 4 - 2
                             clubhouse(j).name_byte(n1) = xxx(n1)
@@ -141,7 +140,7 @@ Partial Public Class Formpes
                             clubhouse(j).name_byte(n1) = 0
                         Next
                     End If
-                    xxx = System.Text.Encoding.UTF8.GetBytes(clubhouse(j).continent)
+                    xxx = TrimUtf8(System.Text.Encoding.UTF8.GetBytes(clubhouse(j).continent), CInt((array1_b(j * 4 + 2) - array1_b(j * 4 + 1)) * 4 - 1))
                     If xxx.Length > (array1_b(j * 4 + 2) - array1_b(j * 4 + 1)) * 4 Then
                         For n13 = 0 To (array1_b(j * 4 + 2) - array1_b(j * 4 + 1)) * 4 - 2
                             clubhouse(j).continent_byte(n13) = xxx(n13)
@@ -154,7 +153,7 @@ Partial Public Class Formpes
                             clubhouse(j).continent_byte(n13) = 0
                         Next
                     End If
-                    xxx = System.Text.Encoding.UTF8.GetBytes(clubhouse(j).country)
+                    xxx = TrimUtf8(System.Text.Encoding.UTF8.GetBytes(clubhouse(j).country), CInt((array1_b(j * 4 + 3) - array1_b(j * 4 + 2)) * 4 - 1))
                     If xxx.Length > (array1_b(j * 4 + 3) - array1_b(j * 4 + 2)) * 4 Then
                         For n14 = 0 To (array1_b(j * 4 + 3) - array1_b(j * 4 + 2)) * 4 - 2
                             clubhouse(j).country_byte(n14) = xxx(n14)
@@ -167,7 +166,7 @@ Partial Public Class Formpes
                             clubhouse(j).country_byte(n14) = 0
                         Next
                     End If
-                    xxx = System.Text.Encoding.UTF8.GetBytes(clubhouse(j).city)
+                    xxx = TrimUtf8(System.Text.Encoding.UTF8.GetBytes(clubhouse(j).city), CInt((array1_b(j * 4 + 4) - array1_b(j * 4 + 3)) * 4 - 1))
                     If xxx.Length > (array1_b(j * 4 + 4) - array1_b(j * 4 + 3)) * 4 Then
                         For n15 = 0 To (array1_b(j * 4 + 4) - array1_b(j * 4 + 3)) * 4 - 2
                             clubhouse(j).city_byte(n15) = xxx(n15)
@@ -194,7 +193,7 @@ Partial Public Class Formpes
                     Next
                 Next
                 For j As Int16 = 0 To 11
-                    xxx = System.Text.Encoding.UTF8.GetBytes(football(j).name)
+                    xxx = TrimUtf8(System.Text.Encoding.UTF8.GetBytes(football(j).name), CInt((array2_b(j + 1) - array2_b(j)) * 4 - 1))
                     If xxx.Length > (array2_b(j + 1) - array2_b(j)) * 4 Then
                         For n1 = 0 To (array2_b(j + 1) - array2_b(j)) * 4 - 2
                             football(j).name_byte(n1) = xxx(n1)
@@ -215,7 +214,7 @@ Partial Public Class Formpes
             Case Is = "pes2008 v1.2"
                 Dim n1, n2, n3, n4, n5, n6, n7, n8, n9, n10, n11, n12, n13, n14, n15, n16, n17 As Int16
                 For j As Int16 = 0 To 14
-                    xxx = System.Text.Encoding.UTF8.GetBytes(clubhouse(j).name)
+                    xxx = TrimUtf8(System.Text.Encoding.UTF8.GetBytes(clubhouse(j).name), CInt((array1_b(j * 4 + 1) - array1_b(j * 4)) * 4 - 1))
                     If xxx.Length > (array1_b(j * 4 + 1) - array1_b(j * 4)) * 4 Then
                         For n1 = 0 To (array1_b(j * 4 + 1) - array1_b(j * 4)) * 4 - 2
                             clubhouse(j).name_byte(n1) = xxx(n1)
@@ -228,7 +227,7 @@ Partial Public Class Formpes
                             clubhouse(j).name_byte(n1) = 0
                         Next
                     End If
-                    xxx = System.Text.Encoding.UTF8.GetBytes(clubhouse(j).continent)
+                    xxx = TrimUtf8(System.Text.Encoding.UTF8.GetBytes(clubhouse(j).continent), CInt((array1_b(j * 4 + 2) - array1_b(j * 4 + 1)) * 4 - 1))
                     If xxx.Length > (array1_b(j * 4 + 2) - array1_b(j * 4 + 1)) * 4 Then
                         For n13 = 0 To (array1_b(j * 4 + 2) - array1_b(j * 4 + 1)) * 4 - 2
                             clubhouse(j).continent_byte(n13) = xxx(n13)
@@ -241,7 +240,7 @@ Partial Public Class Formpes
                             clubhouse(j).continent_byte(n13) = 0
                         Next
                     End If
-                    xxx = System.Text.Encoding.UTF8.GetBytes(clubhouse(j).country)
+                    xxx = TrimUtf8(System.Text.Encoding.UTF8.GetBytes(clubhouse(j).country), CInt((array1_b(j * 4 + 3) - array1_b(j * 4 + 2)) * 4 - 1))
                     If xxx.Length > (array1_b(j * 4 + 3) - array1_b(j * 4 + 2)) * 4 Then
                         For n14 = 0 To (array1_b(j * 4 + 3) - array1_b(j * 4 + 2)) * 4 - 2
                             clubhouse(j).country_byte(n14) = xxx(n14)
@@ -254,7 +253,7 @@ Partial Public Class Formpes
                             clubhouse(j).country_byte(n14) = 0
                         Next
                     End If
-                    xxx = System.Text.Encoding.UTF8.GetBytes(clubhouse(j).city)
+                    xxx = TrimUtf8(System.Text.Encoding.UTF8.GetBytes(clubhouse(j).city), CInt((array1_b(j * 4 + 4) - array1_b(j * 4 + 3)) * 4 - 1))
                     If xxx.Length > (array1_b(j * 4 + 4) - array1_b(j * 4 + 3)) * 4 Then
                         For n15 = 0 To (array1_b(j * 4 + 4) - array1_b(j * 4 + 3)) * 4 - 2
                             clubhouse(j).city_byte(n15) = xxx(n15)
@@ -281,7 +280,7 @@ Partial Public Class Formpes
                     Next
                 Next
                 For j As Int16 = 0 To 11
-                    xxx = System.Text.Encoding.UTF8.GetBytes(football(j).name)
+                    xxx = TrimUtf8(System.Text.Encoding.UTF8.GetBytes(football(j).name), CInt((array2_b(j + 1) - array2_b(j)) * 4 - 1))
                     If xxx.Length > (array2_b(j + 1) - array2_b(j)) * 4 Then
                         For n1 = 0 To (array2_b(j + 1) - array2_b(j)) * 4 - 2
                             football(j).name_byte(n1) = xxx(n1)
@@ -312,4 +311,16 @@ Partial Public Class Formpes
             MsgBox("Saving is OK!", , game_choice)
         End If
     End Sub
+
+    ' Returns b cut to at most max bytes, ending on a whole UTF-8 character.
+    Private Function TrimUtf8(ByVal b() As Byte, ByVal max As Integer) As Byte()
+        If b.Length <= max Then Return b
+        Dim n As Integer = Math.Max(max, 0)
+        While n > 0 AndAlso (b(n) And &HC0) = &H80
+            n -= 1
+        End While
+        Dim r(n - 1) As Byte
+        Array.Copy(b, r, n)
+        Return r
+    End Function
 End Class
