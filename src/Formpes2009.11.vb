@@ -13,8 +13,9 @@ Partial Public Class Formpes2009
 
             Case "pes2009"
                 Dim i_uint32 As UInt32
-                ' Copies 1438129 bytes, 0 through 1438128 inclusive, to offset 288. The file must
-                ' be at least that long or the read goes out of range.
+                ' Copies 1438129 bytes, 0 through 1438128 inclusive, to offset 288. A shorter file
+                ' is not imported.
+                If a.Leading_in_byte.Length < 1438129 Then Exit Sub
                 For i_uint32 = 0 To 1438128 Step 1
                     a.savefile_byte(288 + i_uint32) = a.Leading_in_byte(i_uint32)
                 Next
@@ -160,9 +161,8 @@ Partial Public Class Formpes2009
                     a.man(i_int16).fitness_weak_foot_accuracy1 = CByte(a.savefile_byte(433 + (i_int16 * 216)))
                     a.man(i_int16).weak_foot_frequency_consistancy1 = CByte(a.savefile_byte(432 + (i_int16 * 216)))
 
-                    ' This takes the top two bits of byte 432, the same value as consistancy, and
-                    ' not bits from byte 433.
-                    a.man(i_int16).fitness_weak_foot_accuracy2 = CUInt(CLng(a.man(i_int16).weak_foot_frequency_consistancy1) \ 64 + 1)
+                    ' This takes the top two bits of byte 433 plus 1, range 1-4.
+                    a.man(i_int16).fitness_weak_foot_accuracy2 = CUInt(CLng(a.man(i_int16).fitness_weak_foot_accuracy1) \ 64 + 1)
                     ' Bits 0-2 plus 1, range 1-8. For byte 0x5A (90): 90 Mod 8 = 2, so fitness is
                     ' 3.
                     a.man(i_int16).fitness = CUInt(CLng(a.man(i_int16).fitness_weak_foot_accuracy1) Mod 8 + 1)
@@ -214,7 +214,8 @@ Partial Public Class Formpes2009
             Case "pes2010"
                 Dim i_uint32 As UInt32
                 ' This layout is copied to offset 416 in savefile2_byte. Decoding is then left to
-                ' the 2010 open handler.
+                ' the 2010 open handler. A shorter file is not imported.
+                If a.Leading_in_byte.Length < 1794761 Then Exit Sub
                 For i_uint32 = 0 To 1794760 Step 1
                     a.savefile2_byte(416 + i_uint32) = a.Leading_in_byte(i_uint32)
                 Next
