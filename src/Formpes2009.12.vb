@@ -119,7 +119,7 @@ Partial Public Class Formpes2009
                         End If
                         ReDim a.id_old(CInt(a.userow1_count) - 1)
                         For i = 0 To CInt(a.userow1_count) - 1
-                            a.id_old(i) = a.man(a.userow1(i)).id
+                            a.id_old(i) = a.man(a.userow2(i)).id
                             For j = 4 To 219
                                 a.savefile2_byte(416 + a.userow2(i) * 220 + j) = a.copyman_byte(i, j)
                             Next
