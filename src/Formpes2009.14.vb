@@ -38,7 +38,7 @@ Partial Public Class Formpes2009
             For i As Integer = 0 To a.userow1_count - 1
                 a.userow1(i) = Val(ListView2.SelectedItems(i).SubItems(0).Text)
                 Select Case a.modifytype
-                    Case "blclub", "blclubplayer", "all edit players", "edit team", "team edit players", "team edit players +", "edit nation", "nation edit players", "nation edit players +"
+                    Case "blclub", "blclubplayer", "all edit players", "all edit players +", "edit team", "team edit players", "team edit players +", "edit nation", "nation edit players", "nation edit players +"
                         ' The third column holds an index into player_number. CUInt throws on a
                         ' negative value, and empty or non-numeric text reads as index 0.
                         a.userow2(i) = Val(a.player_number(CUInt(Val(ListView2.SelectedItems(i).SubItems(2).Text))).ToString)
@@ -60,7 +60,7 @@ Partial Public Class Formpes2009
                             ' Both club modes collapse to "blclubplayer", so the next click lands
                             ' in the same case.
                             a.modifytype = "blclubplayer"
-                        Case "all edit players"
+                        Case "all edit players", "all edit players +"
                             ' With no team in play, userow3 gets a single row of the raw list
                             ' indices, not player numbers.
                             a.userow_count = 1
@@ -69,6 +69,7 @@ Partial Public Class Formpes2009
                             For i As Integer = 0 To a.userow1_count - 1
                                 a.userow3(0, i) = a.userow1(i)
                             Next i
+                            a.modifytype = "all edit players"
                         Case "edit team", "team edit players", "team edit players +"
                             ' userow3 holds one row per chosen team and one column per selected
                             ' player. With 2 teams and 3 players, userow3_count is 6.
@@ -89,7 +90,7 @@ Partial Public Class Formpes2009
                             a.userow3_count = a.userow_count * a.userow1_count
                             For i As Integer = 0 To a.userow_count - 1
                                 For i2 As Integer = 0 To a.userow1_count - 1
-                                    a.userow3(i, i2) = Val(a.player_number(a.nation(a.userow(0)).menber_id(a.userow1(i2))).ToString)
+                                    a.userow3(i, i2) = Val(a.player_number(a.nation(a.userow(i)).menber_id(a.userow1(i2))).ToString)
                                 Next i2
                             Next i
                             a.modifytype = "nation edit players"
@@ -151,13 +152,14 @@ Partial Public Class Formpes2009
                             Next i
                             ' This flag marks the club player data for writing back to the save.
                             a.writetype.blclubplayer = 1
-                        Case "all edit players"
+                        Case "all edit players", "all edit players +"
                             a.userow_count = 1
                             ReDim a.userow3(0 To 0, 0 To a.userow1_count - 1)
                             a.userow3_count = a.userow1_count
                             For i As Integer = 0 To a.userow1_count - 1
                                 a.userow3(0, i) = a.userow1(i)
                             Next i
+                            a.modifytype = "all edit players"
                             Dialogpes2010_card.Show()
                             Me.Enabled = False
                         Case "edit team", "team edit players", "team edit players +"
@@ -177,7 +179,7 @@ Partial Public Class Formpes2009
                             a.userow3_count = a.userow_count * a.userow1_count
                             For i As Integer = 0 To a.userow_count - 1
                                 For i2 As Integer = 0 To a.userow1_count - 1
-                                    a.userow3(i, i2) = Val(a.player_number(a.nation(a.userow(0)).menber_id(a.userow1(i2))).ToString)
+                                    a.userow3(i, i2) = Val(a.player_number(a.nation(a.userow(i)).menber_id(a.userow1(i2))).ToString)
                                 Next i2
                             Next i
                             a.modifytype = "nation edit players"
@@ -246,7 +248,7 @@ Partial Public Class Formpes2009
                             a.userow3_count = a.userow_count * a.userow1_count
                             For i As Integer = 0 To a.userow_count - 1
                                 For i2 As Integer = 0 To a.userow1_count - 1
-                                    a.userow3(i, i2) = Val(a.player_number(a.nation(a.userow(0)).menber_id(a.userow1(i2))).ToString)
+                                    a.userow3(i, i2) = Val(a.player_number(a.nation(a.userow(i)).menber_id(a.userow1(i2))).ToString)
                                 Next i2
                             Next i
                             a.modifytype = "nation edit players +"
