@@ -133,6 +133,7 @@ Partial Public Class Formpes2009
     Private Sub 文件ToolStripMenuItem_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 文件ToolStripMenuItem.MouseEnter
         Select Case game_choice
             Case "pes2009"
+                Me.内存读取ToolStripMenuItem.Enabled = True
                 Me.打开BL存档ToolStripMenuItem.Visible = False
                 Me.保存BL存档ToolStripMenuItem.Visible = False
                 ' The two separators are hidden with the BL entries so the pes2009 menu shows no
@@ -140,8 +141,8 @@ Partial Public Class Formpes2009
                 Me.ToolStripMenuItem1.Visible = False
                 Me.ToolStripMenuItem2.Visible = False
             Case "pes2010"
-                ' In the pes2010 case memory read and write are turned off. The pes2009 case never
-                ' sets Enabled, so it does not turn them back on.
+                ' In the pes2010 case memory read and write are turned off. The pes2009 case turns
+                ' read back on; write comes on again after a read.
                 Me.内存读取ToolStripMenuItem.Enabled = False
                 Me.内存写入ToolStripMenuItem.Enabled = False
                 Me.打开edit存档ToolStripMenuItem.Visible = True
