@@ -192,7 +192,7 @@ Partial Public Class Formpes2009
                 pessave.blman.goal_keeping_skill = pessave.blman.goal_keeping_skill1 Mod 128
                 pessave.blman.Side = pessave.blman.goal_keeping_skill1 \ 128
                 ' Bits 6-7 plus one give a value of 1..4.
-                pessave.blman.fitness_weak_foot_accuracy2 = pessave.blman.weak_foot_frequency_consistancy1 \ 64 + 1
+                pessave.blman.fitness_weak_foot_accuracy2 = pessave.blman.fitness_weak_foot_accuracy1 \ 64 + 1
                 ' The low three bits plus one give 1..8, and bits 3-5 plus one also give 1..8. For
                 ' example, byte 90 gives fitness 3 and weak-foot accuracy 4.
                 pessave.blman.fitness = pessave.blman.fitness_weak_foot_accuracy1 Mod 8 + 1
@@ -321,6 +321,7 @@ Partial Public Class Formpes2009
                         ReadProcessMemory(pessave.phandle, pessave.startaddr_bl - 3498992 + (nmm) * 1232 + (j) * 32 + 136, pessave.mlclub(nmm).wage(j), 2, 0)
                         ReadProcessMemory(pessave.phandle, pessave.startaddr_bl - 3498992 + (nmm) * 1232 + (j) * 32 + 4, pessave.mlclub(nmm).lp0(j), 1, 0)
                         ReadProcessMemory(pessave.phandle, pessave.startaddr_bl - 3498992 + (nmm) * 1232 + (j) * 32 + 5, pessave.mlclub(nmm).lp1(j), 1, 0)
+                        ReadProcessMemory(pessave.phandle, pessave.startaddr_bl - 3498992 + (nmm) * 1232 + (j) * 32 + 6, pessave.mlclub(nmm).lp2(j), 1, 0)
                         ReadProcessMemory(pessave.phandle, pessave.startaddr_bl - 3498992 + (nmm) * 1232 + (j) * 32 + 7, pessave.mlclub(nmm).lp3(j), 1, 0)
                         ReadProcessMemory(pessave.phandle, pessave.startaddr_bl - 3498992 + (nmm) * 1232 + (j) * 32 + 8, pessave.mlclub(nmm).lp4(j), 1, 0)
                         ReadProcessMemory(pessave.phandle, pessave.startaddr_bl - 3498992 + (nmm) * 1232 + (j) * 32 + 9, pessave.mlclub(nmm).lp5(j), 1, 0)

@@ -138,9 +138,7 @@ Partial Public Class Formpes2009
                         ' gives 3+1 = 4, then 11\8+1 = 2, then 3+1 = 4.
                         a.man(i).fitness_weak_foot_accuracy1 = a.savefile_byte(433 + i * 216)
                         a.man(i).weak_foot_frequency_consistancy1 = a.savefile_byte(432 + i * 216)
-                        ' This value is taken from byte 432, so it always equals consistancy
-                        ' below.
-                        a.man(i).fitness_weak_foot_accuracy2 = a.man(i).weak_foot_frequency_consistancy1 \ 64 + 1
+                        a.man(i).fitness_weak_foot_accuracy2 = a.man(i).fitness_weak_foot_accuracy1 \ 64 + 1
                         a.man(i).fitness = a.man(i).fitness_weak_foot_accuracy1 Mod 8 + 1
                         a.man(i).weak_foot_accuracy = (a.man(i).fitness_weak_foot_accuracy1 Mod 64) \ 8 + 1
                         a.man(i).weak_foot_frequency_consistancy2 = a.man(i).weak_foot_frequency_consistancy1 Mod 8 + 1
