@@ -56,6 +56,7 @@ Partial Public Class Formpes2009
 
 
             ReDim pes2010mlman(0 To 8159)
+            a.mlman_number.Clear()
             ' The first 8000 names come from the man table. Only indexes 8000..8159 are read from
             ' the save.
             For j_ml = 0 To 7999
