@@ -39,6 +39,7 @@ Partial Public Class Formpes
 
                 ' A zero handle is the only test for a missing game here. Every branch passes the
                 ' same access mask.
+                If pes.phandle <> 0 Then CloseHandle(pes.phandle)
                 pes.phandle = OpenProcess(&H1F0FFF, 0, pes.pid)
                 If pes.phandle = 0 Then
                     MsgBox("Can Not Find Game!", , "pelvoria games editor")
@@ -325,6 +326,7 @@ Partial Public Class Formpes
                     End If
                 Next
 
+                If pes.phandle <> 0 Then CloseHandle(pes.phandle)
                 pes.phandle = OpenProcess(&H1F0FFF, 0, pes.pid)
                 If pes.phandle = 0 Then
                     MsgBox("Can Not Find Game!", , "pelvoria games editor")
@@ -582,6 +584,7 @@ Partial Public Class Formpes
                     End If
                 Next
 
+                If pes.phandle <> 0 Then CloseHandle(pes.phandle)
                 pes.phandle = OpenProcess(&H1F0FFF, 0, pes.pid)
                 If pes.phandle = 0 Then
                     MsgBox("Can Not Find Game!", , "pelvoria games editor")
@@ -842,6 +845,7 @@ Partial Public Class Formpes
                     End If
                 Next
 
+                If pes.phandle <> 0 Then CloseHandle(pes.phandle)
                 pes.phandle = OpenProcess(&H1F0FFF, 0, pes.pid)
                 If pes.phandle = 0 Then
                     MsgBox("Can Not Find Game!", , "pelvoria games editor")
@@ -1033,6 +1037,7 @@ Partial Public Class Formpes
                     End If
                 Next
 
+                If pes.phandle <> 0 Then CloseHandle(pes.phandle)
                 pes.phandle = OpenProcess(&H1F0FFF, 0, pes.pid)
                 If pes.phandle = 0 Then
                     MsgBox("Can Not Find Game!", , "pelvoria games editor")

@@ -28,6 +28,7 @@ Partial Public Class Formpes2009
                 Next item30
                 ' Access mask &H1F0FFF requests full process access, and the handle is not
                 ' inheritable. The handle is kept in pessave.phandle for all later reads.
+                If pessave.phandle <> 0 Then CloseHandle(pessave.phandle)
                 pessave.phandle = OpenProcess(&H1F0FFF, vbFalse, pessave.pid)
                 ' A zero handle means no process could be opened, including when no process
                 ' matched the description.

@@ -363,6 +363,9 @@ Public Class Formtenka5
 
         ' &H1F0FFF asks for full access, which includes the read, write and operation rights that
         ' ReadProcessMemory and WriteProcessMemory need. A zero handle means the open failed.
+        If a.phandle <> 0 Then
+            CloseHandle(a.phandle)
+        End If
         a.phandle = OpenProcess(&H1F0FFF, 0, a.pid)
         If a.phandle = 0 Then
             MsgBox("Can Not Find Game!", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "pelvoria games editor")
@@ -885,7 +888,7 @@ Public Class Formtenka5
 
         ListViewtenka5.Items.Add(a.general.nowyear)
         ListViewtenka5.Items(0).SubItems.Add(a.general.nowmonth)
-        If a.general.controlnation < 102 Then
+        If a.nation IsNot Nothing AndAlso a.general.controlnation < 102 Then
             ListViewtenka5.Items(0).SubItems.Add(a.nation(a.general.controlnation).firstname)
         Else
             ListViewtenka5.Items(0).SubItems.Add("")
@@ -1000,7 +1003,7 @@ Public Class Formtenka5
     ''' <summary>
     ''' Collects the record IDs of the selected rows into a.userow in SelectedItems order. The timer
     ''' pairs userow(i) with SelectedItems(i), so both must come from the same selection. With
-    ''' nothing selected, userow and userow_count keep the values from the previous edit.
+    ''' nothing selected, userow_count is set to 0, so no record is edited.
     ''' </summary>
     Private Sub 武将修改ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 武将修改ToolStripMenuItem.Click
         Dim i As Short
@@ -1014,6 +1017,8 @@ Public Class Formtenka5
                 a.userow(i) = Val(ListViewtenka5.SelectedItems(i).Text)
             Next
             a.userow_count = ListViewtenka5.SelectedItems.Count()
+        Else
+            a.userow_count = 0
         End If
 
         Dialogtenka5man.Show()
@@ -1081,6 +1086,8 @@ Public Class Formtenka5
                 a.userow(i) = Val(ListViewtenka5.SelectedItems(i).Text)
             Next
             a.userow_count = ListViewtenka5.SelectedItems.Count()
+        Else
+            a.userow_count = 0
         End If
 
         Dialogtenka5nation.Show()
@@ -1175,6 +1182,8 @@ Public Class Formtenka5
                 a.userow(i) = Val(ListViewtenka5.SelectedItems(i).Text)
             Next
             a.userow_count = ListViewtenka5.SelectedItems.Count()
+        Else
+            a.userow_count = 0
         End If
 
         Dialogtenka5city.Show()
@@ -1238,6 +1247,8 @@ Public Class Formtenka5
                 a.userow(i) = Val(ListViewtenka5.SelectedItems(i).Text)
             Next
             a.userow_count = ListViewtenka5.SelectedItems.Count()
+        Else
+            a.userow_count = 0
         End If
 
         Dialogtenka5mangroup.Show()
@@ -1285,6 +1296,8 @@ Public Class Formtenka5
                 a.userow(i) = Val(ListViewtenka5.SelectedItems(i).Text)
             Next
             a.userow_count = ListViewtenka5.SelectedItems.Count()
+        Else
+            a.userow_count = 0
         End If
 
         Dialogtenka5country.Show()

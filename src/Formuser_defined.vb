@@ -359,6 +359,7 @@ Public Class Formuser_defined
         a.pid = a.pids(ToolStripComboBox1.SelectedIndex)
         ' &H1F0FFF requests full access to the process. The handle is kept in a.phandle for the
         ' memory writes.
+        If a.phandle <> 0 Then CloseHandle(a.phandle)
         a.phandle = OpenProcess(&H1F0FFF, 0, a.pid)
         Me.Text = "自定义内存数据器(" & a.process_titles(ToolStripComboBox1.SelectedIndex) & ")"
         ' Disabling the combo keeps the chosen process until 寻找进程 is clicked again, which
