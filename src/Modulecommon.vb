@@ -32,7 +32,7 @@ Module Modulecommon
 
     '写内存用的函数
     Public Declare Function FindWindow Lib "User32" Alias "FindWindowA" (ByVal lpClassName As String, ByVal lpWindowName As String) As Integer
-    Public Declare Function GetWindowThreadProcessId Lib "User32" (ByVal hwnd As Integer, ByVal lpdwProcessId As UInt32) As Integer
+    Public Declare Function GetWindowThreadProcessId Lib "User32" (ByVal hwnd As Integer, ByRef lpdwProcessId As UInt32) As Integer
     ''' <summary>
     ''' Handles and addresses are declared Integer, so these declarations carry only 32-bit values.
     ''' </summary>
@@ -72,7 +72,7 @@ Module Modulecommon
         ' the matches. KeyType False compares text and True compares numbers.
         Dim i As Long, ctemp As String, j As Integer
         For i = 0 To DG.RowCount - 1
-            ctemp = DG.Rows(i).Cells(cellnum).Value.ToString()
+            ctemp = Convert.ToString(DG.Rows(i).Cells(cellnum).Value)
             Select Case KeyType
                 Case False   '字符方式的搜索
                     Select Case Flag
