@@ -774,6 +774,7 @@ Public Class Dialogpes2010
                 Formpes2009.data.man_b.man_consistancy_b = False
                 Formpes2009.data.man_b.man_grow_b = False
                 Formpes2009.data.man_b.man_height_b = False
+                Formpes2009.data.man_b.man_weight_b = False
                 Formpes2009.data.man_b.man_country_b = False
                 Formpes2009.data.man_b.man_age_b = False
 
