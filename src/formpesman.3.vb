@@ -7,6 +7,7 @@ Partial Public Class formpesman
     End Sub
     Private Sub DataGridViewpesman_SelectionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DataGridViewpesman.SelectionChanged
         Dim i As Int16
+        Formpes.a.userow2_count = DataGridViewpesman.SelectedRows.Count
         For i = 0 To DataGridViewpesman.SelectedRows.Count - 1
             ' Stores the first-cell value of each selected row, in SelectedRows order rather than
             ' grid order, for use by the ability dialogs.
