@@ -179,8 +179,8 @@ Partial Public Class formpesman
         End Select
 
         ' The old file is deleted before the new bytes are written, so a failing write leaves no
-        ' file behind. DeleteFile throws if the file is missing, and then nothing is written.
-        My.Computer.FileSystem.DeleteFile(My.Application.Info.DirectoryPath & "\res\KONAMI\" & game_choice & "\MLability.res")
+        ' file behind. DeleteFile runs only when the file is already there.
+        If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\res\KONAMI\" & game_choice & "\MLability.res") Then My.Computer.FileSystem.DeleteFile(My.Application.Info.DirectoryPath & "\res\KONAMI\" & game_choice & "\MLability.res")
         My.Computer.FileSystem.WriteAllBytes(My.Application.Info.DirectoryPath & "\res\KONAMI\" & game_choice & "\MLability.res", formpes.a.load_man_byte, False)
     End Sub
 
