@@ -246,6 +246,9 @@ Public Class Formpes2009Tests
                    Dim block = File.ReadAllBytes(Path.Combine(dir, "all.bin"))
                    Assert.Equal(1794761, block.Length)
                    Assert.Equal(&H5A, CInt(block(1794760)))
+                   File.WriteAllBytes(Path.Combine(dir, "short.bin"), block.Take(1000).ToArray())
+                   Choose(Path.Combine(dir, "short.bin"))
+                   Formpes2009.导入全体球员ToolStripMenuItem.PerformClick()     ' too short: not imported
                    Encoding.UTF8.GetBytes("Omega").CopyTo(block, 50)
                    File.WriteAllBytes(Path.Combine(dir, "all2.bin"), block)
                    Choose(Path.Combine(dir, "all2.bin"))

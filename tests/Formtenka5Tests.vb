@@ -199,11 +199,15 @@ Public Class Formtenka5Tests
     End Sub
 
     ' 控制大名 255, the last entry 全局修改 offers, shows without a nation name when 全局修改 opens again
-    ' and in 全局信息.
+    ' and in 全局信息; so does 全局信息 opened before any read.
     <Fact>
     Public Sub GeneralEdit_ControlNation255_ShowsWithoutNationName()
         Using g = StartGame()
             Ui.Run(Sub()
+                       game_choice = "tenka5" : vertion = "1"
+                       Form.Show()
+                       Form.全局信息ToolStripMenuItem.PerformClick()
+                       Assert.Equal({"0", "0", ""}, Row(0).Take(3))
                        Read()
                        Form.全局信息ToolStripMenuItem.PerformClick()
                        Edit(Form.全局修改ToolStripMenuItem, Function() bellera.My.MyProject.Forms.Dialogtenka5general,

@@ -155,6 +155,7 @@ Public Class Nobu11pkTests
                        f.全局信息ToolStripMenuItem.PerformClick()
                        f.ListView1.Items(0).Selected = True
                        f.全局修改ToolStripMenuItem.PerformClick()
+                       Forms.Dialognobu11pk_general.TextBoxnowyear.Text = "-1"      ' no UInteger: the box keeps the year
                        Forms.Dialognobu11pk_general.TextBoxnowyear.Text = "1575"
                        Forms.Dialognobu11pk_general.OK_Button.PerformClick()
                        Assert.True(Ui.WaitFor(Function() f.a.writetype.general = 1))
@@ -222,6 +223,10 @@ Public Class Nobu11pkTests
                     game_choice = "nobu11pk"
                     Dim f = Forms.Formnobu11pk
                     f.Show()
+                    File.WriteAllBytes(dst, b.Take(268861).ToArray())           ' one byte short
+                    Ui.ChooseFile(dst)
+                    f.打开新武将存档ToolStripMenuItem.PerformClick()
+                    Assert.False(f.保存新武将存档ToolStripMenuItem.Enabled)
                     Ui.ChooseFile(src)
                     f.打开新武将存档ToolStripMenuItem.PerformClick()
                     Assert.Equal(950, f.ListView1.Items.Count)

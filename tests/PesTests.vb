@@ -279,11 +279,13 @@ Public Class PesTests
                        Assert.Equal("B02", shown.u1_football_name.TrimEnd(ChrW(0)))
                        shown.u1_clubhouse_name = "T04"
                        shown.u1_football_name = "X"
+                       shown.u1_clubhouse_city = "A北"                 ' 4 bytes in a 4-byte field: 北 does not fit whole
                        F.Formpes.保存PES2008EXEToolStripMenuItem.PerformClick()
                    End Sub)
             Dim saved = File.ReadAllBytes(exe)
             Assert.Equal("T04", Encoding.ASCII.GetString(saved, 10005600 + 16, 3))
             Assert.Equal(New Byte() {CByte(AscW("X")), 0, 0}, saved.Skip(9523608 + 8).Take(3).ToArray())
+            Assert.Equal(New Byte() {CByte(AscW("A")), 0, 0}, saved.Skip(10005600 + 28).Take(3).ToArray())
         Finally
             File.Delete(exe)
         End Try
