@@ -73,7 +73,7 @@ Public Class Formtenka5Tests
         Ui.SetRow(CType(d.Controls.Find("PropertyGrid1", True)(0), PropertyGrid), label, value)
     End Sub
 
-    ' Issue 3's chain: the stand-in game named as game.txt says is found through the WMI stand-in
+    ' The stand-in game named as game.txt says is found through the WMI stand-in
     ' and read through the kernel32 stand-in at the addresses 内存读取 uses. Old age comes from +72
     ' (not the lifespan's +71) and the maximum of farmer-soldiers from +110. GBK mode (the default)
     ' shows the names in simplified characters.

@@ -113,7 +113,7 @@ Public Class ToolsTests
         End Using
     End Sub
 
-    ''' <summary>Issue 20: each single-digit byte is padded in its place, the first one too.</summary>
+    ''' <summary>Each single-digit byte is padded in its place, the first one too.</summary>
     <Fact>
     Public Sub UserDefined_writes_and_saves_single_digit_bytes_padded()
         Dim p As String = Nothing
@@ -137,7 +137,7 @@ Public Class ToolsTests
     Private Declare Function dup Lib "libc" (ByVal fd As Integer) As Integer
     Private Declare Function dup2 Lib "libc" (ByVal fd As Integer, ByVal fd2 As Integer) As Integer
 
-    ''' <summary>Issue 20: with no process chosen the handle is 0, and on Windows the write fails.
+    ''' <summary>With no process chosen the handle is 0, and on Windows the write fails.
     ''' Standard input is made a read-write file here; nothing may land in it.</summary>
     <Fact>
     Public Sub UserDefined_write_with_no_process_chosen_leaves_standard_input_alone()
