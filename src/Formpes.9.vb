@@ -8,7 +8,7 @@ Partial Public Class Formpes
     ''' was.
     ''' </summary>
     Private Sub 保存PES2008EXEToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 保存PES2008EXEToolStripMenuItem.Click
-        Dim xxx() As Byte
+        Dim encoded() As Byte
         ' Only the three version strings below are handled. Any other game_choice matches no case,
         ' yet the unchanged buffer is still written back and the success message still appears.
         Select Case game_choice
@@ -21,66 +21,66 @@ Partial Public Class Formpes
                 ' continent_byte, country_byte and city_byte must hold at least the slot length
                 ' minus one bytes, or the copy throws.
                 For j As Int16 = 0 To 14
-                    xxx = TrimUtf8(System.Text.Encoding.UTF8.GetBytes(clubhouse(j).name), CInt((array1_b(j * 4 + 1) - array1_b(j * 4)) * 4 - 1))
+                    encoded = TrimUtf8(System.Text.Encoding.UTF8.GetBytes(clubhouse(j).name), CInt((array1_b(j * 4 + 1) - array1_b(j * 4)) * 4 - 1))
                     ' Each slot's length comes from two consecutive entries of array1_b, counted
                     ' in 4-byte units, so a gap of 3 gives a 12-byte slot. A longer encoded name
                     ' keeps at most its first 11 bytes, cut back to a whole character. No loop
                     ' here ever writes the slot's last byte, so whatever the file already holds
                     ' there stays. Truncation counts UTF-8 bytes, not characters.
-                    If xxx.Length > (array1_b(j * 4 + 1) - array1_b(j * 4)) * 4 Then
+                    If encoded.Length > (array1_b(j * 4 + 1) - array1_b(j * 4)) * 4 Then
                         For n1 = 0 To (array1_b(j * 4 + 1) - array1_b(j * 4)) * 4 - 2
-                            clubhouse(j).name_byte(n1) = xxx(n1)
+                            clubhouse(j).name_byte(n1) = encoded(n1)
                         Next
                     Else
                         ' TrimUtf8 has cut the name to at most the slot's length minus one byte,
                         ' ending on a whole character, so every name takes this branch.
-                        For n1 = 0 To xxx.Length - 1
-                            clubhouse(j).name_byte(n1) = xxx(n1)
+                        For n1 = 0 To encoded.Length - 1
+                            clubhouse(j).name_byte(n1) = encoded(n1)
                         Next
                         ' Zero-filling the rest of the slot clears bytes left over from a longer
                         ' earlier value. An empty string encodes to no bytes, so the whole slot
                         ' except its last byte becomes zero. A Nothing string makes GetBytes throw
                         ' before the file is touched.
-                        For n1 = xxx.Length To (array1_b(j * 4 + 1) - array1_b(j * 4)) * 4 - 2
+                        For n1 = encoded.Length To (array1_b(j * 4 + 1) - array1_b(j * 4)) * 4 - 2
                             clubhouse(j).name_byte(n1) = 0
                         Next
                     End If
-                    xxx = TrimUtf8(System.Text.Encoding.UTF8.GetBytes(clubhouse(j).continent), CInt((array1_b(j * 4 + 2) - array1_b(j * 4 + 1)) * 4 - 1))
-                    If xxx.Length > (array1_b(j * 4 + 2) - array1_b(j * 4 + 1)) * 4 Then
+                    encoded = TrimUtf8(System.Text.Encoding.UTF8.GetBytes(clubhouse(j).continent), CInt((array1_b(j * 4 + 2) - array1_b(j * 4 + 1)) * 4 - 1))
+                    If encoded.Length > (array1_b(j * 4 + 2) - array1_b(j * 4 + 1)) * 4 Then
                         For n13 = 0 To (array1_b(j * 4 + 2) - array1_b(j * 4 + 1)) * 4 - 2
-                            clubhouse(j).continent_byte(n13) = xxx(n13)
+                            clubhouse(j).continent_byte(n13) = encoded(n13)
                         Next
                     Else
-                        For n13 = 0 To xxx.Length - 1
-                            clubhouse(j).continent_byte(n13) = xxx(n13)
+                        For n13 = 0 To encoded.Length - 1
+                            clubhouse(j).continent_byte(n13) = encoded(n13)
                         Next
-                        For n13 = xxx.Length To (array1_b(j * 4 + 2) - array1_b(j * 4 + 1)) * 4 - 2
+                        For n13 = encoded.Length To (array1_b(j * 4 + 2) - array1_b(j * 4 + 1)) * 4 - 2
                             clubhouse(j).continent_byte(n13) = 0
                         Next
                     End If
-                    xxx = TrimUtf8(System.Text.Encoding.UTF8.GetBytes(clubhouse(j).country), CInt((array1_b(j * 4 + 3) - array1_b(j * 4 + 2)) * 4 - 1))
-                    If xxx.Length > (array1_b(j * 4 + 3) - array1_b(j * 4 + 2)) * 4 Then
+                    encoded = TrimUtf8(System.Text.Encoding.UTF8.GetBytes(clubhouse(j).country), CInt((array1_b(j * 4 + 3) - array1_b(j * 4 + 2)) * 4 - 1))
+                    If encoded.Length > (array1_b(j * 4 + 3) - array1_b(j * 4 + 2)) * 4 Then
                         For n14 = 0 To (array1_b(j * 4 + 3) - array1_b(j * 4 + 2)) * 4 - 2
-                            clubhouse(j).country_byte(n14) = xxx(n14)
+                            clubhouse(j).country_byte(n14) = encoded(n14)
                         Next
                     Else
-                        For n14 = 0 To xxx.Length - 1
-                            clubhouse(j).country_byte(n14) = xxx(n14)
+                        For n14 = 0 To encoded.Length - 1
+                            clubhouse(j).country_byte(n14) = encoded(n14)
                         Next
-                        For n14 = xxx.Length To (array1_b(j * 4 + 3) - array1_b(j * 4 + 2)) * 4 - 2
+                        For n14 = encoded.Length To (array1_b(j * 4 + 3) - array1_b(j * 4 + 2)) * 4 - 2
                             clubhouse(j).country_byte(n14) = 0
                         Next
                     End If
-                    xxx = TrimUtf8(System.Text.Encoding.UTF8.GetBytes(clubhouse(j).city), CInt((array1_b(j * 4 + 4) - array1_b(j * 4 + 3)) * 4 - 1))
-                    If xxx.Length > (array1_b(j * 4 + 4) - array1_b(j * 4 + 3)) * 4 Then
+                    encoded = TrimUtf8(System.Text.Encoding.UTF8.GetBytes(clubhouse(j).city), CInt((array1_b(j * 4 + 4) - array1_b(j * 4 + 3)) * 4 - 1))
+                    If encoded.Length > (array1_b(j * 4 + 4) - array1_b(j * 4 + 3)) * 4 Then
                         For n15 = 0 To (array1_b(j * 4 + 4) - array1_b(j * 4 + 3)) * 4 - 2
-                            clubhouse(j).city_byte(n15) = xxx(n15)
+                            clubhouse(j).city_byte(n15) = encoded(n15)
                         Next
                     Else
-                        For n15 = 0 To xxx.Length - 1
-                            clubhouse(j).city_byte(n15) = xxx(n15)
+                        For n15 = 0 To encoded.Length - 1
+                            clubhouse(j).city_byte(n15) = encoded(n15)
                         Next
-                        For n15 = xxx.Length To (array1_b(j * 4 + 4) - array1_b(j * 4 + 3)) * 4 - 2
+                        For n15 = encoded.Length To (array1_b(j * 4 + 4) - array1_b(j * 4 + 3)) * 4 - 2
                             clubhouse(j).city_byte(n15) = 0
                         Next
                     End If
@@ -105,16 +105,16 @@ Partial Public Class Formpes
                 ' neighbouring entries. The twelve names need at least 13 boundaries and lie back
                 ' to back from the competition base.
                 For j As Int16 = 0 To 11
-                    xxx = TrimUtf8(System.Text.Encoding.UTF8.GetBytes(football(j).name), CInt((array2_b(j + 1) - array2_b(j)) * 4 - 1))
-                    If xxx.Length > (array2_b(j + 1) - array2_b(j)) * 4 Then
+                    encoded = TrimUtf8(System.Text.Encoding.UTF8.GetBytes(football(j).name), CInt((array2_b(j + 1) - array2_b(j)) * 4 - 1))
+                    If encoded.Length > (array2_b(j + 1) - array2_b(j)) * 4 Then
                         For n1 = 0 To (array2_b(j + 1) - array2_b(j)) * 4 - 2
-                            football(j).name_byte(n1) = xxx(n1)
+                            football(j).name_byte(n1) = encoded(n1)
                         Next
                     Else
-                        For n1 = 0 To xxx.Length - 1
-                            football(j).name_byte(n1) = xxx(n1)
+                        For n1 = 0 To encoded.Length - 1
+                            football(j).name_byte(n1) = encoded(n1)
                         Next
-                        For n1 = xxx.Length To (array2_b(j + 1) - array2_b(j)) * 4 - 2
+                        For n1 = encoded.Length To (array2_b(j + 1) - array2_b(j)) * 4 - 2
                             football(j).name_byte(n1) = 0
                         Next
                     End If
@@ -127,55 +127,55 @@ Partial Public Class Formpes
             Case Is = "pes2008 v1.1"
                 Dim n1, n2, n3, n4, n5, n6, n7, n8, n9, n10, n11, n12, n13, n14, n15, n16, n17 As Int16
                 For j As Int16 = 0 To 14
-                    xxx = TrimUtf8(System.Text.Encoding.UTF8.GetBytes(clubhouse(j).name), CInt((array1_b(j * 4 + 1) - array1_b(j * 4)) * 4 - 1))
-                    If xxx.Length > (array1_b(j * 4 + 1) - array1_b(j * 4)) * 4 Then
+                    encoded = TrimUtf8(System.Text.Encoding.UTF8.GetBytes(clubhouse(j).name), CInt((array1_b(j * 4 + 1) - array1_b(j * 4)) * 4 - 1))
+                    If encoded.Length > (array1_b(j * 4 + 1) - array1_b(j * 4)) * 4 Then
                         For n1 = 0 To (array1_b(j * 4 + 1) - array1_b(j * 4)) * 4 - 2
-                            clubhouse(j).name_byte(n1) = xxx(n1)
+                            clubhouse(j).name_byte(n1) = encoded(n1)
                         Next
                     Else
-                        For n1 = 0 To xxx.Length - 1
-                            clubhouse(j).name_byte(n1) = xxx(n1)
+                        For n1 = 0 To encoded.Length - 1
+                            clubhouse(j).name_byte(n1) = encoded(n1)
                         Next
-                        For n1 = xxx.Length To (array1_b(j * 4 + 1) - array1_b(j * 4)) * 4 - 2
+                        For n1 = encoded.Length To (array1_b(j * 4 + 1) - array1_b(j * 4)) * 4 - 2
                             clubhouse(j).name_byte(n1) = 0
                         Next
                     End If
-                    xxx = TrimUtf8(System.Text.Encoding.UTF8.GetBytes(clubhouse(j).continent), CInt((array1_b(j * 4 + 2) - array1_b(j * 4 + 1)) * 4 - 1))
-                    If xxx.Length > (array1_b(j * 4 + 2) - array1_b(j * 4 + 1)) * 4 Then
+                    encoded = TrimUtf8(System.Text.Encoding.UTF8.GetBytes(clubhouse(j).continent), CInt((array1_b(j * 4 + 2) - array1_b(j * 4 + 1)) * 4 - 1))
+                    If encoded.Length > (array1_b(j * 4 + 2) - array1_b(j * 4 + 1)) * 4 Then
                         For n13 = 0 To (array1_b(j * 4 + 2) - array1_b(j * 4 + 1)) * 4 - 2
-                            clubhouse(j).continent_byte(n13) = xxx(n13)
+                            clubhouse(j).continent_byte(n13) = encoded(n13)
                         Next
                     Else
-                        For n13 = 0 To xxx.Length - 1
-                            clubhouse(j).continent_byte(n13) = xxx(n13)
+                        For n13 = 0 To encoded.Length - 1
+                            clubhouse(j).continent_byte(n13) = encoded(n13)
                         Next
-                        For n13 = xxx.Length To (array1_b(j * 4 + 2) - array1_b(j * 4 + 1)) * 4 - 2
+                        For n13 = encoded.Length To (array1_b(j * 4 + 2) - array1_b(j * 4 + 1)) * 4 - 2
                             clubhouse(j).continent_byte(n13) = 0
                         Next
                     End If
-                    xxx = TrimUtf8(System.Text.Encoding.UTF8.GetBytes(clubhouse(j).country), CInt((array1_b(j * 4 + 3) - array1_b(j * 4 + 2)) * 4 - 1))
-                    If xxx.Length > (array1_b(j * 4 + 3) - array1_b(j * 4 + 2)) * 4 Then
+                    encoded = TrimUtf8(System.Text.Encoding.UTF8.GetBytes(clubhouse(j).country), CInt((array1_b(j * 4 + 3) - array1_b(j * 4 + 2)) * 4 - 1))
+                    If encoded.Length > (array1_b(j * 4 + 3) - array1_b(j * 4 + 2)) * 4 Then
                         For n14 = 0 To (array1_b(j * 4 + 3) - array1_b(j * 4 + 2)) * 4 - 2
-                            clubhouse(j).country_byte(n14) = xxx(n14)
+                            clubhouse(j).country_byte(n14) = encoded(n14)
                         Next
                     Else
-                        For n14 = 0 To xxx.Length - 1
-                            clubhouse(j).country_byte(n14) = xxx(n14)
+                        For n14 = 0 To encoded.Length - 1
+                            clubhouse(j).country_byte(n14) = encoded(n14)
                         Next
-                        For n14 = xxx.Length To (array1_b(j * 4 + 3) - array1_b(j * 4 + 2)) * 4 - 2
+                        For n14 = encoded.Length To (array1_b(j * 4 + 3) - array1_b(j * 4 + 2)) * 4 - 2
                             clubhouse(j).country_byte(n14) = 0
                         Next
                     End If
-                    xxx = TrimUtf8(System.Text.Encoding.UTF8.GetBytes(clubhouse(j).city), CInt((array1_b(j * 4 + 4) - array1_b(j * 4 + 3)) * 4 - 1))
-                    If xxx.Length > (array1_b(j * 4 + 4) - array1_b(j * 4 + 3)) * 4 Then
+                    encoded = TrimUtf8(System.Text.Encoding.UTF8.GetBytes(clubhouse(j).city), CInt((array1_b(j * 4 + 4) - array1_b(j * 4 + 3)) * 4 - 1))
+                    If encoded.Length > (array1_b(j * 4 + 4) - array1_b(j * 4 + 3)) * 4 Then
                         For n15 = 0 To (array1_b(j * 4 + 4) - array1_b(j * 4 + 3)) * 4 - 2
-                            clubhouse(j).city_byte(n15) = xxx(n15)
+                            clubhouse(j).city_byte(n15) = encoded(n15)
                         Next
                     Else
-                        For n15 = 0 To xxx.Length - 1
-                            clubhouse(j).city_byte(n15) = xxx(n15)
+                        For n15 = 0 To encoded.Length - 1
+                            clubhouse(j).city_byte(n15) = encoded(n15)
                         Next
-                        For n15 = xxx.Length To (array1_b(j * 4 + 4) - array1_b(j * 4 + 3)) * 4 - 2
+                        For n15 = encoded.Length To (array1_b(j * 4 + 4) - array1_b(j * 4 + 3)) * 4 - 2
                             clubhouse(j).city_byte(n15) = 0
                         Next
                     End If
@@ -193,16 +193,16 @@ Partial Public Class Formpes
                     Next
                 Next
                 For j As Int16 = 0 To 11
-                    xxx = TrimUtf8(System.Text.Encoding.UTF8.GetBytes(football(j).name), CInt((array2_b(j + 1) - array2_b(j)) * 4 - 1))
-                    If xxx.Length > (array2_b(j + 1) - array2_b(j)) * 4 Then
+                    encoded = TrimUtf8(System.Text.Encoding.UTF8.GetBytes(football(j).name), CInt((array2_b(j + 1) - array2_b(j)) * 4 - 1))
+                    If encoded.Length > (array2_b(j + 1) - array2_b(j)) * 4 Then
                         For n1 = 0 To (array2_b(j + 1) - array2_b(j)) * 4 - 2
-                            football(j).name_byte(n1) = xxx(n1)
+                            football(j).name_byte(n1) = encoded(n1)
                         Next
                     Else
-                        For n1 = 0 To xxx.Length - 1
-                            football(j).name_byte(n1) = xxx(n1)
+                        For n1 = 0 To encoded.Length - 1
+                            football(j).name_byte(n1) = encoded(n1)
                         Next
-                        For n1 = xxx.Length To (array2_b(j + 1) - array2_b(j)) * 4 - 2
+                        For n1 = encoded.Length To (array2_b(j + 1) - array2_b(j)) * 4 - 2
                             football(j).name_byte(n1) = 0
                         Next
                     End If
@@ -214,55 +214,55 @@ Partial Public Class Formpes
             Case Is = "pes2008 v1.2"
                 Dim n1, n2, n3, n4, n5, n6, n7, n8, n9, n10, n11, n12, n13, n14, n15, n16, n17 As Int16
                 For j As Int16 = 0 To 14
-                    xxx = TrimUtf8(System.Text.Encoding.UTF8.GetBytes(clubhouse(j).name), CInt((array1_b(j * 4 + 1) - array1_b(j * 4)) * 4 - 1))
-                    If xxx.Length > (array1_b(j * 4 + 1) - array1_b(j * 4)) * 4 Then
+                    encoded = TrimUtf8(System.Text.Encoding.UTF8.GetBytes(clubhouse(j).name), CInt((array1_b(j * 4 + 1) - array1_b(j * 4)) * 4 - 1))
+                    If encoded.Length > (array1_b(j * 4 + 1) - array1_b(j * 4)) * 4 Then
                         For n1 = 0 To (array1_b(j * 4 + 1) - array1_b(j * 4)) * 4 - 2
-                            clubhouse(j).name_byte(n1) = xxx(n1)
+                            clubhouse(j).name_byte(n1) = encoded(n1)
                         Next
                     Else
-                        For n1 = 0 To xxx.Length - 1
-                            clubhouse(j).name_byte(n1) = xxx(n1)
+                        For n1 = 0 To encoded.Length - 1
+                            clubhouse(j).name_byte(n1) = encoded(n1)
                         Next
-                        For n1 = xxx.Length To (array1_b(j * 4 + 1) - array1_b(j * 4)) * 4 - 2
+                        For n1 = encoded.Length To (array1_b(j * 4 + 1) - array1_b(j * 4)) * 4 - 2
                             clubhouse(j).name_byte(n1) = 0
                         Next
                     End If
-                    xxx = TrimUtf8(System.Text.Encoding.UTF8.GetBytes(clubhouse(j).continent), CInt((array1_b(j * 4 + 2) - array1_b(j * 4 + 1)) * 4 - 1))
-                    If xxx.Length > (array1_b(j * 4 + 2) - array1_b(j * 4 + 1)) * 4 Then
+                    encoded = TrimUtf8(System.Text.Encoding.UTF8.GetBytes(clubhouse(j).continent), CInt((array1_b(j * 4 + 2) - array1_b(j * 4 + 1)) * 4 - 1))
+                    If encoded.Length > (array1_b(j * 4 + 2) - array1_b(j * 4 + 1)) * 4 Then
                         For n13 = 0 To (array1_b(j * 4 + 2) - array1_b(j * 4 + 1)) * 4 - 2
-                            clubhouse(j).continent_byte(n13) = xxx(n13)
+                            clubhouse(j).continent_byte(n13) = encoded(n13)
                         Next
                     Else
-                        For n13 = 0 To xxx.Length - 1
-                            clubhouse(j).continent_byte(n13) = xxx(n13)
+                        For n13 = 0 To encoded.Length - 1
+                            clubhouse(j).continent_byte(n13) = encoded(n13)
                         Next
-                        For n13 = xxx.Length To (array1_b(j * 4 + 2) - array1_b(j * 4 + 1)) * 4 - 2
+                        For n13 = encoded.Length To (array1_b(j * 4 + 2) - array1_b(j * 4 + 1)) * 4 - 2
                             clubhouse(j).continent_byte(n13) = 0
                         Next
                     End If
-                    xxx = TrimUtf8(System.Text.Encoding.UTF8.GetBytes(clubhouse(j).country), CInt((array1_b(j * 4 + 3) - array1_b(j * 4 + 2)) * 4 - 1))
-                    If xxx.Length > (array1_b(j * 4 + 3) - array1_b(j * 4 + 2)) * 4 Then
+                    encoded = TrimUtf8(System.Text.Encoding.UTF8.GetBytes(clubhouse(j).country), CInt((array1_b(j * 4 + 3) - array1_b(j * 4 + 2)) * 4 - 1))
+                    If encoded.Length > (array1_b(j * 4 + 3) - array1_b(j * 4 + 2)) * 4 Then
                         For n14 = 0 To (array1_b(j * 4 + 3) - array1_b(j * 4 + 2)) * 4 - 2
-                            clubhouse(j).country_byte(n14) = xxx(n14)
+                            clubhouse(j).country_byte(n14) = encoded(n14)
                         Next
                     Else
-                        For n14 = 0 To xxx.Length - 1
-                            clubhouse(j).country_byte(n14) = xxx(n14)
+                        For n14 = 0 To encoded.Length - 1
+                            clubhouse(j).country_byte(n14) = encoded(n14)
                         Next
-                        For n14 = xxx.Length To (array1_b(j * 4 + 3) - array1_b(j * 4 + 2)) * 4 - 2
+                        For n14 = encoded.Length To (array1_b(j * 4 + 3) - array1_b(j * 4 + 2)) * 4 - 2
                             clubhouse(j).country_byte(n14) = 0
                         Next
                     End If
-                    xxx = TrimUtf8(System.Text.Encoding.UTF8.GetBytes(clubhouse(j).city), CInt((array1_b(j * 4 + 4) - array1_b(j * 4 + 3)) * 4 - 1))
-                    If xxx.Length > (array1_b(j * 4 + 4) - array1_b(j * 4 + 3)) * 4 Then
+                    encoded = TrimUtf8(System.Text.Encoding.UTF8.GetBytes(clubhouse(j).city), CInt((array1_b(j * 4 + 4) - array1_b(j * 4 + 3)) * 4 - 1))
+                    If encoded.Length > (array1_b(j * 4 + 4) - array1_b(j * 4 + 3)) * 4 Then
                         For n15 = 0 To (array1_b(j * 4 + 4) - array1_b(j * 4 + 3)) * 4 - 2
-                            clubhouse(j).city_byte(n15) = xxx(n15)
+                            clubhouse(j).city_byte(n15) = encoded(n15)
                         Next
                     Else
-                        For n15 = 0 To xxx.Length - 1
-                            clubhouse(j).city_byte(n15) = xxx(n15)
+                        For n15 = 0 To encoded.Length - 1
+                            clubhouse(j).city_byte(n15) = encoded(n15)
                         Next
-                        For n15 = xxx.Length To (array1_b(j * 4 + 4) - array1_b(j * 4 + 3)) * 4 - 2
+                        For n15 = encoded.Length To (array1_b(j * 4 + 4) - array1_b(j * 4 + 3)) * 4 - 2
                             clubhouse(j).city_byte(n15) = 0
                         Next
                     End If
@@ -280,16 +280,16 @@ Partial Public Class Formpes
                     Next
                 Next
                 For j As Int16 = 0 To 11
-                    xxx = TrimUtf8(System.Text.Encoding.UTF8.GetBytes(football(j).name), CInt((array2_b(j + 1) - array2_b(j)) * 4 - 1))
-                    If xxx.Length > (array2_b(j + 1) - array2_b(j)) * 4 Then
+                    encoded = TrimUtf8(System.Text.Encoding.UTF8.GetBytes(football(j).name), CInt((array2_b(j + 1) - array2_b(j)) * 4 - 1))
+                    If encoded.Length > (array2_b(j + 1) - array2_b(j)) * 4 Then
                         For n1 = 0 To (array2_b(j + 1) - array2_b(j)) * 4 - 2
-                            football(j).name_byte(n1) = xxx(n1)
+                            football(j).name_byte(n1) = encoded(n1)
                         Next
                     Else
-                        For n1 = 0 To xxx.Length - 1
-                            football(j).name_byte(n1) = xxx(n1)
+                        For n1 = 0 To encoded.Length - 1
+                            football(j).name_byte(n1) = encoded(n1)
                         Next
-                        For n1 = xxx.Length To (array2_b(j + 1) - array2_b(j)) * 4 - 2
+                        For n1 = encoded.Length To (array2_b(j + 1) - array2_b(j)) * 4 - 2
                             football(j).name_byte(n1) = 0
                         Next
                     End If
