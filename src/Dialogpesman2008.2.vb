@@ -231,44 +231,44 @@ Partial Class Dialogpesman2008
         TextBoxman.Text = Formpes.a.oldman(Formpes.a.userow2(0)).name
         TextBoxbackname.Text = Formpes.a.oldman(Formpes.a.userow2(0)).backname
 
-        ' CInt(0) and plain 0 pick the same row. Every read below refers to the same player.
-        TextBoxattack.Text = Formpes.a.oldman(Formpes.a.userow2(CInt(0))).attack
-        TextBoxdefence.Text = Formpes.a.oldman(Formpes.a.userow2(CInt(0))).defence
-        TextBoxbalance.Text = Formpes.a.oldman(Formpes.a.userow2(CInt(0))).balance
-        TextBoxstamina.Text = Formpes.a.oldman(Formpes.a.userow2(CInt(0))).stamina
-        TextBoxtopspeed.Text = Formpes.a.oldman(Formpes.a.userow2(CInt(0))).topspeed
-        TextBoxacceleration.Text = Formpes.a.oldman(Formpes.a.userow2(CInt(0))).acceleration
-        TextBoxresponse.Text = Formpes.a.oldman(Formpes.a.userow2(CInt(0))).response
-        TextBoxagility.Text = Formpes.a.oldman(Formpes.a.userow2(CInt(0))).agility
-        TextBoxdribble_accuracy.Text = Formpes.a.oldman(Formpes.a.userow2(CInt(0))).dribble_accuracy
-        TextBoxdribble_speed.Text = Formpes.a.oldman(Formpes.a.userow2(CInt(0))).dribble_speed
-        TextBoxshort_pass_accuracy.Text = Formpes.a.oldman(Formpes.a.userow2(CInt(0))).short_pass_accuracy
-        TextBoxshort_pass_speed.Text = Formpes.a.oldman(Formpes.a.userow2(CInt(0))).short_pass_speed
-        TextBoxlong_pass_accuracy.Text = Formpes.a.oldman(Formpes.a.userow2(CInt(0))).long_pass_accuracy
-        TextBoxlong_pass_speed.Text = Formpes.a.oldman(Formpes.a.userow2(CInt(0))).long_pass_speed
-        TextBoxshot_accuracy.Text = Formpes.a.oldman(Formpes.a.userow2(CInt(0))).shot_accuracy
-        TextBoxshot_power.Text = Formpes.a.oldman(Formpes.a.userow2(CInt(0))).shot_power
-        TextBoxshot_technique.Text = Formpes.a.oldman(Formpes.a.userow2(CInt(0))).shot_technique
-        TextBoxfree_kick_accuracy.Text = Formpes.a.oldman(Formpes.a.userow2(CInt(0))).free_kick_accuracy
-        TextBoxcurling.Text = Formpes.a.oldman(Formpes.a.userow2(CInt(0))).curling
-        TextBoxheader.Text = Formpes.a.oldman(Formpes.a.userow2(CInt(0))).header
-        TextBoxjump.Text = Formpes.a.oldman(Formpes.a.userow2(CInt(0))).jump
-        TextBoxteam_work_ability.Text = Formpes.a.oldman(Formpes.a.userow2(CInt(0))).team_work_ability
-        TextBoxtechnique.Text = Formpes.a.oldman(Formpes.a.userow2(CInt(0))).technique
-        TextBoxaggression.Text = Formpes.a.oldman(Formpes.a.userow2(CInt(0))).aggression
-        TextBoxmentality.Text = Formpes.a.oldman(Formpes.a.userow2(CInt(0))).mentality
-        TextBoxgoal_keeping_skill.Text = Formpes.a.oldman(Formpes.a.userow2(CInt(0))).goal_keeping_skill
-        TextBoxgrow.Text = Formpes.a.oldman(Formpes.a.userow2(CInt(0))).grow
-        TextBoxheight.Text = Formpes.a.oldman(Formpes.a.userow2(CInt(0))).height
-        TextBoxage.Text = Formpes.a.oldman(Formpes.a.userow2(CInt(0))).age
+        ' 0 and plain 0 pick the same row. Every read below refers to the same player.
+        TextBoxattack.Text = Formpes.a.oldman(Formpes.a.userow2(0)).attack
+        TextBoxdefence.Text = Formpes.a.oldman(Formpes.a.userow2(0)).defence
+        TextBoxbalance.Text = Formpes.a.oldman(Formpes.a.userow2(0)).balance
+        TextBoxstamina.Text = Formpes.a.oldman(Formpes.a.userow2(0)).stamina
+        TextBoxtopspeed.Text = Formpes.a.oldman(Formpes.a.userow2(0)).topspeed
+        TextBoxacceleration.Text = Formpes.a.oldman(Formpes.a.userow2(0)).acceleration
+        TextBoxresponse.Text = Formpes.a.oldman(Formpes.a.userow2(0)).response
+        TextBoxagility.Text = Formpes.a.oldman(Formpes.a.userow2(0)).agility
+        TextBoxdribble_accuracy.Text = Formpes.a.oldman(Formpes.a.userow2(0)).dribble_accuracy
+        TextBoxdribble_speed.Text = Formpes.a.oldman(Formpes.a.userow2(0)).dribble_speed
+        TextBoxshort_pass_accuracy.Text = Formpes.a.oldman(Formpes.a.userow2(0)).short_pass_accuracy
+        TextBoxshort_pass_speed.Text = Formpes.a.oldman(Formpes.a.userow2(0)).short_pass_speed
+        TextBoxlong_pass_accuracy.Text = Formpes.a.oldman(Formpes.a.userow2(0)).long_pass_accuracy
+        TextBoxlong_pass_speed.Text = Formpes.a.oldman(Formpes.a.userow2(0)).long_pass_speed
+        TextBoxshot_accuracy.Text = Formpes.a.oldman(Formpes.a.userow2(0)).shot_accuracy
+        TextBoxshot_power.Text = Formpes.a.oldman(Formpes.a.userow2(0)).shot_power
+        TextBoxshot_technique.Text = Formpes.a.oldman(Formpes.a.userow2(0)).shot_technique
+        TextBoxfree_kick_accuracy.Text = Formpes.a.oldman(Formpes.a.userow2(0)).free_kick_accuracy
+        TextBoxcurling.Text = Formpes.a.oldman(Formpes.a.userow2(0)).curling
+        TextBoxheader.Text = Formpes.a.oldman(Formpes.a.userow2(0)).header
+        TextBoxjump.Text = Formpes.a.oldman(Formpes.a.userow2(0)).jump
+        TextBoxteam_work_ability.Text = Formpes.a.oldman(Formpes.a.userow2(0)).team_work_ability
+        TextBoxtechnique.Text = Formpes.a.oldman(Formpes.a.userow2(0)).technique
+        TextBoxaggression.Text = Formpes.a.oldman(Formpes.a.userow2(0)).aggression
+        TextBoxmentality.Text = Formpes.a.oldman(Formpes.a.userow2(0)).mentality
+        TextBoxgoal_keeping_skill.Text = Formpes.a.oldman(Formpes.a.userow2(0)).goal_keeping_skill
+        TextBoxgrow.Text = Formpes.a.oldman(Formpes.a.userow2(0)).grow
+        TextBoxheight.Text = Formpes.a.oldman(Formpes.a.userow2(0)).height
+        TextBoxage.Text = Formpes.a.oldman(Formpes.a.userow2(0)).age
 
 
         ' These four values go into Text, not SelectedIndex, so the stored value is shown as it
         ' is.
-        ComboBoxfitness.Text = Formpes.a.oldman(Formpes.a.userow2(CInt(0))).fitness
-        ComboBoxwfaccuracy.Text = Formpes.a.oldman(Formpes.a.userow2(CInt(0))).weak_foot_accuracy
-        ComboBoxwffrequency.Text = Formpes.a.oldman(Formpes.a.userow2(CInt(0))).weak_foot_frequency
-        ComboBoxconsistancy.Text = Formpes.a.oldman(Formpes.a.userow2(CInt(0))).consistancy
+        ComboBoxfitness.Text = Formpes.a.oldman(Formpes.a.userow2(0)).fitness
+        ComboBoxwfaccuracy.Text = Formpes.a.oldman(Formpes.a.userow2(0)).weak_foot_accuracy
+        ComboBoxwffrequency.Text = Formpes.a.oldman(Formpes.a.userow2(0)).weak_foot_frequency
+        ComboBoxconsistancy.Text = Formpes.a.oldman(Formpes.a.userow2(0)).consistancy
 
 
         ' This works only while the country value is 0 to 255 and the list was filled above. Any
@@ -278,74 +278,74 @@ Partial Class Dialogpesman2008
         ' Position boxes 0-11 are each driven by the matching "1" byte. Values of 128 and above
         ' check a box, so 128 checks it and 127 leaves it unchecked. Each box is set both ways, so
         ' its state always matches the data.
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).attack1 >= 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(0)).attack1 >= 128 Then
             CheckedListBoxposition.SetItemChecked(0, True)
         Else
             CheckedListBoxposition.SetItemChecked(0, False)
         End If
 
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).defence1 >= 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(0)).defence1 >= 128 Then
             CheckedListBoxposition.SetItemChecked(1, True)
         Else
             CheckedListBoxposition.SetItemChecked(1, False)
         End If
 
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).balance1 >= 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(0)).balance1 >= 128 Then
             CheckedListBoxposition.SetItemChecked(2, True)
         Else
             CheckedListBoxposition.SetItemChecked(2, False)
         End If
 
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).stamina1 >= 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(0)).stamina1 >= 128 Then
             CheckedListBoxposition.SetItemChecked(3, True)
         Else
             CheckedListBoxposition.SetItemChecked(3, False)
         End If
 
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).topspeed1 >= 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(0)).topspeed1 >= 128 Then
             CheckedListBoxposition.SetItemChecked(4, True)
         Else
             CheckedListBoxposition.SetItemChecked(4, False)
         End If
 
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).acceleration1 >= 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(0)).acceleration1 >= 128 Then
             CheckedListBoxposition.SetItemChecked(5, True)
         Else
             CheckedListBoxposition.SetItemChecked(5, False)
         End If
 
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).response1 >= 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(0)).response1 >= 128 Then
             CheckedListBoxposition.SetItemChecked(6, True)
         Else
             CheckedListBoxposition.SetItemChecked(6, False)
         End If
 
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).agility1 >= 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(0)).agility1 >= 128 Then
             CheckedListBoxposition.SetItemChecked(7, True)
         Else
             CheckedListBoxposition.SetItemChecked(7, False)
         End If
 
 
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).dribble_accuracy1 >= 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(0)).dribble_accuracy1 >= 128 Then
             CheckedListBoxposition.SetItemChecked(8, True)
         Else
             CheckedListBoxposition.SetItemChecked(8, False)
         End If
 
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).dribble_speed1 >= 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(0)).dribble_speed1 >= 128 Then
             CheckedListBoxposition.SetItemChecked(9, True)
         Else
             CheckedListBoxposition.SetItemChecked(9, False)
         End If
 
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).short_pass_accuracy1 >= 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(0)).short_pass_accuracy1 >= 128 Then
             CheckedListBoxposition.SetItemChecked(10, True)
         Else
             CheckedListBoxposition.SetItemChecked(10, False)
         End If
 
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).short_pass_speed1 >= 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(0)).short_pass_speed1 >= 128 Then
             CheckedListBoxposition.SetItemChecked(11, True)
         Else
             CheckedListBoxposition.SetItemChecked(11, False)
@@ -355,78 +355,78 @@ Partial Class Dialogpesman2008
         ' From here on, ability boxes are only ever checked, never cleared. A box whose flag is
         ' off keeps whatever state it had before. Note the crossed mapping: long_pass_accuracy1
         ' drives item 13 and long_pass_speed1 drives item 12.
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).long_pass_accuracy1 >= 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(0)).long_pass_accuracy1 >= 128 Then
             CheckedListBoxspecialability.SetItemChecked(13, True)
         End If
 
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).long_pass_speed1 >= 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(0)).long_pass_speed1 >= 128 Then
             CheckedListBoxspecialability.SetItemChecked(12, True)
         End If
 
 
         ' Ability items 0-11 follow the stat order from shot_accuracy1 to goal_keeping_skill1,
         ' each using the same 128-and-above test as the positions.
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).shot_accuracy1 >= 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(0)).shot_accuracy1 >= 128 Then
             CheckedListBoxspecialability.SetItemChecked(0, True)
         End If
 
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).shot_power1 >= 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(0)).shot_power1 >= 128 Then
             CheckedListBoxspecialability.SetItemChecked(1, True)
         End If
 
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).shot_technique1 >= 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(0)).shot_technique1 >= 128 Then
             CheckedListBoxspecialability.SetItemChecked(2, True)
         End If
 
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).free_kick_accuracy1 >= 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(0)).free_kick_accuracy1 >= 128 Then
             CheckedListBoxspecialability.SetItemChecked(3, True)
         End If
 
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).curling1 >= 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(0)).curling1 >= 128 Then
             CheckedListBoxspecialability.SetItemChecked(4, True)
         End If
 
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).header1 >= 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(0)).header1 >= 128 Then
             CheckedListBoxspecialability.SetItemChecked(5, True)
         End If
 
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).jump1 >= 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(0)).jump1 >= 128 Then
             CheckedListBoxspecialability.SetItemChecked(6, True)
         End If
 
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).team_work_ability1 >= 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(0)).team_work_ability1 >= 128 Then
             CheckedListBoxspecialability.SetItemChecked(7, True)
         End If
 
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).technique1 >= 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(0)).technique1 >= 128 Then
             CheckedListBoxspecialability.SetItemChecked(8, True)
         End If
 
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).aggression1 >= 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(0)).aggression1 >= 128 Then
             CheckedListBoxspecialability.SetItemChecked(9, True)
         End If
 
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).mentality1 >= 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(0)).mentality1 >= 128 Then
             CheckedListBoxspecialability.SetItemChecked(10, True)
         End If
 
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).goal_keeping_skill1 >= 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(0)).goal_keeping_skill1 >= 128 Then
             CheckedListBoxspecialability.SetItemChecked(11, True)
         End If
 
-        i3 = Formpes.a.oldman(Formpes.a.userow2(CInt(0))).specialability1 And 16
+        i3 = Formpes.a.oldman(Formpes.a.userow2(0)).specialability1 And 16
 
         ' Bit n of specialability1 checks item 14 + n, for n from 0 to 7. For example, 5 (bits 0
         ' and 2) checks items 14 and 16, and 255 checks 14 through 21. Math.Pow returns a Double,
         ' but 2^0 to 2^7 are exact, so the And and the equality test hold for every bit.
         For ii3 = 0 To 7
-            If (Formpes.a.oldman(Formpes.a.userow2(CInt(0))).specialability1 And (Math.Pow(2, ii3))) = (Math.Pow(2, ii3)) Then
+            If (Formpes.a.oldman(Formpes.a.userow2(0)).specialability1 And (Math.Pow(2, ii3))) = (Math.Pow(2, ii3)) Then
                 CheckedListBoxspecialability.SetItemChecked(14 + ii3, True)
             End If
         Next ii3
 
         ' Like the tests above, this one includes 128. Any value from 128 up checks item 22.
-        If Formpes.a.oldman(Formpes.a.userow2(CInt(0))).specialability2 >= 128 Then
+        If Formpes.a.oldman(Formpes.a.userow2(0)).specialability2 >= 128 Then
             CheckedListBoxspecialability.SetItemChecked(22, True)
         End If
 

@@ -33,7 +33,7 @@ Partial Public Class Formnobu11pk
         Next
         ' A returned handle of zero means the open failed, which is checked just below.
         If nobu.phandle <> 0 Then CloseHandle(nobu.phandle)
-        nobu.phandle = OpenProcess(&H1F0FFF, CInt(0), nobu.pid)
+        nobu.phandle = OpenProcess(&H1F0FFF, 0, nobu.pid)
         If nobu.phandle = 0 Then
             MsgBox("Can Not Find Game!", MsgBoxStyle.Critical, "pelvoria games editor")
             Return
