@@ -3,7 +3,7 @@ Imports System.ComponentModel
 Imports System.Reflection
 
 Public Class Nobu11pkTests
-    ' Start addresses of the nobu11pk edition (Formnobu11pk.4.vb).
+    ' Start addresses of the nobu11pk edition (Formnobu11pk.MemoryRead.vb).
     Const GENERAL As Long = 21607056, NATION As Long = 8846428, CITY As Long = 8898828, CITY1 As Long = 9153874
     Const MAN As Long = 8483184, TREASURE As Long = 9063628, TITLE As Long = 9130688, RANK As Long = 21603456
     Const BYNAME As Long = 21607138, BUILDING As Long = 21601324

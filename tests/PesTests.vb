@@ -8,7 +8,7 @@ Public Class PesTests
         End Get
     End Property
 
-    ' pes6 addresses as Formpes.5.vb reads them.
+    ' pes6 addresses as Formpes.Memory.vb reads them.
     Const NAMES As Integer = &H2000000, ABILITY As Integer = &H3000000
     Const MONEY As Integer = 63761820, MEMBER As Integer = 63762252, WHOLE As Integer = 6878995, MLDATE As Integer = 63584820
     ' pes2008 v1.0: the club block found at BASEPTR, the player records at OLDMAN.

@@ -31,7 +31,7 @@ Public Class TaigeTests
                End Sub)
     End Sub
 
-    ' A save file laid out as formtaige.2.vb reads it (142427 bytes: the last city's last field is
+    ' A save file laid out as Formtaige.Events.vb reads it (142427 bytes: the last city's last field is
     ' at 142426). Person 20 is shown; 30 is the protagonist and lord of city 0; 80 is 20's spouse.
     Private Shared Function MakeSave() As String
         Dim b(142426) As Byte

@@ -1,6 +1,8 @@
 Partial Class Dialogpesman2008
     Inherits System.Windows.Forms.Form
 
+#Region " Windows Form Designer generated code "
+
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
@@ -922,5 +924,7 @@ Partial Class Dialogpesman2008
         Me.PerformLayout()
 
     End Sub
+
+#End Region
 
 End Class

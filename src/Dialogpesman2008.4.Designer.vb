@@ -1,8 +1,0 @@
-Partial Class Dialogpesman2008
-    Inherits System.Windows.Forms.Form
-
-#Region " Windows Form Designer generated code "
-
-#End Region
-
-End Class
