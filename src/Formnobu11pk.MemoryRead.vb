@@ -92,32 +92,32 @@ Partial Public Class Formnobu11pk
         ' seasons at 2, 17 and 18. Each raw value goes into the field ending in 1, with the
         ' converted value beside it. The reads are independent, so their order here does not
         ' matter.
-        ReadProcessMemory(nobu.phandle, nobu.startaddr_general + 0, nobu.general.nowyear1, 2, 0) '内存读取当前年份\1群雄
+        ReadProcessMemory(nobu.phandle, nobu.startaddr_general + Classnobu11pk.ADDR_NOBU11_GENERAL_NOWYEAR, nobu.general.nowyear1, 2, 0) '内存读取当前年份\1群雄
         nobu.general.nowyear = nobu.false2true_2byte_nowyear(nobu.general.nowyear1)
 
-        ReadProcessMemory(nobu.phandle, nobu.startaddr_general + 2, nobu.general.nowseason1, 1, 0) '季节
+        ReadProcessMemory(nobu.phandle, nobu.startaddr_general + Classnobu11pk.ADDR_NOBU11_GENERAL_NOWSEASON, nobu.general.nowseason1, 1, 0) '季节
         nobu.general.nowseason = nobu.false2true_1byte_byname(nobu.general.nowseason1)
 
-        ReadProcessMemory(nobu.phandle, nobu.startaddr_general + 4, nobu.general.nownation1, 2, 0) '内存读取当前国家ID
+        ReadProcessMemory(nobu.phandle, nobu.startaddr_general + Classnobu11pk.ADDR_NOBU11_GENERAL_NOWNATION, nobu.general.nownation1, 2, 0) '内存读取当前国家ID
         nobu.general.nownation = nobu.false2true_2byte_nowyear(nobu.general.nownation1)
 
 
-        ReadProcessMemory(nobu.phandle, nobu.startaddr_general + 6, nobu.general.controlnation1, 2, 0) '内存读取实控国家
+        ReadProcessMemory(nobu.phandle, nobu.startaddr_general + Classnobu11pk.ADDR_NOBU11_GENERAL_CONTROLNATION, nobu.general.controlnation1, 2, 0) '内存读取实控国家
         nobu.general.controlnation = nobu.false2true_2byte_nowyear(nobu.general.controlnation1)
 
-        ReadProcessMemory(nobu.phandle, nobu.startaddr_general + 8, nobu.general.jiangjunnation1, 2, 0) '内存读取征夷大将军
+        ReadProcessMemory(nobu.phandle, nobu.startaddr_general + Classnobu11pk.ADDR_NOBU11_GENERAL_JIANGJUNNATION, nobu.general.jiangjunnation1, 2, 0) '内存读取征夷大将军
         nobu.general.jiangjunnation = nobu.false2true_2byte_nowyear(nobu.general.jiangjunnation1)
 
-        ReadProcessMemory(nobu.phandle, nobu.startaddr_general + 10, nobu.general.chaodination1, 2, 0) '内存读取朝敌
+        ReadProcessMemory(nobu.phandle, nobu.startaddr_general + Classnobu11pk.ADDR_NOBU11_GENERAL_CHAODINATION, nobu.general.chaodination1, 2, 0) '内存读取朝敌
         nobu.general.chaodination = nobu.false2true_2byte_nowyear(nobu.general.chaodination1)
 
-        ReadProcessMemory(nobu.phandle, nobu.startaddr_general + 17, nobu.general.chaodiseason1, 1, 0) '朝敌任命季节
+        ReadProcessMemory(nobu.phandle, nobu.startaddr_general + Classnobu11pk.ADDR_NOBU11_GENERAL_CHAODISEASON, nobu.general.chaodiseason1, 1, 0) '朝敌任命季节
         nobu.general.chaodiseason = nobu.false2true_1byte_byname(nobu.general.chaodiseason1)
 
-        ReadProcessMemory(nobu.phandle, nobu.startaddr_general + 12, nobu.general.fodination1, 2, 0) '内存读取浮田家
+        ReadProcessMemory(nobu.phandle, nobu.startaddr_general + Classnobu11pk.ADDR_NOBU11_GENERAL_FODINATION, nobu.general.fodination1, 2, 0) '内存读取浮田家
         nobu.general.fodination = nobu.false2true_2byte_nowyear(nobu.general.fodination1)
 
-        ReadProcessMemory(nobu.phandle, nobu.startaddr_general + 18, nobu.general.fodiseason1, 1, 0) '浮田家任命季节
+        ReadProcessMemory(nobu.phandle, nobu.startaddr_general + Classnobu11pk.ADDR_NOBU11_GENERAL_FODISEASON, nobu.general.fodiseason1, 1, 0) '浮田家任命季节
         nobu.general.fodiseason = nobu.false2true_1byte_byname(nobu.general.fodiseason1)
 
         ' Creates 100 fresh clan records. Their inner arrays start as Nothing and must be sized
@@ -128,15 +128,15 @@ Partial Public Class Formnobu11pk
         ' Clan records are 452 bytes apart. For example, clan 3 starts at startaddr_nation + 1356,
         ' so its holder field is at startaddr_nation + 1362.
         For f = 0 To 99
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_nation + 0 + f * 452, nobu.nation(f).id1, 2, 0) '内存读取国家ID
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_nation + Classnobu11pk.ADDR_NOBU11_NATION_ID + f * 452, nobu.nation(f).id1, 2, 0) '内存读取国家ID
             nobu.nation(f).id = nobu.false2true_1byte_country_near_repute(nobu.nation(f).id1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_nation + 4 + f * 452, nobu.nation(f).badgea1, 1, 0) '内存读取国旗
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_nation + 5 + f * 452, nobu.nation(f).badgeb1, 1, 0)
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_nation + Classnobu11pk.ADDR_NOBU11_NATION_BADGEA + f * 452, nobu.nation(f).badgea1, 1, 0) '内存读取国旗
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_nation + Classnobu11pk.ADDR_NOBU11_NATION_BADGEB + f * 452, nobu.nation(f).badgeb1, 1, 0)
             nobu.nation(f).badgea = nobu.false2true_1byte_man(nobu.nation(f).badgea1)
             nobu.nation(f).badgeb = nobu.false2true_1byte_man(nobu.nation(f).badgeb1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_nation + 6 + f * 452, nobu.nation(f).host1, 2, 0) '内存读取王
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_nation + Classnobu11pk.ADDR_NOBU11_NATION_HOST + f * 452, nobu.nation(f).host1, 2, 0) '内存读取王
             nobu.nation(f).host = nobu.false2true_2byte_birthyear(nobu.nation(f).host1)
 
             ' Sized before the inner loop indexes them; without this, every amity1(g) access would
@@ -150,46 +150,46 @@ Partial Public Class Formnobu11pk
             ' entry for clan 5 begins at startaddr_nation + 1356 + 8 + 20. The table ends at 8 +
             ' 400 = 408, where the next field starts.
             For g = 0 To 99
-                ReadProcessMemory(nobu.phandle, nobu.startaddr_nation + 8 + f * 452 + 4 * g, nobu.nation(f).amity1(g), 1, 0) '内存读取关系
+                ReadProcessMemory(nobu.phandle, nobu.startaddr_nation + Classnobu11pk.ADDR_NOBU11_NATION_AMITY + f * 452 + 4 * g, nobu.nation(f).amity1(g), 1, 0) '内存读取关系
                 nobu.nation(f).amity(g) = nobu.false2true_1byte_man(nobu.nation(f).amity1(g))
 
-                ReadProcessMemory(nobu.phandle, nobu.startaddr_nation + 9 + f * 452 + 4 * g, nobu.nation(f).flag_league1(g), 1, 0) '内存读取是否同盟
+                ReadProcessMemory(nobu.phandle, nobu.startaddr_nation + Classnobu11pk.ADDR_NOBU11_NATION_FLAG_LEAGUE + f * 452 + 4 * g, nobu.nation(f).flag_league1(g), 1, 0) '内存读取是否同盟
                 nobu.nation(f).flag_league(g) = nobu.false2true_1byte_man(nobu.nation(f).flag_league1(g))
 
-                ReadProcessMemory(nobu.phandle, nobu.startaddr_nation + 10 + f * 452 + 4 * g, nobu.nation(f).league1(g), 1, 0) '内存读取同盟关系
+                ReadProcessMemory(nobu.phandle, nobu.startaddr_nation + Classnobu11pk.ADDR_NOBU11_NATION_LEAGUE + f * 452 + 4 * g, nobu.nation(f).league1(g), 1, 0) '内存读取同盟关系
                 nobu.nation(f).league(g) = nobu.false2true_1byte_man(nobu.nation(f).league1(g))
 
                 ' Only the raw byte is stored for this field; no converted value is assigned.
-                ReadProcessMemory(nobu.phandle, nobu.startaddr_nation + 11 + f * 452 + 4 * g, nobu.nation(f).marriage1(g), 1, 0) '内存读取同盟时间
+                ReadProcessMemory(nobu.phandle, nobu.startaddr_nation + Classnobu11pk.ADDR_NOBU11_NATION_MARRIAGE + f * 452 + 4 * g, nobu.nation(f).marriage1(g), 1, 0) '内存读取同盟时间
             Next
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_nation + 408 + f * 452, nobu.nation(f).belongtonation1, 2, 0) '内存读取从属关系
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_nation + Classnobu11pk.ADDR_NOBU11_NATION_BELONGTONATION + f * 452, nobu.nation(f).belongtonation1, 2, 0) '内存读取从属关系
             nobu.nation(f).belongtonation = nobu.false2true_2byte_birthyear(nobu.nation(f).belongtonation1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_nation + 410 + f * 452, nobu.nation(f).together_master1, 2, 0) '内存读取合并委托
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_nation + Classnobu11pk.ADDR_NOBU11_NATION_TOGETHER_MASTER + f * 452, nobu.nation(f).together_master1, 2, 0) '内存读取合并委托
             nobu.nation(f).together_master = nobu.false2true_2byte_birthyear(nobu.nation(f).together_master1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_nation + 412 + f * 452, nobu.nation(f).together_aim1, 2, 0) '内存合并目标
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_nation + Classnobu11pk.ADDR_NOBU11_NATION_TOGETHER_AIM + f * 452, nobu.nation(f).together_aim1, 2, 0) '内存合并目标
             nobu.nation(f).together_aim = nobu.false2true_2byte_birthyear(nobu.nation(f).together_aim1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_nation + 414 + f * 452, nobu.nation(f).together1, 1, 0) '内存读取被合并
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_nation + Classnobu11pk.ADDR_NOBU11_NATION_TOGETHER + f * 452, nobu.nation(f).together1, 1, 0) '内存读取被合并
             nobu.nation(f).together = nobu.false2true_1byte_man(nobu.nation(f).together1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_nation + 416 + f * 452, nobu.nation(f).cachet1, 2, 0) '内存读取威望
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_nation + Classnobu11pk.ADDR_NOBU11_NATION_CACHET + f * 452, nobu.nation(f).cachet1, 2, 0) '内存读取威望
             nobu.nation(f).cachet = nobu.false2true_2byte_birthyear(nobu.nation(f).cachet1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_nation + 418 + f * 452, nobu.nation(f).status1, 1, 0) '内存读取地位
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_nation + Classnobu11pk.ADDR_NOBU11_NATION_STATUS + f * 452, nobu.nation(f).status1, 1, 0) '内存读取地位
             nobu.nation(f).status = nobu.false2true_1byte_man(nobu.nation(f).status1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_nation + 419 + f * 452, nobu.nation(f).maxstatus1, 1, 0) '内存读取极位
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_nation + Classnobu11pk.ADDR_NOBU11_NATION_MAXSTATUS + f * 452, nobu.nation(f).maxstatus1, 1, 0) '内存读取极位
             nobu.nation(f).maxstatus = nobu.false2true_1byte_man(nobu.nation(f).maxstatus1)
 
             ' Offset 432 is read before 420. The reads are independent, so their order within the
             ' record does not matter.
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_nation + 432 + f * 452, nobu.nation(f).maincity1, 2, 0) '内存读取居城
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_nation + Classnobu11pk.ADDR_NOBU11_NATION_MAINCITY + f * 452, nobu.nation(f).maincity1, 2, 0) '内存读取居城
             nobu.nation(f).maincity = nobu.false2true_2byte_birthyear(nobu.nation(f).maincity1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_nation + 420 + f * 452, nobu.nation(f).contribution1, 2, 0) '内存读取功勋
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_nation + Classnobu11pk.ADDR_NOBU11_NATION_CONTRIBUTION + f * 452, nobu.nation(f).contribution1, 2, 0) '内存读取功勋
             nobu.nation(f).contribution = nobu.false2true_2byte_birthyear(nobu.nation(f).contribution1)
 
         Next
@@ -203,29 +203,29 @@ Partial Public Class Formnobu11pk
         ' startaddr_city1 + 243624 + 122.
         For h = 0 To 99
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_city + 4 + 1648 * h, nobu.city(h).belongtonation1, 2, 0) '内存读取城市隶属国家
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_city + Classnobu11pk.ADDR_NOBU11_CITY_BELONGTONATION + 1648 * h, nobu.city(h).belongtonation1, 2, 0) '内存读取城市隶属国家
             nobu.city(h).belongtonation = nobu.false2true_2byte_citybelongtonation(nobu.city(h).belongtonation1)
             nobu.city(h).name = nobu.cityname(h)
             ReDim nobu.city(h).name1_byte(9)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_city + 6 + 1648 * h, nobu.city(h).host1, 2, 0) '内存读取城市守将
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_city + Classnobu11pk.ADDR_NOBU11_CITY_HOST + 1648 * h, nobu.city(h).host1, 2, 0) '内存读取城市守将
             nobu.city(h).host = nobu.false2true_2byte_citybelongtonation(nobu.city(h).host1)
 
             ' The five stock values at offsets 8, 12, 16, 20 and 24 are four bytes each, so each
             ' is read with size 4.
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_city + 8 + 1648 * h, nobu.city(h).money1, 4, 0) '内存读取金钱
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_city + Classnobu11pk.ADDR_NOBU11_CITY_MONEY + 1648 * h, nobu.city(h).money1, 4, 0) '内存读取金钱
             nobu.city(h).money = nobu.false2true_4byte_money(nobu.city(h).money1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_city + 12 + 1648 * h, nobu.city(h).food1, 4, 0) '内存读取粮食
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_city + Classnobu11pk.ADDR_NOBU11_CITY_FOOD + 1648 * h, nobu.city(h).food1, 4, 0) '内存读取粮食
             nobu.city(h).food = nobu.false2true_4byte_money(nobu.city(h).food1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_city + 16 + 1648 * h, nobu.city(h).horse1, 4, 0) '内存读取马匹
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_city + Classnobu11pk.ADDR_NOBU11_CITY_HORSE + 1648 * h, nobu.city(h).horse1, 4, 0) '内存读取马匹
             nobu.city(h).horse = nobu.false2true_4byte_money(nobu.city(h).horse1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_city + 20 + 1648 * h, nobu.city(h).gun1, 4, 0) '内存读取铁炮
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_city + Classnobu11pk.ADDR_NOBU11_CITY_GUN + 1648 * h, nobu.city(h).gun1, 4, 0) '内存读取铁炮
             nobu.city(h).gun = nobu.false2true_4byte_money(nobu.city(h).gun1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_city + 24 + 1648 * h, nobu.city(h).bulla1, 4, 0) '内存读取布拉
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_city + Classnobu11pk.ADDR_NOBU11_CITY_BULLA + 1648 * h, nobu.city(h).bulla1, 4, 0) '内存读取布拉
             nobu.city(h).bulla = nobu.false2true_4byte_money(nobu.city(h).bulla1)
 
             ReadProcessMemory(nobu.phandle, nobu.startaddr_city + 28 + 1648 * h, nobu.city(h).command1, 1, 0) '内存读取城市指令
@@ -233,58 +233,58 @@ Partial Public Class Formnobu11pk
 
 
             ' From here on, the offsets point into the second, larger city table.
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_city1 + 122 + 121812 * h, nobu.city(h).soldier1, 4, 0) '内存读取兵力
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_city1 + Classnobu11pk.ADDR_NOBU11_CITY_SOLDIER + 121812 * h, nobu.city(h).soldier1, 4, 0) '内存读取兵力
             nobu.city(h).soldier = nobu.false2true_4byte_soldiers(nobu.city(h).soldier1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_city1 + 0 + 121812 * h, nobu.city(h).peace1, 1, 0) '内存读取治安
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_city1 + Classnobu11pk.ADDR_NOBU11_CITY_PEACE + 121812 * h, nobu.city(h).peace1, 1, 0) '内存读取治安
             nobu.city(h).peace = nobu.false2true_1byte_publicsecurity(nobu.city(h).peace1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_city1 + 1 + 121812 * h, nobu.city(h).watercontrol1, 1, 0) '内存读取治水
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_city1 + Classnobu11pk.ADDR_NOBU11_CITY_WATERCONTROL + 121812 * h, nobu.city(h).watercontrol1, 1, 0) '内存读取治水
             nobu.city(h).watercontrol = nobu.false2true_1byte_publicsecurity(nobu.city(h).watercontrol1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_city1 + 36 + 121812 * h, nobu.city(h).peoplehonor1, 1, 0) '内存读取民望
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_city1 + Classnobu11pk.ADDR_NOBU11_CITY_PEOPLEHONOR + 121812 * h, nobu.city(h).peoplehonor1, 1, 0) '内存读取民望
             nobu.city(h).peoplehonor = nobu.false2true_1byte_publicsecurity(nobu.city(h).peoplehonor1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_city1 + 76 + 121812 * h, nobu.city(h).area_village1, 1, 0) '内存读取村庄
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_city1 + Classnobu11pk.ADDR_NOBU11_CITY_AREA_VILLAGE + 121812 * h, nobu.city(h).area_village1, 1, 0) '内存读取村庄
             nobu.city(h).area_village = nobu.false2true_1byte_publicsecurity(nobu.city(h).area_village1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_city1 + 77 + 121812 * h, nobu.city(h).area_businessman1, 1, 0) '内存读取野武士
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_city1 + Classnobu11pk.ADDR_NOBU11_CITY_AREA_BUSINESSMAN + 121812 * h, nobu.city(h).area_businessman1, 1, 0) '内存读取野武士
             nobu.city(h).area_businessman = nobu.false2true_1byte_publicsecurity(nobu.city(h).area_businessman1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_city1 + 78 + 121812 * h, nobu.city(h).area_soldier1, 1, 0) '内存读取雇佣兵
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_city1 + Classnobu11pk.ADDR_NOBU11_CITY_AREA_SOLDIER + 121812 * h, nobu.city(h).area_soldier1, 1, 0) '内存读取雇佣兵
             nobu.city(h).area_soldier = nobu.false2true_1byte_publicsecurity(nobu.city(h).area_soldier1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_city1 + 79 + 121812 * h, nobu.city(h).area_fane1, 1, 0) '内存读取神殿
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_city1 + Classnobu11pk.ADDR_NOBU11_CITY_AREA_FANE + 121812 * h, nobu.city(h).area_fane1, 1, 0) '内存读取神殿
             nobu.city(h).area_fane = nobu.false2true_1byte_publicsecurity(nobu.city(h).area_fane1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_city1 + 80 + 121812 * h, nobu.city(h).area_west1, 1, 0) '内存读取蛮族集落
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_city1 + Classnobu11pk.ADDR_NOBU11_CITY_AREA_WEST + 121812 * h, nobu.city(h).area_west1, 1, 0) '内存读取蛮族集落
             nobu.city(h).area_west = nobu.false2true_1byte_publicsecurity(nobu.city(h).area_west1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_city1 + 81 + 121812 * h, nobu.city(h).area_trade1, 1, 0) '内存读取运营者
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_city1 + Classnobu11pk.ADDR_NOBU11_CITY_AREA_TRADE + 121812 * h, nobu.city(h).area_trade1, 1, 0) '内存读取运营者
             nobu.city(h).area_trade = nobu.false2true_1byte_publicsecurity(nobu.city(h).area_trade1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_city1 + 82 + 121812 * h, nobu.city(h).area_official1, 1, 0) '内存读取自治体
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_city1 + Classnobu11pk.ADDR_NOBU11_CITY_AREA_OFFICIAL + 121812 * h, nobu.city(h).area_official1, 1, 0) '内存读取自治体
             nobu.city(h).area_official = nobu.false2true_1byte_publicsecurity(nobu.city(h).area_official1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_city1 + 83 + 121812 * h, nobu.city(h).area_hostel1, 1, 0) '内存读取食客
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_city1 + Classnobu11pk.ADDR_NOBU11_CITY_AREA_HOSTEL + 121812 * h, nobu.city(h).area_hostel1, 1, 0) '内存读取食客
             nobu.city(h).area_hostel = nobu.false2true_1byte_publicsecurity(nobu.city(h).area_hostel1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_city1 + 84 + 121812 * h, nobu.city(h).area_spy1, 1, 0) '内存读取歩行忍者
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_city1 + Classnobu11pk.ADDR_NOBU11_CITY_AREA_SPY + 121812 * h, nobu.city(h).area_spy1, 1, 0) '内存读取歩行忍者
             nobu.city(h).area_spy = nobu.false2true_1byte_publicsecurity(nobu.city(h).area_spy1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_city1 + 85 + 121812 * h, nobu.city(h).area_gun1, 1, 0) '内存读取铁炮队
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_city1 + Classnobu11pk.ADDR_NOBU11_CITY_AREA_GUN + 121812 * h, nobu.city(h).area_gun1, 1, 0) '内存读取铁炮队
             nobu.city(h).area_gun = nobu.false2true_1byte_publicsecurity(nobu.city(h).area_gun1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_city1 + 86 + 121812 * h, nobu.city(h).area_horse1, 1, 0) '内存读取騎馬隊
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_city1 + Classnobu11pk.ADDR_NOBU11_CITY_AREA_HORSE + 121812 * h, nobu.city(h).area_horse1, 1, 0) '内存读取騎馬隊
             nobu.city(h).area_horse = nobu.false2true_1byte_publicsecurity(nobu.city(h).area_horse1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_city1 + 87 + 121812 * h, nobu.city(h).area_bigfane1, 1, 0) '内存读取国家神殿
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_city1 + Classnobu11pk.ADDR_NOBU11_CITY_AREA_BIGFANE + 121812 * h, nobu.city(h).area_bigfane1, 1, 0) '内存读取国家神殿
             nobu.city(h).area_bigfane = nobu.false2true_1byte_publicsecurity(nobu.city(h).area_bigfane1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_city1 + 88 + 121812 * h, nobu.city(h).area_japonicfane1, 1, 0) '内存读取朝廷神殿
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_city1 + Classnobu11pk.ADDR_NOBU11_CITY_AREA_JAPONICFANE + 121812 * h, nobu.city(h).area_japonicfane1, 1, 0) '内存读取朝廷神殿
             nobu.city(h).area_japonicfane = nobu.false2true_1byte_publicsecurity(nobu.city(h).area_japonicfane1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_city1 + 89 + 121812 * h, nobu.city(h).area_japonicsoldier1, 1, 0) '内存读取天皇直属军
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_city1 + Classnobu11pk.ADDR_NOBU11_CITY_AREA_JAPONICSOLDIER + 121812 * h, nobu.city(h).area_japonicsoldier1, 1, 0) '内存读取天皇直属军
             nobu.city(h).area_japonicsoldier = nobu.false2true_1byte_publicsecurity(nobu.city(h).area_japonicsoldier1)
 
         Next
@@ -295,7 +295,7 @@ Partial Public Class Formnobu11pk
 
         For i = 0 To 2015
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + 0 + 180 * i, nobu.man(i).history1, 2, 0) '内存读取武将
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + Classnobu11pk.ADDR_NOBU11_MAN_HISTORY + 180 * i, nobu.man(i).history1, 2, 0) '内存读取武将
             nobu.man(i).history = nobu.false2true_2byte_birthyear(nobu.man(i).history1)
 
 
@@ -305,7 +305,7 @@ Partial Public Class Formnobu11pk
 
             ' The given name is a fixed eight-byte field at offset 4, read one byte at a time.
             For j = 0 To 7
-                ReadProcessMemory(nobu.phandle, nobu.startaddr_man + 4 + 180 * i + j, nobu.man(i).firstname1_byte(j), 1, 0) '内存读取名字
+                ReadProcessMemory(nobu.phandle, nobu.startaddr_man + Classnobu11pk.ADDR_NOBU11_MAN_FIRSTNAME + 180 * i + j, nobu.man(i).firstname1_byte(j), 1, 0) '内存读取名字
                 nobu.man(i).firstname0_byte(j) = nobu.false2true_1byte_man(nobu.man(i).firstname1_byte(j))
             Next
             ' Japanese-edition bytes are decoded from code page 932 (Shift-JIS) and
@@ -324,7 +324,7 @@ Partial Public Class Formnobu11pk
 
             For k = 0 To 7
                 ' The family name is a second eight-byte field, at offset 30.
-                ReadProcessMemory(nobu.phandle, nobu.startaddr_man + 30 + 180 * i + k, nobu.man(i).lastname1_byte(k), 1, 0) '内存读取姓氏
+                ReadProcessMemory(nobu.phandle, nobu.startaddr_man + Classnobu11pk.ADDR_NOBU11_MAN_LASTNAME + 180 * i + k, nobu.man(i).lastname1_byte(k), 1, 0) '内存读取姓氏
                 nobu.man(i).lastname0_byte(k) = nobu.false2true_1byte_man(nobu.man(i).lastname1_byte(k))
             Next
 
@@ -375,107 +375,107 @@ Partial Public Class Formnobu11pk
             End Select
 
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + 56 + 180 * i, nobu.man(i).background1, 1, 0) '背景
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + Classnobu11pk.ADDR_NOBU11_MAN_BACKGROUND + 180 * i, nobu.man(i).background1, 1, 0) '背景
             nobu.man(i).background = nobu.false2true_1byte_man(nobu.man(i).background1)
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + 57 + 180 * i, nobu.man(i).belief1, 1, 0) '信仰
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + Classnobu11pk.ADDR_NOBU11_MAN_BELIEF + 180 * i, nobu.man(i).belief1, 1, 0) '信仰
             nobu.man(i).belief = nobu.false2true_1byte_man(nobu.man(i).belief1)
 
 
             ' The four abilities sit at offsets 58 to 61 in the order politics, orders, educate,
             ' intelligence. Their experience values at 62 to 65 use a different order: politics,
             ' orders, intelligence, educate.
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + 58 + 180 * i, nobu.man(i).politics1, 1, 0) '内政
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + Classnobu11pk.ADDR_NOBU11_MAN_POLITICS + 180 * i, nobu.man(i).politics1, 1, 0) '内政
             nobu.man(i).politics = nobu.false2true_1byte_man(nobu.man(i).politics1)
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + 59 + 180 * i, nobu.man(i).orders1, 1, 0) '军略
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + Classnobu11pk.ADDR_NOBU11_MAN_ORDERS + 180 * i, nobu.man(i).orders1, 1, 0) '军略
             nobu.man(i).orders = nobu.false2true_1byte_man(nobu.man(i).orders1)
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + 60 + 180 * i, nobu.man(i).educate1, 1, 0) '统率
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + Classnobu11pk.ADDR_NOBU11_MAN_EDUCATE + 180 * i, nobu.man(i).educate1, 1, 0) '统率
             nobu.man(i).educate = nobu.false2true_1byte_man(nobu.man(i).educate1)
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + 61 + 180 * i, nobu.man(i).intelligence1, 1, 0) '商才
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + Classnobu11pk.ADDR_NOBU11_MAN_INTELLIGENCE + 180 * i, nobu.man(i).intelligence1, 1, 0) '商才
             nobu.man(i).intelligence = nobu.false2true_1byte_man(nobu.man(i).intelligence1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + 62 + 180 * i, nobu.man(i).experienceofpolitics1, 1, 0) '内政经验
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + Classnobu11pk.ADDR_NOBU11_MAN_EXPERIENCEOFPOLITICS + 180 * i, nobu.man(i).experienceofpolitics1, 1, 0) '内政经验
             nobu.man(i).experienceofpolitics = nobu.false2true_1byte_man(nobu.man(i).experienceofpolitics1)
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + 63 + 180 * i, nobu.man(i).experienceoforders1, 1, 0) '军略经验
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + Classnobu11pk.ADDR_NOBU11_MAN_EXPERIENCEOFORDERS + 180 * i, nobu.man(i).experienceoforders1, 1, 0) '军略经验
             nobu.man(i).experienceoforders = nobu.false2true_1byte_man(nobu.man(i).experienceoforders1)
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + 64 + 180 * i, nobu.man(i).experienceofintelligence1, 1, 0) '商才经验
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + Classnobu11pk.ADDR_NOBU11_MAN_EXPERIENCEOFINTELLIGENCE + 180 * i, nobu.man(i).experienceofintelligence1, 1, 0) '商才经验
             nobu.man(i).experienceofintelligence = nobu.false2true_1byte_man(nobu.man(i).experienceofintelligence1)
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + 65 + 180 * i, nobu.man(i).experienceofeducate1, 1, 0) '统率经验
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + Classnobu11pk.ADDR_NOBU11_MAN_EXPERIENCEOFEDUCATE + 180 * i, nobu.man(i).experienceofeducate1, 1, 0) '统率经验
             nobu.man(i).experienceofeducate = nobu.false2true_1byte_man(nobu.man(i).experienceofeducate1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + 66 + 180 * i, nobu.man(i).diposition1, 1, 0) '性格
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + Classnobu11pk.ADDR_NOBU11_MAN_DIPOSITION + 180 * i, nobu.man(i).diposition1, 1, 0) '性格
             nobu.man(i).diposition = nobu.false2true_1byte_man(nobu.man(i).diposition1)
 
             ' Offset 128 is read between the fields at 66 and 67, so the order of reads here does
             ' not follow the record layout.
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + 128 + 180 * i, nobu.man(i).dipositionman1, 2, 0) '所属城市
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + Classnobu11pk.ADDR_NOBU11_MAN_DIPOSITIONMAN + 180 * i, nobu.man(i).dipositionman1, 2, 0) '所属城市
             nobu.man(i).dipositionman = nobu.false2true_2byte_birthyear(nobu.man(i).dipositionman1)
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + 67 + 180 * i, nobu.man(i).justice1, 1, 0) '义理
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + Classnobu11pk.ADDR_NOBU11_MAN_JUSTICE + 180 * i, nobu.man(i).justice1, 1, 0) '义理
             nobu.man(i).justice = nobu.false2true_1byte_man(nobu.man(i).justice1)
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + 68 + 180 * i, nobu.man(i).honor1, 1, 0) '名声
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + Classnobu11pk.ADDR_NOBU11_MAN_HONOR + 180 * i, nobu.man(i).honor1, 1, 0) '名声
             nobu.man(i).honor = nobu.false2true_1byte_man(nobu.man(i).honor1)
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + 69 + 180 * i, nobu.man(i).capacity1, 1, 0) '器量
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + Classnobu11pk.ADDR_NOBU11_MAN_CAPACITY + 180 * i, nobu.man(i).capacity1, 1, 0) '器量
             nobu.man(i).capacity = nobu.false2true_1byte_man(nobu.man(i).capacity1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + 73 + 180 * i, nobu.man(i).byname_id1, 1, 0) '读取个人姓名ID
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + Classnobu11pk.ADDR_NOBU11_MAN_BYNAME_ID + 180 * i, nobu.man(i).byname_id1, 1, 0) '读取个人姓名ID
             nobu.man(i).byname_id = nobu.false2true_1byte_man(nobu.man(i).byname_id1)
 
             ' The skill count is the byte at offset 84; the portrait is two bytes at 88.
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + 84 + 180 * i, nobu.man(i).numberofacrobatics1, 1, 0) '读取头像数
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + Classnobu11pk.ADDR_NOBU11_MAN_NUMBEROFACROBATICS + 180 * i, nobu.man(i).numberofacrobatics1, 1, 0) '读取头像数
             ReadProcessMemory(nobu.phandle, nobu.startaddr_man + 88 + 180 * i, nobu.man(i).headportrait1, 2, 0) '读取头像
             nobu.man(i).headportrait = nobu.false2true_2byte_birthyear(nobu.man(i).headportrait1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + 90 + 180 * i, nobu.man(i).birthyear1, 2, 0) '读取出生年
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + Classnobu11pk.ADDR_NOBU11_MAN_BIRTHYEAR + 180 * i, nobu.man(i).birthyear1, 2, 0) '读取出生年
             nobu.man(i).birthyear = nobu.false2true_2byte_birthyear(nobu.man(i).birthyear1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + 92 + 180 * i, nobu.man(i).adultyear1, 2, 0) '读取成年年
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + Classnobu11pk.ADDR_NOBU11_MAN_ADULTYEAR + 180 * i, nobu.man(i).adultyear1, 2, 0) '读取成年年
             nobu.man(i).adultyear = nobu.false2true_2byte_birthyear(nobu.man(i).adultyear1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + 94 + 180 * i, nobu.man(i).dieyear1, 2, 0) '读取死亡年
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + Classnobu11pk.ADDR_NOBU11_MAN_DIEYEAR + 180 * i, nobu.man(i).dieyear1, 2, 0) '读取死亡年
             nobu.man(i).dieyear = nobu.false2true_2byte_birthyear(nobu.man(i).dieyear1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + 96 + 180 * i, nobu.man(i).race1, 2, 0) '读取种族家系
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + Classnobu11pk.ADDR_NOBU11_MAN_RACE + 180 * i, nobu.man(i).race1, 2, 0) '读取种族家系
             nobu.man(i).race = nobu.false2true_2byte_birthyear(nobu.man(i).race1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + 98 + 180 * i, nobu.man(i).contributions1, 2, 0) '读取功绩
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + Classnobu11pk.ADDR_NOBU11_MAN_CONTRIBUTIONS + 180 * i, nobu.man(i).contributions1, 2, 0) '读取功绩
             nobu.man(i).contributions = nobu.false2true_2byte_birthyear(nobu.man(i).contributions1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + 104 + 180 * i, nobu.man(i).fosterfather1, 2, 0) '读取养父
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + Classnobu11pk.ADDR_NOBU11_MAN_FOSTERFATHER + 180 * i, nobu.man(i).fosterfather1, 2, 0) '读取养父
             nobu.man(i).fosterfather = nobu.false2true_2byte_birthyear(nobu.man(i).fosterfather1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + 102 + 180 * i, nobu.man(i).father1, 2, 0) '读取父亲
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + Classnobu11pk.ADDR_NOBU11_MAN_FATHER + 180 * i, nobu.man(i).father1, 2, 0) '读取父亲
             nobu.man(i).father = nobu.false2true_2byte_birthyear(nobu.man(i).father1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + 106 + 180 * i, nobu.man(i).wife1, 2, 0) '读取配偶
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + Classnobu11pk.ADDR_NOBU11_MAN_WIFE + 180 * i, nobu.man(i).wife1, 2, 0) '读取配偶
             nobu.man(i).wife = nobu.false2true_2byte_birthyear(nobu.man(i).wife1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + 108 + 180 * i, nobu.man(i).belongtonation1, 2, 0) '读取所属家
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + Classnobu11pk.ADDR_NOBU11_MAN_BELONGTONATION + 180 * i, nobu.man(i).belongtonation1, 2, 0) '读取所属家
             nobu.man(i).belongtonation = nobu.false2true_2byte_birthyear(nobu.man(i).belongtonation1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + 110 + 180 * i, nobu.man(i).belongtocity1, 2, 0) '读取所属城
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + Classnobu11pk.ADDR_NOBU11_MAN_BELONGTOCITY + 180 * i, nobu.man(i).belongtocity1, 2, 0) '读取所属城
             nobu.man(i).belongtocity = nobu.false2true_2byte_birthyear(nobu.man(i).belongtocity1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + 114 + 180 * i, nobu.man(i).hostileking1, 2, 0) '读取所属家
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + Classnobu11pk.ADDR_NOBU11_MAN_HOSTILEKING + 180 * i, nobu.man(i).hostileking1, 2, 0) '读取所属家
             nobu.man(i).hostileking = nobu.false2true_2byte_birthyear(nobu.man(i).hostileking1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + 116 + 180 * i, nobu.man(i).gotoking1, 2, 0) '读取靠投目标
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + Classnobu11pk.ADDR_NOBU11_MAN_GOTOKING + 180 * i, nobu.man(i).gotoking1, 2, 0) '读取靠投目标
             nobu.man(i).gotoking = nobu.false2true_2byte_birthyear(nobu.man(i).gotoking1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + 118 + 180 * i, nobu.man(i).gangupnation1, 2, 0) '读取独立家系
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + Classnobu11pk.ADDR_NOBU11_MAN_GANGUPNATION + 180 * i, nobu.man(i).gangupnation1, 2, 0) '读取独立家系
             nobu.man(i).gangupnation = nobu.false2true_2byte_birthyear(nobu.man(i).gangupnation1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + 120 + 180 * i, nobu.man(i).hostilenation1, 2, 0) '读取敌对家系
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + Classnobu11pk.ADDR_NOBU11_MAN_HOSTILENATION + 180 * i, nobu.man(i).hostilenation1, 2, 0) '读取敌对家系
             nobu.man(i).hostilenation = nobu.false2true_2byte_birthyear(nobu.man(i).hostilenation1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + 122 + 180 * i, nobu.man(i).friends1, 2, 0) '读取友好武将
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + Classnobu11pk.ADDR_NOBU11_MAN_FRIENDS + 180 * i, nobu.man(i).friends1, 2, 0) '读取友好武将
             nobu.man(i).friends = nobu.false2true_2byte_birthyear(nobu.man(i).friends1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + 124 + 180 * i, nobu.man(i).enemy1, 2, 0) '读取敌对武将
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + Classnobu11pk.ADDR_NOBU11_MAN_ENEMY + 180 * i, nobu.man(i).enemy1, 2, 0) '读取敌对武将
             nobu.man(i).enemy = nobu.false2true_2byte_birthyear(nobu.man(i).enemy1)
 
 
             ' Only the raw bytes are stored for the appearance state and sex.
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + 130 + 180 * i, nobu.man(i).appearstate1, 1, 0) '读取出现状况
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + 131 + 180 * i, nobu.man(i).sex1, 1, 0) '性别
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + Classnobu11pk.ADDR_NOBU11_MAN_APPEARSTATE + 180 * i, nobu.man(i).appearstate1, 1, 0) '读取出现状况
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_man + Classnobu11pk.ADDR_NOBU11_MAN_SEX + 180 * i, nobu.man(i).sex1, 1, 0) '性别
 
         Next
 
@@ -501,7 +501,7 @@ Partial Public Class Formnobu11pk
             ' Name buffers are sized per record before the byte loop fills them.
             ReDim nobu.treasure(m).name_byte(11), nobu.treasure(m).name0_byte(11), nobu.treasure(m).name1_byte(11)
             For n = 0 To 11
-                ReadProcessMemory(nobu.phandle, nobu.startaddr_treasure + 4 + 100 * m + n, nobu.treasure(m).name1_byte(n), 1, 0) '内存读取宝物名
+                ReadProcessMemory(nobu.phandle, nobu.startaddr_treasure + Classnobu11pk.ADDR_NOBU11_TREASURE_NAME + 100 * m + n, nobu.treasure(m).name1_byte(n), 1, 0) '内存读取宝物名
                 nobu.treasure(m).name0_byte(n) = nobu.false2true_1byte_treasure(nobu.treasure(m).name1_byte(n))
             Next
 
@@ -516,22 +516,22 @@ Partial Public Class Formnobu11pk
 
             nobu.treasure(m).name = System.Text.Encoding.Unicode.GetString(nobu.treasure(m).name_byte)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_treasure + 54 + 100 * m, nobu.treasure(m).kind1, 1, 0) '内存读取宝物种类
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_treasure + Classnobu11pk.ADDR_NOBU11_TREASURE_KIND + 100 * m, nobu.treasure(m).kind1, 1, 0) '内存读取宝物种类
             nobu.treasure(m).kind = nobu.false2true_1byte_treasure(nobu.treasure(m).kind1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_treasure + 55 + 100 * m, nobu.treasure(m).rank1, 1, 0) '内存读取宝物品级
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_treasure + Classnobu11pk.ADDR_NOBU11_TREASURE_RANK + 100 * m, nobu.treasure(m).rank1, 1, 0) '内存读取宝物品级
             nobu.treasure(m).rank = nobu.false2true_1byte_treasure(nobu.treasure(m).rank1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_treasure + 56 + 100 * m, nobu.treasure(m).picture1, 1, 0) '内存读取宝物画像
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_treasure + Classnobu11pk.ADDR_NOBU11_TREASURE_PICTURE + 100 * m, nobu.treasure(m).picture1, 1, 0) '内存读取宝物画像
             nobu.treasure(m).picture = nobu.false2true_1byte_treasure(nobu.treasure(m).picture1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_treasure + 57 + 100 * m, nobu.treasure(m).fromarea1, 1, 0) '内存读取来源
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_treasure + Classnobu11pk.ADDR_NOBU11_TREASURE_FROMAREA + 100 * m, nobu.treasure(m).fromarea1, 1, 0) '内存读取来源
             nobu.treasure(m).fromarea = nobu.false2true_1byte_treasure(nobu.treasure(m).fromarea1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_treasure + 58 + 100 * m, nobu.treasure(m).appear1, 1, 0) '内存读取初始出现象
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_treasure + Classnobu11pk.ADDR_NOBU11_TREASURE_APPEAR + 100 * m, nobu.treasure(m).appear1, 1, 0) '内存读取初始出现象
             nobu.treasure(m).appear = nobu.false2true_1byte_treasure(nobu.treasure(m).appear1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_treasure + 60 + 100 * m, nobu.treasure(m).hold1, 2, 0) '内存读取持有者
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_treasure + Classnobu11pk.ADDR_NOBU11_TREASURE_HOLD + 100 * m, nobu.treasure(m).hold1, 2, 0) '内存读取持有者
             nobu.treasure(m).hold = nobu.false2true_2byte_treasure(nobu.treasure(m).hold1)
         Next
 
@@ -544,7 +544,7 @@ Partial Public Class Formnobu11pk
             ReDim nobu.officialtitle(o).name_byte(13), nobu.officialtitle(o).name0_byte(13), nobu.officialtitle(o).name1_byte(13)
             For p = 0 To 13
 
-                ReadProcessMemory(nobu.phandle, nobu.startaddr_officialtitle + 2 + 56 * o + p, nobu.officialtitle(o).name1_byte(p), 1, 0) '内存读取官职名
+                ReadProcessMemory(nobu.phandle, nobu.startaddr_officialtitle + Classnobu11pk.ADDR_NOBU11_OFFICIALTITLE_NAME + 56 * o + p, nobu.officialtitle(o).name1_byte(p), 1, 0) '内存读取官职名
                 nobu.officialtitle(o).name0_byte(p) = nobu.false2true_1byte_officialtitle(nobu.officialtitle(o).name1_byte(p))
 
             Next p
@@ -559,11 +559,11 @@ Partial Public Class Formnobu11pk
             nobu.officialtitle(o).name = System.Text.Encoding.Unicode.GetString(nobu.officialtitle(o).name_byte)
 
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_officialtitle + 44 + 56 * o, nobu.officialtitle(o).rank1, 1, 0) '内存读取官职阶级
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_officialtitle + Classnobu11pk.ADDR_NOBU11_OFFICIALTITLE_RANK + 56 * o, nobu.officialtitle(o).rank1, 1, 0) '内存读取官职阶级
             nobu.officialtitle(o).rank = nobu.false2true_1byte_officialtitle(nobu.officialtitle(o).rank1)
 
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_officialtitle + 0 + 56 * o, nobu.officialtitle(o).hold1, 2, 0) '内存读取持有者
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_officialtitle + Classnobu11pk.ADDR_NOBU11_OFFICIALTITLE_HOLD + 56 * o, nobu.officialtitle(o).hold1, 2, 0) '内存读取持有者
             nobu.officialtitle(o).hold = nobu.false2true_2byte_officialtitle(nobu.officialtitle(o).hold1)
 
         Next
@@ -575,7 +575,7 @@ Partial Public Class Formnobu11pk
         For q = 0 To 74
             ReDim nobu.militaryrank(q).name_byte(11), nobu.militaryrank(q).name0_byte(11), nobu.militaryrank(q).name1_byte(11)
             For r = 0 To 11
-                ReadProcessMemory(nobu.phandle, nobu.startaddr_militaryrank + 2 + 48 * q + r, nobu.militaryrank(q).name1_byte(r), 1, 0) '内存读取位阶名
+                ReadProcessMemory(nobu.phandle, nobu.startaddr_militaryrank + Classnobu11pk.ADDR_NOBU11_MILITARYRANK_NAME + 48 * q + r, nobu.militaryrank(q).name1_byte(r), 1, 0) '内存读取位阶名
                 nobu.militaryrank(q).name0_byte(r) = nobu.false2true_1byte_militaryrank(nobu.militaryrank(q).name1_byte(r))
             Next
 
@@ -588,10 +588,10 @@ Partial Public Class Formnobu11pk
 
             nobu.militaryrank(q).name = System.Text.Encoding.Unicode.GetString(nobu.militaryrank(q).name_byte)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_militaryrank + 38 + 48 * q, nobu.militaryrank(q).rank1, 1, 0) '内存读取位阶阶级
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_militaryrank + Classnobu11pk.ADDR_NOBU11_MILITARYRANK_RANK + 48 * q, nobu.militaryrank(q).rank1, 1, 0) '内存读取位阶阶级
             nobu.militaryrank(q).rank = nobu.false2true_1byte_militaryrank(nobu.militaryrank(q).rank1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_militaryrank + 0 + 48 * q, nobu.militaryrank(q).hold1, 2, 0) '内存读取持有者
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_militaryrank + Classnobu11pk.ADDR_NOBU11_MILITARYRANK_HOLD + 48 * q, nobu.militaryrank(q).hold1, 2, 0) '内存读取持有者
             nobu.militaryrank(q).hold = nobu.false2true_2byte_militaryrank(nobu.militaryrank(q).hold1)
         Next
 
@@ -630,7 +630,7 @@ Partial Public Class Formnobu11pk
         For u = 0 To 75
             ReDim nobu.building(u).name_byte(9), nobu.building(u).name0_byte(9), nobu.building(u).name1_byte(9)
             For v = 0 To 9
-                ReadProcessMemory(nobu.phandle, nobu.startaddr_building + 4 + u * 28 + v, nobu.building(u).name1_byte(v), 1, 0) '内存读取建筑物名
+                ReadProcessMemory(nobu.phandle, nobu.startaddr_building + Classnobu11pk.ADDR_NOBU11_BUILDING_NAME + u * 28 + v, nobu.building(u).name1_byte(v), 1, 0) '内存读取建筑物名
                 nobu.building(u).name0_byte(v) = nobu.false2true_1byte_building(nobu.building(u).name1_byte(v))
             Next
             Select Case game_choice
@@ -648,10 +648,10 @@ Partial Public Class Formnobu11pk
 
 
             End Select
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_building + 17 + u * 28, nobu.building(u).build1, 1, 0) '内存读取建筑ID
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_building + Classnobu11pk.ADDR_NOBU11_BUILDING_BUILD + u * 28, nobu.building(u).build1, 1, 0) '内存读取建筑ID
             nobu.building(u).build = nobu.false2true_1byte_building(nobu.building(u).build1)
 
-            ReadProcessMemory(nobu.phandle, nobu.startaddr_building + 22 + u * 28, nobu.building(u).solidity1, 1, 0) '内存读取建筑耐久
+            ReadProcessMemory(nobu.phandle, nobu.startaddr_building + Classnobu11pk.ADDR_NOBU11_BUILDING_SOLIDITY + u * 28, nobu.building(u).solidity1, 1, 0) '内存读取建筑耐久
             nobu.building(u).solidity = nobu.false2true_1byte_building(nobu.building(u).solidity1)
         Next
 
