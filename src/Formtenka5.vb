@@ -403,11 +403,11 @@ Public Class Formtenka5
             '地址需要动态读
 
 
-            ReadProcessMemory(a.phandle, startaddr_general + 0, a.general.controlnation, 2, 0)
+            ReadProcessMemory(a.phandle, startaddr_general + Classtenka5.ADDR_TENKA5_GENERAL_CONTROLNATION, a.general.controlnation, 2, 0)
             ' The year is 2 bytes and the month 1 byte at fixed distances from startaddr_general;
             ' the write path uses the same offsets and sizes.
-            ReadProcessMemory(a.phandle, startaddr_general + 636026, a.general.nowyear, 2, 0)
-            ReadProcessMemory(a.phandle, startaddr_general + 636030, a.general.nowmonth, 1, 0)
+            ReadProcessMemory(a.phandle, startaddr_general + Classtenka5.ADDR_TENKA5_GENERAL_NOWYEAR, a.general.nowyear, 2, 0)
+            ReadProcessMemory(a.phandle, startaddr_general + Classtenka5.ADDR_TENKA5_GENERAL_NOWMONTH, a.general.nowmonth, 1, 0)
 
             '===================================================================man
             ReDim a.man(3000 - 1)
@@ -432,8 +432,8 @@ Public Class Formtenka5
                 a.man(i).firstname = ""
                 a.man(i).lastname = ""
                 For j = 0 To 7
-                    ReadProcessMemory(a.phandle, startaddr_man + 12 + 204 * i + j, a.man(i).firstname_byte(j), 1, 0)
-                    ReadProcessMemory(a.phandle, startaddr_man + 21 + 204 * i + j, a.man(i).lastname_byte(j), 1, 0)
+                    ReadProcessMemory(a.phandle, startaddr_man + Classtenka5.addr_TENKA5_MAN_FIRSTNAME + 204 * i + j, a.man(i).firstname_byte(j), 1, 0)
+                    ReadProcessMemory(a.phandle, startaddr_man + Classtenka5.addr_TENKA5_MAN_LASTNAME + 204 * i + j, a.man(i).lastname_byte(j), 1, 0)
                 Next
 
                 ' From here on the byte arrays hold UTF-16, not the game's encoding; the write
@@ -483,25 +483,25 @@ Public Class Formtenka5
 
                 ' Each field is read with the same offset and byte width the write path uses, so
                 ' the two lists must be changed together.
-                ReadProcessMemory(a.phandle, startaddr_man + 31 + 204 * i, a.man(i).belongtonation, 1, 0)
-                ReadProcessMemory(a.phandle, startaddr_man + 32 + 204 * i, a.man(i).belongtomangroup, 2, 0)
-                ReadProcessMemory(a.phandle, startaddr_man + 34 + 204 * i, a.man(i).standing, 1, 0)
-                ReadProcessMemory(a.phandle, startaddr_man + 35 + 204 * i, a.man(i).bloodstate, 1, 0)
-                ReadProcessMemory(a.phandle, startaddr_man + 36 + 204 * i, a.man(i).belongtocity, 2, 0)
-                ReadProcessMemory(a.phandle, startaddr_man + 38 + 204 * i, a.man(i).belongtocity1, 2, 0)
-                ReadProcessMemory(a.phandle, startaddr_man + 44 + 204 * i, a.man(i).wage, 4, 0)
-                ReadProcessMemory(a.phandle, startaddr_man + 52 + 204 * i, a.man(i).rank, 1, 0)
-                ReadProcessMemory(a.phandle, startaddr_man + 53 + 204 * i, a.man(i).force, 1, 0)
-                ReadProcessMemory(a.phandle, startaddr_man + 54 + 204 * i, a.man(i).orders, 1, 0)
-                ReadProcessMemory(a.phandle, startaddr_man + 55 + 204 * i, a.man(i).intelligence, 1, 0)
-                ReadProcessMemory(a.phandle, startaddr_man + 56 + 204 * i, a.man(i).politics, 1, 0)
-                ReadProcessMemory(a.phandle, startaddr_man + 57 + 204 * i, a.man(i).honor, 1, 0)
-                ReadProcessMemory(a.phandle, startaddr_man + 60 + 204 * i, a.man(i).birthyear, 2, 0)
-                ReadProcessMemory(a.phandle, startaddr_man + 62 + 204 * i, a.man(i).appearyear, 2, 0)
-                ReadProcessMemory(a.phandle, startaddr_man + 71 + 204 * i, a.man(i).dieage, 1, 0)
-                ReadProcessMemory(a.phandle, startaddr_man + 72 + 204 * i, a.man(i).oldage, 1, 0)
-                ReadProcessMemory(a.phandle, startaddr_man + 78 + 204 * i, a.man(i).quantityofsoldiers, 2, 0)
-                ReadProcessMemory(a.phandle, startaddr_man + 80 + 204 * i, a.man(i).maxquantityofsoldiers, 2, 0)
+                ReadProcessMemory(a.phandle, startaddr_man + Classtenka5.addr_TENKA5_MAN_BELONGTONATION + 204 * i, a.man(i).belongtonation, 1, 0)
+                ReadProcessMemory(a.phandle, startaddr_man + Classtenka5.ADDR_TENKA5_MAN_BELONGTOMANGROUP + 204 * i, a.man(i).belongtomangroup, 2, 0)
+                ReadProcessMemory(a.phandle, startaddr_man + Classtenka5.ADDR_TENKA5_MAN_STANDING + 204 * i, a.man(i).standing, 1, 0)
+                ReadProcessMemory(a.phandle, startaddr_man + Classtenka5.ADDR_TENKA5_MAN_BLOODSTATE + 204 * i, a.man(i).bloodstate, 1, 0)
+                ReadProcessMemory(a.phandle, startaddr_man + Classtenka5.ADDR_TENKA5_MAN_BELONGTOCITY + 204 * i, a.man(i).belongtocity, 2, 0)
+                ReadProcessMemory(a.phandle, startaddr_man + Classtenka5.ADDR_TENKA5_MAN_BELONGTOCITY1 + 204 * i, a.man(i).belongtocity1, 2, 0)
+                ReadProcessMemory(a.phandle, startaddr_man + Classtenka5.addr_TENKA5_MAN_WAGE + 204 * i, a.man(i).wage, 4, 0)
+                ReadProcessMemory(a.phandle, startaddr_man + Classtenka5.addr_TENKA5_MAN_RANK + 204 * i, a.man(i).rank, 1, 0)
+                ReadProcessMemory(a.phandle, startaddr_man + Classtenka5.addr_TENKA5_MAN_FORCE + 204 * i, a.man(i).force, 1, 0)
+                ReadProcessMemory(a.phandle, startaddr_man + Classtenka5.addr_TENKA5_MAN_ORDERS + 204 * i, a.man(i).orders, 1, 0)
+                ReadProcessMemory(a.phandle, startaddr_man + Classtenka5.addr_TENKA5_MAN_INTELLIGENCE + 204 * i, a.man(i).intelligence, 1, 0)
+                ReadProcessMemory(a.phandle, startaddr_man + Classtenka5.addr_TENKA5_MAN_POLITICS + 204 * i, a.man(i).politics, 1, 0)
+                ReadProcessMemory(a.phandle, startaddr_man + Classtenka5.addr_TENKA5_MAN_HONOR + 204 * i, a.man(i).honor, 1, 0)
+                ReadProcessMemory(a.phandle, startaddr_man + Classtenka5.addr_TENKA5_MAN_BIRTHYEAR + 204 * i, a.man(i).birthyear, 2, 0)
+                ReadProcessMemory(a.phandle, startaddr_man + Classtenka5.addr_TENKA5_MAN_APPEARYEAR + 204 * i, a.man(i).appearyear, 2, 0)
+                ReadProcessMemory(a.phandle, startaddr_man + Classtenka5.ADDR_TENKA5_MAN_DIEAGE + 204 * i, a.man(i).dieage, 1, 0)
+                ReadProcessMemory(a.phandle, startaddr_man + Classtenka5.ADDR_TENKA5_MAN_OLDAGE + 204 * i, a.man(i).oldage, 1, 0)
+                ReadProcessMemory(a.phandle, startaddr_man + Classtenka5.addr_TENKA5_MAN_QUANTITYOFSOLDIERS + 204 * i, a.man(i).quantityofsoldiers, 2, 0)
+                ReadProcessMemory(a.phandle, startaddr_man + Classtenka5.addr_TENKA5_MAN_MAXQUANTITYOFSOLDIERS + 204 * i, a.man(i).maxquantityofsoldiers, 2, 0)
 
 
             Next
@@ -514,7 +514,7 @@ Public Class Formtenka5
                 ReDim a.nation(i).firstname_byte(9)
                 a.nation(i).firstname = ""
                 For j = 0 To 9
-                    ReadProcessMemory(a.phandle, startaddr_nation + 1 + 4248 * i + j, a.nation(i).firstname_byte(j), 1, 0)
+                    ReadProcessMemory(a.phandle, startaddr_nation + Classtenka5.ADDR_TENKA5_NATION_firstname + 4248 * i + j, a.nation(i).firstname_byte(j), 1, 0)
                 Next
                 a.nation(i).firstname_byte = System.Text.Encoding.Convert(System.Text.Encoding.GetEncoding(932), System.Text.Encoding.Unicode, a.nation(i).firstname_byte)
                 a.nation(i).firstname = System.Text.Encoding.Unicode.GetString(a.nation(i).firstname_byte)
@@ -524,15 +524,15 @@ Public Class Formtenka5
                         a.nation(i).firstname = StrConv(a.nation(i).firstname, VbStrConv.SimplifiedChinese, 0)
                 End Select
 
-                ReadProcessMemory(a.phandle, startaddr_nation + 12 + 4248 * i, a.nation(i).host, 2, 0)
-                ReadProcessMemory(a.phandle, startaddr_nation + 14 + 4248 * i, a.nation(i).maincity, 2, 0)
-                ReadProcessMemory(a.phandle, startaddr_nation + 16 + 4248 * i, a.nation(i).standing, 1, 0)
-                ReadProcessMemory(a.phandle, startaddr_nation + 17 + 4248 * i, a.nation(i).officialtitle, 1, 0)
-                ReadProcessMemory(a.phandle, startaddr_nation + 18 + 4248 * i, a.nation(i).militaryrank, 1, 0)
-                ReadProcessMemory(a.phandle, startaddr_nation + 20 + 4248 * i, a.nation(i).money, 4, 0)
-                ReadProcessMemory(a.phandle, startaddr_nation + 25 + 4248 * i, a.nation(i).cachet, 1, 0)
+                ReadProcessMemory(a.phandle, startaddr_nation + Classtenka5.ADDR_TENKA5_NATION_host + 4248 * i, a.nation(i).host, 2, 0)
+                ReadProcessMemory(a.phandle, startaddr_nation + Classtenka5.ADDR_TENKA5_NATION_maincity + 4248 * i, a.nation(i).maincity, 2, 0)
+                ReadProcessMemory(a.phandle, startaddr_nation + Classtenka5.ADDR_TENKA5_NATION_standing + 4248 * i, a.nation(i).standing, 1, 0)
+                ReadProcessMemory(a.phandle, startaddr_nation + Classtenka5.ADDR_TENKA5_NATION_officialtitle + 4248 * i, a.nation(i).officialtitle, 1, 0)
+                ReadProcessMemory(a.phandle, startaddr_nation + Classtenka5.ADDR_TENKA5_NATION_militaryrank + 4248 * i, a.nation(i).militaryrank, 1, 0)
+                ReadProcessMemory(a.phandle, startaddr_nation + Classtenka5.ADDR_TENKA5_NATION_money + 4248 * i, a.nation(i).money, 4, 0)
+                ReadProcessMemory(a.phandle, startaddr_nation + Classtenka5.ADDR_TENKA5_NATION_cachet + 4248 * i, a.nation(i).cachet, 1, 0)
                 ' CP lies deep in the record at +3971, past everything else this editor reads.
-                ReadProcessMemory(a.phandle, startaddr_nation + 3971 + 4248 * i, a.nation(i).cp, 1, 0)
+                ReadProcessMemory(a.phandle, startaddr_nation + Classtenka5.ADDR_TENKA5_NATION_cp + 4248 * i, a.nation(i).cp, 1, 0)
 
             Next
 
@@ -541,11 +541,11 @@ Public Class Formtenka5
             ' 1000 mangroup records of 144 bytes each; standing at +2 comes just before the
             ' 10-byte name at +3.
             For i = 0 To 999
-                ReadProcessMemory(a.phandle, startaddr_mangroup + 2 + 144 * i, a.mangroup(i).standing, 1, 0)
+                ReadProcessMemory(a.phandle, startaddr_mangroup + Classtenka5.ADDR_TENKA5_MANGROUP_STANDING + 144 * i, a.mangroup(i).standing, 1, 0)
                 ReDim a.mangroup(i).firstname_byte(9)
                 a.mangroup(i).firstname = ""
                 For j = 0 To 9
-                    ReadProcessMemory(a.phandle, startaddr_mangroup + 3 + 144 * i + j, a.mangroup(i).firstname_byte(j), 1, 0)
+                    ReadProcessMemory(a.phandle, startaddr_mangroup + Classtenka5.ADDR_TENKA5_MANGROUP_FIRSTNAME + 144 * i + j, a.mangroup(i).firstname_byte(j), 1, 0)
                 Next
                 a.mangroup(i).firstname_byte = System.Text.Encoding.Convert(System.Text.Encoding.GetEncoding(932), System.Text.Encoding.Unicode, a.mangroup(i).firstname_byte)
                 a.mangroup(i).firstname = System.Text.Encoding.Unicode.GetString(a.mangroup(i).firstname_byte)
@@ -555,9 +555,9 @@ Public Class Formtenka5
                         a.mangroup(i).firstname = StrConv(a.mangroup(i).firstname, VbStrConv.SimplifiedChinese, 0)
                 End Select
 
-                ReadProcessMemory(a.phandle, startaddr_mangroup + 14 + 144 * i, a.mangroup(i).host, 2, 0)
-                ReadProcessMemory(a.phandle, startaddr_mangroup + 32 + 144 * i, a.mangroup(i).maincity, 2, 0)
-                ReadProcessMemory(a.phandle, startaddr_mangroup + 34 + 144 * i, a.mangroup(i).belongtonation, 2, 0)
+                ReadProcessMemory(a.phandle, startaddr_mangroup + Classtenka5.ADDR_TENKA5_MANGROUP_HOST + 144 * i, a.mangroup(i).host, 2, 0)
+                ReadProcessMemory(a.phandle, startaddr_mangroup + Classtenka5.ADDR_TENKA5_MANGROUP_MAINCITY + 144 * i, a.mangroup(i).maincity, 2, 0)
+                ReadProcessMemory(a.phandle, startaddr_mangroup + Classtenka5.ADDR_TENKA5_MANGROUP_BELONGTONATION + 144 * i, a.mangroup(i).belongtonation, 2, 0)
             Next
 
             '======================================================
@@ -567,7 +567,7 @@ Public Class Formtenka5
                 ReDim a.city(i).name_byte(7)
                 a.city(i).name = ""
                 For j = 0 To 7
-                    ReadProcessMemory(a.phandle, startaddr_city + 2 + 276 * i + j, a.city(i).name_byte(j), 1, 0)
+                    ReadProcessMemory(a.phandle, startaddr_city + Classtenka5.ADDR_TENKA5_CITY_name + 276 * i + j, a.city(i).name_byte(j), 1, 0)
                 Next
                 a.city(i).name_byte = System.Text.Encoding.Convert(System.Text.Encoding.GetEncoding(932), System.Text.Encoding.Unicode, a.city(i).name_byte)
                 a.city(i).name = System.Text.Encoding.Unicode.GetString(a.city(i).name_byte)
@@ -577,26 +577,26 @@ Public Class Formtenka5
                         a.city(i).name = StrConv(a.city(i).name, VbStrConv.SimplifiedChinese, 0)
                 End Select
 
-                ReadProcessMemory(a.phandle, startaddr_city + 11 + 276 * i, a.city(i).belongtocountry, 1, 0)
-                ReadProcessMemory(a.phandle, startaddr_city + 12 + 276 * i, a.city(i).nature, 1, 0)
-                ReadProcessMemory(a.phandle, startaddr_city + 20 + 276 * i, a.city(i).defence, 1, 0)
-                ReadProcessMemory(a.phandle, startaddr_city + 21 + 276 * i, a.city(i).maxdefence, 1, 0)
-                ReadProcessMemory(a.phandle, startaddr_city + 22 + 276 * i, a.city(i).belongtonation, 1, 0)
-                ReadProcessMemory(a.phandle, startaddr_city + 24 + 276 * i, a.city(i).belongtomangroup, 2, 0)
-                ReadProcessMemory(a.phandle, startaddr_city + 26 + 276 * i, a.city(i).host, 2, 0)
-                ReadProcessMemory(a.phandle, startaddr_city + 32 + 276 * i, a.city(i).food, 4, 0)
-                ReadProcessMemory(a.phandle, startaddr_city + 36 + 276 * i, a.city(i).field, 4, 0)
-                ReadProcessMemory(a.phandle, startaddr_city + 40 + 276 * i, a.city(i).maxfield, 4, 0)
-                ReadProcessMemory(a.phandle, startaddr_city + 44 + 276 * i, a.city(i).unusefield, 4, 0)
-                ReadProcessMemory(a.phandle, startaddr_city + 48 + 276 * i, a.city(i).shop, 2, 0)
-                ReadProcessMemory(a.phandle, startaddr_city + 50 + 276 * i, a.city(i).maxshop, 2, 0)
-                ReadProcessMemory(a.phandle, startaddr_city + 52 + 276 * i, a.city(i).port, 2, 0)
-                ReadProcessMemory(a.phandle, startaddr_city + 54 + 276 * i, a.city(i).sea, 1, 0)
-                ReadProcessMemory(a.phandle, startaddr_city + 64 + 276 * i, a.city(i).mine, 4, 0)
-                ReadProcessMemory(a.phandle, startaddr_city + 68 + 276 * i, a.city(i).maxmine, 4, 0)
-                ReadProcessMemory(a.phandle, startaddr_city + 80 + 276 * i, a.city(i).peace, 1, 0)
-                ReadProcessMemory(a.phandle, startaddr_city + 108 + 276 * i, a.city(i).farmersoldier, 2, 0)
-                ReadProcessMemory(a.phandle, startaddr_city + 110 + 276 * i, a.city(i).maxfarmersoldier, 2, 0)
+                ReadProcessMemory(a.phandle, startaddr_city + Classtenka5.ADDR_TENKA5_CITY_belongtocountry + 276 * i, a.city(i).belongtocountry, 1, 0)
+                ReadProcessMemory(a.phandle, startaddr_city + Classtenka5.ADDR_TENKA5_CITY_nature + 276 * i, a.city(i).nature, 1, 0)
+                ReadProcessMemory(a.phandle, startaddr_city + Classtenka5.ADDR_TENKA5_CITY_Defence + 276 * i, a.city(i).defence, 1, 0)
+                ReadProcessMemory(a.phandle, startaddr_city + Classtenka5.ADDR_TENKA5_CITY_maxdefence + 276 * i, a.city(i).maxdefence, 1, 0)
+                ReadProcessMemory(a.phandle, startaddr_city + Classtenka5.ADDR_TENKA5_CITY_belongtonation + 276 * i, a.city(i).belongtonation, 1, 0)
+                ReadProcessMemory(a.phandle, startaddr_city + Classtenka5.ADDR_TENKA5_CITY_belongtomangroup + 276 * i, a.city(i).belongtomangroup, 2, 0)
+                ReadProcessMemory(a.phandle, startaddr_city + Classtenka5.ADDR_TENKA5_CITY_host + 276 * i, a.city(i).host, 2, 0)
+                ReadProcessMemory(a.phandle, startaddr_city + Classtenka5.ADDR_TENKA5_CITY_food + 276 * i, a.city(i).food, 4, 0)
+                ReadProcessMemory(a.phandle, startaddr_city + Classtenka5.ADDR_TENKA5_CITY_field + 276 * i, a.city(i).field, 4, 0)
+                ReadProcessMemory(a.phandle, startaddr_city + Classtenka5.ADDR_TENKA5_CITY_maxfield + 276 * i, a.city(i).maxfield, 4, 0)
+                ReadProcessMemory(a.phandle, startaddr_city + Classtenka5.ADDR_TENKA5_CITY_unusefield + 276 * i, a.city(i).unusefield, 4, 0)
+                ReadProcessMemory(a.phandle, startaddr_city + Classtenka5.ADDR_TENKA5_CITY_shop + 276 * i, a.city(i).shop, 2, 0)
+                ReadProcessMemory(a.phandle, startaddr_city + Classtenka5.ADDR_TENKA5_CITY_maxshop + 276 * i, a.city(i).maxshop, 2, 0)
+                ReadProcessMemory(a.phandle, startaddr_city + Classtenka5.ADDR_TENKA5_CITY_port + 276 * i, a.city(i).port, 2, 0)
+                ReadProcessMemory(a.phandle, startaddr_city + Classtenka5.ADDR_TENKA5_CITY_sea + 276 * i, a.city(i).sea, 1, 0)
+                ReadProcessMemory(a.phandle, startaddr_city + Classtenka5.ADDR_TENKA5_CITY_mine + 276 * i, a.city(i).mine, 4, 0)
+                ReadProcessMemory(a.phandle, startaddr_city + Classtenka5.ADDR_TENKA5_CITY_maxmine + 276 * i, a.city(i).maxmine, 4, 0)
+                ReadProcessMemory(a.phandle, startaddr_city + Classtenka5.ADDR_TENKA5_CITY_peace + 276 * i, a.city(i).peace, 1, 0)
+                ReadProcessMemory(a.phandle, startaddr_city + Classtenka5.ADDR_TENKA5_CITY_farmersoldier + 276 * i, a.city(i).farmersoldier, 2, 0)
+                ReadProcessMemory(a.phandle, startaddr_city + Classtenka5.ADDR_TENKA5_CITY_maxfarmersoldier + 276 * i, a.city(i).maxfarmersoldier, 2, 0)
             Next
 
             '===========================================================country
@@ -607,12 +607,12 @@ Public Class Formtenka5
                 ReDim a.country(i).name_byte(5)
                 a.country(i).name = ""
                 For j = 0 To 5
-                    ReadProcessMemory(a.phandle, startaddr_country + 1 + 58 * i + j, a.country(i).name_byte(j), 1, 0)
+                    ReadProcessMemory(a.phandle, startaddr_country + Classtenka5.ADDR_TENKA5_COUNTRY_NAME + 58 * i + j, a.country(i).name_byte(j), 1, 0)
                 Next
                 a.country(i).name_byte = System.Text.Encoding.Convert(System.Text.Encoding.GetEncoding(932), System.Text.Encoding.Unicode, a.country(i).name_byte)
                 a.country(i).name = System.Text.Encoding.Unicode.GetString(a.country(i).name_byte)
-                ReadProcessMemory(a.phandle, startaddr_country + 30 + 58 * i, a.country(i).belongtonation, 1, 0)
-                ReadProcessMemory(a.phandle, startaddr_country + 29 + 58 * i, a.country(i).soldierquality, 1, 0)
+                ReadProcessMemory(a.phandle, startaddr_country + Classtenka5.ADDR_TENKA5_COUNTRY_BELONGTONATION + 58 * i, a.country(i).belongtonation, 1, 0)
+                ReadProcessMemory(a.phandle, startaddr_country + Classtenka5.ADDR_TENKA5_COUNTRY_SOLDIERQUALITY + 58 * i, a.country(i).soldierquality, 1, 0)
             Next
         End If
     End Sub
@@ -626,9 +626,9 @@ Public Class Formtenka5
         Dim i, j As Short
 
         If a.writetype.general = 1 Then
-            WriteProcessMemory(a.phandle, startaddr_general + 0, a.general.controlnation, 2, 0)
-            WriteProcessMemory(a.phandle, startaddr_general + 636026, a.general.nowyear, 2, 0)
-            WriteProcessMemory(a.phandle, startaddr_general + 636030, a.general.nowmonth, 1, 0)
+            WriteProcessMemory(a.phandle, startaddr_general + Classtenka5.ADDR_TENKA5_GENERAL_CONTROLNATION, a.general.controlnation, 2, 0)
+            WriteProcessMemory(a.phandle, startaddr_general + Classtenka5.ADDR_TENKA5_GENERAL_NOWYEAR, a.general.nowyear, 2, 0)
+            WriteProcessMemory(a.phandle, startaddr_general + Classtenka5.ADDR_TENKA5_GENERAL_NOWMONTH, a.general.nowmonth, 1, 0)
             a.writetype.general = 0
         End If
 
@@ -646,51 +646,51 @@ Public Class Formtenka5
                 ' kanji name encodes to 6 bytes and is followed by 2 zero bytes.
                 If a.man(i).firstname_byte.Length < 8 Then
                     For j = 0 To a.man(i).firstname_byte.Length - 1
-                        WriteProcessMemory(a.phandle, startaddr_man + 12 + 204 * i + j, a.man(i).firstname_byte(j), 1, 0)
+                        WriteProcessMemory(a.phandle, startaddr_man + Classtenka5.addr_TENKA5_MAN_FIRSTNAME + 204 * i + j, a.man(i).firstname_byte(j), 1, 0)
                     Next
                     For j = a.man(i).firstname_byte.Length To 7
-                        WriteProcessMemory(a.phandle, startaddr_man + 12 + 204 * i + j, 0, 1, 0)
+                        WriteProcessMemory(a.phandle, startaddr_man + Classtenka5.addr_TENKA5_MAN_FIRSTNAME + 204 * i + j, 0, 1, 0)
                     Next
                 Else
                     For j = 0 To 7
-                        WriteProcessMemory(a.phandle, startaddr_man + 12 + 204 * i + j, a.man(i).firstname_byte(j), 1, 0)
+                        WriteProcessMemory(a.phandle, startaddr_man + Classtenka5.addr_TENKA5_MAN_FIRSTNAME + 204 * i + j, a.man(i).firstname_byte(j), 1, 0)
                     Next
                 End If
 
                 If a.man(i).lastname_byte.Length < 8 Then
                     For j = 0 To a.man(i).lastname_byte.Length - 1
-                        WriteProcessMemory(a.phandle, startaddr_man + 21 + 204 * i + j, a.man(i).lastname_byte(j), 1, 0)
+                        WriteProcessMemory(a.phandle, startaddr_man + Classtenka5.addr_TENKA5_MAN_LASTNAME + 204 * i + j, a.man(i).lastname_byte(j), 1, 0)
                     Next
                     For j = a.man(i).lastname_byte.Length To 7
-                        WriteProcessMemory(a.phandle, startaddr_man + 21 + 204 * i + j, 0, 1, 0)
+                        WriteProcessMemory(a.phandle, startaddr_man + Classtenka5.addr_TENKA5_MAN_LASTNAME + 204 * i + j, 0, 1, 0)
                     Next
                 Else
                     For j = 0 To 7
-                        WriteProcessMemory(a.phandle, startaddr_man + 21 + 204 * i + j, a.man(i).lastname_byte(j), 1, 0)
+                        WriteProcessMemory(a.phandle, startaddr_man + Classtenka5.addr_TENKA5_MAN_LASTNAME + 204 * i + j, a.man(i).lastname_byte(j), 1, 0)
                     Next
                 End If
 
                 ' Offsets and sizes mirror the read loop; a mismatch here would write into the
                 ' neighbouring field of the record.
-                WriteProcessMemory(a.phandle, startaddr_man + 31 + 204 * i, a.man(i).belongtonation, 1, 0)
-                WriteProcessMemory(a.phandle, startaddr_man + 32 + 204 * i, a.man(i).belongtomangroup, 2, 0)
-                WriteProcessMemory(a.phandle, startaddr_man + 34 + 204 * i, a.man(i).standing, 1, 0)
-                WriteProcessMemory(a.phandle, startaddr_man + 35 + 204 * i, a.man(i).bloodstate, 1, 0)
-                WriteProcessMemory(a.phandle, startaddr_man + 36 + 204 * i, a.man(i).belongtocity, 2, 0)
-                WriteProcessMemory(a.phandle, startaddr_man + 38 + 204 * i, a.man(i).belongtocity1, 2, 0)
-                WriteProcessMemory(a.phandle, startaddr_man + 44 + 204 * i, a.man(i).wage, 4, 0)
-                WriteProcessMemory(a.phandle, startaddr_man + 52 + 204 * i, a.man(i).rank, 1, 0)
-                WriteProcessMemory(a.phandle, startaddr_man + 53 + 204 * i, a.man(i).force, 1, 0)
-                WriteProcessMemory(a.phandle, startaddr_man + 54 + 204 * i, a.man(i).orders, 1, 0)
-                WriteProcessMemory(a.phandle, startaddr_man + 55 + 204 * i, a.man(i).intelligence, 1, 0)
-                WriteProcessMemory(a.phandle, startaddr_man + 56 + 204 * i, a.man(i).politics, 1, 0)
-                WriteProcessMemory(a.phandle, startaddr_man + 57 + 204 * i, a.man(i).honor, 1, 0)
-                WriteProcessMemory(a.phandle, startaddr_man + 60 + 204 * i, a.man(i).birthyear, 2, 0)
-                WriteProcessMemory(a.phandle, startaddr_man + 62 + 204 * i, a.man(i).appearyear, 2, 0)
-                WriteProcessMemory(a.phandle, startaddr_man + 71 + 204 * i, a.man(i).dieage, 1, 0)
-                WriteProcessMemory(a.phandle, startaddr_man + 72 + 204 * i, a.man(i).oldage, 1, 0)
-                WriteProcessMemory(a.phandle, startaddr_man + 78 + 204 * i, a.man(i).quantityofsoldiers, 2, 0)
-                WriteProcessMemory(a.phandle, startaddr_man + 80 + 204 * i, a.man(i).maxquantityofsoldiers, 2, 0)
+                WriteProcessMemory(a.phandle, startaddr_man + Classtenka5.addr_TENKA5_MAN_BELONGTONATION + 204 * i, a.man(i).belongtonation, 1, 0)
+                WriteProcessMemory(a.phandle, startaddr_man + Classtenka5.ADDR_TENKA5_MAN_BELONGTOMANGROUP + 204 * i, a.man(i).belongtomangroup, 2, 0)
+                WriteProcessMemory(a.phandle, startaddr_man + Classtenka5.ADDR_TENKA5_MAN_STANDING + 204 * i, a.man(i).standing, 1, 0)
+                WriteProcessMemory(a.phandle, startaddr_man + Classtenka5.ADDR_TENKA5_MAN_BLOODSTATE + 204 * i, a.man(i).bloodstate, 1, 0)
+                WriteProcessMemory(a.phandle, startaddr_man + Classtenka5.ADDR_TENKA5_MAN_BELONGTOCITY + 204 * i, a.man(i).belongtocity, 2, 0)
+                WriteProcessMemory(a.phandle, startaddr_man + Classtenka5.ADDR_TENKA5_MAN_BELONGTOCITY1 + 204 * i, a.man(i).belongtocity1, 2, 0)
+                WriteProcessMemory(a.phandle, startaddr_man + Classtenka5.addr_TENKA5_MAN_WAGE + 204 * i, a.man(i).wage, 4, 0)
+                WriteProcessMemory(a.phandle, startaddr_man + Classtenka5.addr_TENKA5_MAN_RANK + 204 * i, a.man(i).rank, 1, 0)
+                WriteProcessMemory(a.phandle, startaddr_man + Classtenka5.addr_TENKA5_MAN_FORCE + 204 * i, a.man(i).force, 1, 0)
+                WriteProcessMemory(a.phandle, startaddr_man + Classtenka5.addr_TENKA5_MAN_ORDERS + 204 * i, a.man(i).orders, 1, 0)
+                WriteProcessMemory(a.phandle, startaddr_man + Classtenka5.addr_TENKA5_MAN_INTELLIGENCE + 204 * i, a.man(i).intelligence, 1, 0)
+                WriteProcessMemory(a.phandle, startaddr_man + Classtenka5.addr_TENKA5_MAN_POLITICS + 204 * i, a.man(i).politics, 1, 0)
+                WriteProcessMemory(a.phandle, startaddr_man + Classtenka5.addr_TENKA5_MAN_HONOR + 204 * i, a.man(i).honor, 1, 0)
+                WriteProcessMemory(a.phandle, startaddr_man + Classtenka5.addr_TENKA5_MAN_BIRTHYEAR + 204 * i, a.man(i).birthyear, 2, 0)
+                WriteProcessMemory(a.phandle, startaddr_man + Classtenka5.addr_TENKA5_MAN_APPEARYEAR + 204 * i, a.man(i).appearyear, 2, 0)
+                WriteProcessMemory(a.phandle, startaddr_man + Classtenka5.ADDR_TENKA5_MAN_DIEAGE + 204 * i, a.man(i).dieage, 1, 0)
+                WriteProcessMemory(a.phandle, startaddr_man + Classtenka5.ADDR_TENKA5_MAN_OLDAGE + 204 * i, a.man(i).oldage, 1, 0)
+                WriteProcessMemory(a.phandle, startaddr_man + Classtenka5.addr_TENKA5_MAN_QUANTITYOFSOLDIERS + 204 * i, a.man(i).quantityofsoldiers, 2, 0)
+                WriteProcessMemory(a.phandle, startaddr_man + Classtenka5.addr_TENKA5_MAN_MAXQUANTITYOFSOLDIERS + 204 * i, a.man(i).maxquantityofsoldiers, 2, 0)
 
             Next
             a.writetype.man = 0
@@ -705,25 +705,25 @@ Public Class Formtenka5
                 ' Same fill-or-cut rule, with the 10-byte nation name field.
                 If a.nation(j).firstname_byte.Length < 10 Then
                     For i = 0 To a.nation(j).firstname_byte.Length - 1
-                        WriteProcessMemory(a.phandle, startaddr_nation + 1 + 4248 * j + i, a.nation(j).firstname_byte(i), 1, 0)
+                        WriteProcessMemory(a.phandle, startaddr_nation + Classtenka5.ADDR_TENKA5_NATION_firstname + 4248 * j + i, a.nation(j).firstname_byte(i), 1, 0)
                     Next
                     For i = a.nation(j).firstname_byte.Length To 9
-                        WriteProcessMemory(a.phandle, startaddr_nation + 1 + 4248 * j + i, 0, 1, 0)
+                        WriteProcessMemory(a.phandle, startaddr_nation + Classtenka5.ADDR_TENKA5_NATION_firstname + 4248 * j + i, 0, 1, 0)
                     Next
                 Else
                     For i = 0 To 9
-                        WriteProcessMemory(a.phandle, startaddr_nation + 1 + 4248 * j + i, a.nation(j).firstname_byte(i), 1, 0)
+                        WriteProcessMemory(a.phandle, startaddr_nation + Classtenka5.ADDR_TENKA5_NATION_firstname + 4248 * j + i, a.nation(j).firstname_byte(i), 1, 0)
                     Next
                 End If
 
-                WriteProcessMemory(a.phandle, startaddr_nation + 12 + 4248 * j, a.nation(j).host, 2, 0)
-                WriteProcessMemory(a.phandle, startaddr_nation + 14 + 4248 * j, a.nation(j).maincity, 2, 0)
-                WriteProcessMemory(a.phandle, startaddr_nation + 16 + 4248 * j, a.nation(j).standing, 1, 0)
-                WriteProcessMemory(a.phandle, startaddr_nation + 17 + 4248 * j, a.nation(j).officialtitle, 1, 0)
-                WriteProcessMemory(a.phandle, startaddr_nation + 18 + 4248 * j, a.nation(j).militaryrank, 1, 0)
-                WriteProcessMemory(a.phandle, startaddr_nation + 20 + 4248 * j, a.nation(j).money, 4, 0)
-                WriteProcessMemory(a.phandle, startaddr_nation + 25 + 4248 * j, a.nation(j).cachet, 1, 0)
-                WriteProcessMemory(a.phandle, startaddr_nation + 3971 + 4248 * j, a.nation(j).cp, 1, 0)
+                WriteProcessMemory(a.phandle, startaddr_nation + Classtenka5.ADDR_TENKA5_NATION_host + 4248 * j, a.nation(j).host, 2, 0)
+                WriteProcessMemory(a.phandle, startaddr_nation + Classtenka5.ADDR_TENKA5_NATION_maincity + 4248 * j, a.nation(j).maincity, 2, 0)
+                WriteProcessMemory(a.phandle, startaddr_nation + Classtenka5.ADDR_TENKA5_NATION_standing + 4248 * j, a.nation(j).standing, 1, 0)
+                WriteProcessMemory(a.phandle, startaddr_nation + Classtenka5.ADDR_TENKA5_NATION_officialtitle + 4248 * j, a.nation(j).officialtitle, 1, 0)
+                WriteProcessMemory(a.phandle, startaddr_nation + Classtenka5.ADDR_TENKA5_NATION_militaryrank + 4248 * j, a.nation(j).militaryrank, 1, 0)
+                WriteProcessMemory(a.phandle, startaddr_nation + Classtenka5.ADDR_TENKA5_NATION_money + 4248 * j, a.nation(j).money, 4, 0)
+                WriteProcessMemory(a.phandle, startaddr_nation + Classtenka5.ADDR_TENKA5_NATION_cachet + 4248 * j, a.nation(j).cachet, 1, 0)
+                WriteProcessMemory(a.phandle, startaddr_nation + Classtenka5.ADDR_TENKA5_NATION_cp + 4248 * j, a.nation(j).cp, 1, 0)
 
             Next
             a.writetype.nation = 0
@@ -733,28 +733,28 @@ Public Class Formtenka5
             '=========================================================mangroup
 
             For j = 0 To 999
-                WriteProcessMemory(a.phandle, startaddr_mangroup + 2 + 144 * j, a.mangroup(j).standing, 1, 0)
+                WriteProcessMemory(a.phandle, startaddr_mangroup + Classtenka5.ADDR_TENKA5_MANGROUP_STANDING + 144 * j, a.mangroup(j).standing, 1, 0)
 
                 a.mangroup(j).firstname_byte = System.Text.Encoding.Convert(System.Text.Encoding.Unicode, System.Text.Encoding.GetEncoding(932), a.mangroup(j).firstname_byte)
 
                 ' Same fill-or-cut rule, with the 10-byte mangroup name field.
                 If a.mangroup(j).firstname_byte.Length < 10 Then
                     For i = 0 To a.mangroup(j).firstname_byte.Length - 1
-                        WriteProcessMemory(a.phandle, startaddr_mangroup + 3 + 144 * j + i, a.mangroup(j).firstname_byte(i), 1, 0)
+                        WriteProcessMemory(a.phandle, startaddr_mangroup + Classtenka5.ADDR_TENKA5_MANGROUP_FIRSTNAME + 144 * j + i, a.mangroup(j).firstname_byte(i), 1, 0)
                     Next
                     For i = a.mangroup(j).firstname_byte.Length To 9
-                        WriteProcessMemory(a.phandle, startaddr_mangroup + 3 + 144 * j + i, 0, 1, 0)
+                        WriteProcessMemory(a.phandle, startaddr_mangroup + Classtenka5.ADDR_TENKA5_MANGROUP_FIRSTNAME + 144 * j + i, 0, 1, 0)
                     Next
                 Else
                     For i = 0 To 9
-                        WriteProcessMemory(a.phandle, startaddr_mangroup + 3 + 144 * j + i, a.mangroup(j).firstname_byte(i), 1, 0)
+                        WriteProcessMemory(a.phandle, startaddr_mangroup + Classtenka5.ADDR_TENKA5_MANGROUP_FIRSTNAME + 144 * j + i, a.mangroup(j).firstname_byte(i), 1, 0)
                     Next
                 End If
 
 
-                WriteProcessMemory(a.phandle, startaddr_mangroup + 14 + 144 * j, a.mangroup(j).host, 2, 0)
-                WriteProcessMemory(a.phandle, startaddr_mangroup + 32 + 144 * j, a.mangroup(j).maincity, 2, 0)
-                WriteProcessMemory(a.phandle, startaddr_mangroup + 34 + 144 * j, a.mangroup(j).belongtonation, 2, 0)
+                WriteProcessMemory(a.phandle, startaddr_mangroup + Classtenka5.ADDR_TENKA5_MANGROUP_HOST + 144 * j, a.mangroup(j).host, 2, 0)
+                WriteProcessMemory(a.phandle, startaddr_mangroup + Classtenka5.ADDR_TENKA5_MANGROUP_MAINCITY + 144 * j, a.mangroup(j).maincity, 2, 0)
+                WriteProcessMemory(a.phandle, startaddr_mangroup + Classtenka5.ADDR_TENKA5_MANGROUP_BELONGTONATION + 144 * j, a.mangroup(j).belongtonation, 2, 0)
             Next
 
             a.writetype.mangroup = 0
@@ -771,37 +771,37 @@ Public Class Formtenka5
                 ' Same fill-or-cut rule, with the 8-byte city name field.
                 If a.city(j).name_byte.Length < 8 Then
                     For i = 0 To a.city(j).name_byte.Length - 1
-                        WriteProcessMemory(a.phandle, startaddr_city + 2 + 276 * j + i, a.city(j).name_byte(i), 1, 0)
+                        WriteProcessMemory(a.phandle, startaddr_city + Classtenka5.ADDR_TENKA5_CITY_name + 276 * j + i, a.city(j).name_byte(i), 1, 0)
                     Next
                     For i = a.city(j).name_byte.Length To 7
-                        WriteProcessMemory(a.phandle, startaddr_city + 2 + 276 * j + i, 0, 1, 0)
+                        WriteProcessMemory(a.phandle, startaddr_city + Classtenka5.ADDR_TENKA5_CITY_name + 276 * j + i, 0, 1, 0)
                     Next
                 Else
                     For i = 0 To 7
-                        WriteProcessMemory(a.phandle, startaddr_city + 2 + 276 * j + i, a.city(j).name_byte(i), 1, 0)
+                        WriteProcessMemory(a.phandle, startaddr_city + Classtenka5.ADDR_TENKA5_CITY_name + 276 * j + i, a.city(j).name_byte(i), 1, 0)
                     Next
                 End If
 
-                WriteProcessMemory(a.phandle, startaddr_city + 11 + 276 * j, a.city(j).belongtocountry, 1, 0)
-                WriteProcessMemory(a.phandle, startaddr_city + 12 + 276 * j, a.city(j).nature, 1, 0)
-                WriteProcessMemory(a.phandle, startaddr_city + 20 + 276 * j, a.city(j).defence, 1, 0)
-                WriteProcessMemory(a.phandle, startaddr_city + 21 + 276 * j, a.city(j).maxdefence, 1, 0)
-                WriteProcessMemory(a.phandle, startaddr_city + 22 + 276 * j, a.city(j).belongtonation, 1, 0)
-                WriteProcessMemory(a.phandle, startaddr_city + 24 + 276 * j, a.city(j).belongtomangroup, 2, 0)
-                WriteProcessMemory(a.phandle, startaddr_city + 26 + 276 * j, a.city(j).host, 2, 0)
-                WriteProcessMemory(a.phandle, startaddr_city + 32 + 276 * j, a.city(j).food, 4, 0)
-                WriteProcessMemory(a.phandle, startaddr_city + 36 + 276 * j, a.city(j).field, 4, 0)
-                WriteProcessMemory(a.phandle, startaddr_city + 40 + 276 * j, a.city(j).maxfield, 4, 0)
-                WriteProcessMemory(a.phandle, startaddr_city + 44 + 276 * j, a.city(j).unusefield, 4, 0)
-                WriteProcessMemory(a.phandle, startaddr_city + 48 + 276 * j, a.city(j).shop, 2, 0)
-                WriteProcessMemory(a.phandle, startaddr_city + 50 + 276 * j, a.city(j).maxshop, 2, 0)
-                WriteProcessMemory(a.phandle, startaddr_city + 52 + 276 * j, a.city(j).port, 2, 0)
-                WriteProcessMemory(a.phandle, startaddr_city + 54 + 276 * j, a.city(j).sea, 1, 0)
-                WriteProcessMemory(a.phandle, startaddr_city + 64 + 276 * j, a.city(j).mine, 4, 0)
-                WriteProcessMemory(a.phandle, startaddr_city + 68 + 276 * j, a.city(j).maxmine, 4, 0)
-                WriteProcessMemory(a.phandle, startaddr_city + 80 + 276 * j, a.city(j).peace, 1, 0)
-                WriteProcessMemory(a.phandle, startaddr_city + 108 + 276 * j, a.city(j).farmersoldier, 2, 0)
-                WriteProcessMemory(a.phandle, startaddr_city + 110 + 276 * j, a.city(j).maxfarmersoldier, 2, 0)
+                WriteProcessMemory(a.phandle, startaddr_city + Classtenka5.ADDR_TENKA5_CITY_belongtocountry + 276 * j, a.city(j).belongtocountry, 1, 0)
+                WriteProcessMemory(a.phandle, startaddr_city + Classtenka5.ADDR_TENKA5_CITY_nature + 276 * j, a.city(j).nature, 1, 0)
+                WriteProcessMemory(a.phandle, startaddr_city + Classtenka5.ADDR_TENKA5_CITY_Defence + 276 * j, a.city(j).defence, 1, 0)
+                WriteProcessMemory(a.phandle, startaddr_city + Classtenka5.ADDR_TENKA5_CITY_maxdefence + 276 * j, a.city(j).maxdefence, 1, 0)
+                WriteProcessMemory(a.phandle, startaddr_city + Classtenka5.ADDR_TENKA5_CITY_belongtonation + 276 * j, a.city(j).belongtonation, 1, 0)
+                WriteProcessMemory(a.phandle, startaddr_city + Classtenka5.ADDR_TENKA5_CITY_belongtomangroup + 276 * j, a.city(j).belongtomangroup, 2, 0)
+                WriteProcessMemory(a.phandle, startaddr_city + Classtenka5.ADDR_TENKA5_CITY_host + 276 * j, a.city(j).host, 2, 0)
+                WriteProcessMemory(a.phandle, startaddr_city + Classtenka5.ADDR_TENKA5_CITY_food + 276 * j, a.city(j).food, 4, 0)
+                WriteProcessMemory(a.phandle, startaddr_city + Classtenka5.ADDR_TENKA5_CITY_field + 276 * j, a.city(j).field, 4, 0)
+                WriteProcessMemory(a.phandle, startaddr_city + Classtenka5.ADDR_TENKA5_CITY_maxfield + 276 * j, a.city(j).maxfield, 4, 0)
+                WriteProcessMemory(a.phandle, startaddr_city + Classtenka5.ADDR_TENKA5_CITY_unusefield + 276 * j, a.city(j).unusefield, 4, 0)
+                WriteProcessMemory(a.phandle, startaddr_city + Classtenka5.ADDR_TENKA5_CITY_shop + 276 * j, a.city(j).shop, 2, 0)
+                WriteProcessMemory(a.phandle, startaddr_city + Classtenka5.ADDR_TENKA5_CITY_maxshop + 276 * j, a.city(j).maxshop, 2, 0)
+                WriteProcessMemory(a.phandle, startaddr_city + Classtenka5.ADDR_TENKA5_CITY_port + 276 * j, a.city(j).port, 2, 0)
+                WriteProcessMemory(a.phandle, startaddr_city + Classtenka5.ADDR_TENKA5_CITY_sea + 276 * j, a.city(j).sea, 1, 0)
+                WriteProcessMemory(a.phandle, startaddr_city + Classtenka5.ADDR_TENKA5_CITY_mine + 276 * j, a.city(j).mine, 4, 0)
+                WriteProcessMemory(a.phandle, startaddr_city + Classtenka5.ADDR_TENKA5_CITY_maxmine + 276 * j, a.city(j).maxmine, 4, 0)
+                WriteProcessMemory(a.phandle, startaddr_city + Classtenka5.ADDR_TENKA5_CITY_peace + 276 * j, a.city(j).peace, 1, 0)
+                WriteProcessMemory(a.phandle, startaddr_city + Classtenka5.ADDR_TENKA5_CITY_farmersoldier + 276 * j, a.city(j).farmersoldier, 2, 0)
+                WriteProcessMemory(a.phandle, startaddr_city + Classtenka5.ADDR_TENKA5_CITY_maxfarmersoldier + 276 * j, a.city(j).maxfarmersoldier, 2, 0)
             Next
             a.writetype.city = 0
         End If
@@ -816,19 +816,19 @@ Public Class Formtenka5
                 ' Same fill-or-cut rule, with the 6-byte country name field.
                 If a.country(j).name_byte.Length < 6 Then
                     For i = 0 To a.country(j).name_byte.Length - 1
-                        WriteProcessMemory(a.phandle, startaddr_country + 1 + 58 * j + i, a.country(j).name_byte(i), 1, 0)
+                        WriteProcessMemory(a.phandle, startaddr_country + Classtenka5.ADDR_TENKA5_COUNTRY_NAME + 58 * j + i, a.country(j).name_byte(i), 1, 0)
                     Next
                     For i = a.country(j).name_byte.Length To 5
-                        WriteProcessMemory(a.phandle, startaddr_country + 1 + 58 * j + i, 0, 1, 0)
+                        WriteProcessMemory(a.phandle, startaddr_country + Classtenka5.ADDR_TENKA5_COUNTRY_NAME + 58 * j + i, 0, 1, 0)
                     Next
                 Else
                     For i = 0 To 5
-                        WriteProcessMemory(a.phandle, startaddr_country + 1 + 58 * j + i, a.country(j).name_byte(i), 1, 0)
+                        WriteProcessMemory(a.phandle, startaddr_country + Classtenka5.ADDR_TENKA5_COUNTRY_NAME + 58 * j + i, a.country(j).name_byte(i), 1, 0)
                     Next
                 End If
 
-                WriteProcessMemory(a.phandle, startaddr_country + 30 + 58 * j, a.country(j).belongtonation, 1, 0)
-                WriteProcessMemory(a.phandle, startaddr_country + 29 + 58 * j, a.country(j).soldierquality, 1, 0)
+                WriteProcessMemory(a.phandle, startaddr_country + Classtenka5.ADDR_TENKA5_COUNTRY_BELONGTONATION + 58 * j, a.country(j).belongtonation, 1, 0)
+                WriteProcessMemory(a.phandle, startaddr_country + Classtenka5.ADDR_TENKA5_COUNTRY_SOLDIERQUALITY + 58 * j, a.country(j).soldierquality, 1, 0)
 
             Next
             a.writetype.country = 0
