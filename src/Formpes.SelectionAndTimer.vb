@@ -50,13 +50,12 @@ Partial Public Class Formpes
             ' The index is a Short, and userow1 and userow1_id must hold at least as many entries
             ' as there are selected rows.
             Dim i As Short = 0
+            ' Set before the loop, so with no rows selected the count is 0 while the buffers keep
+            ' their earlier values.
             a.userow1_count = DataGridViewpes.SelectedRows.Count
             For i = 0 To Me.DataGridViewpes.SelectedRows.Count - 1
                 ' Column 0 must hold a value that converts to UInteger.
                 a.userow1(i) = CType(DataGridViewpes.Item(0, DataGridViewpes.SelectedRows.Item(i).Index).Value, UInteger)
-                ' With no rows selected the loop never runs, so the buffers keep their earlier
-                ' values while the count, set above, is 0.
-                a.userow1_count = DataGridViewpes.SelectedRows.Count
                 ' Val takes the leading number in column 2's text and gives 0 when the text does
                 ' not start with one.
                 a.userow1_id(i) = Val(DataGridViewpes.Item(2, DataGridViewpes.SelectedRows.Item(i).Index).Value)
@@ -67,7 +66,6 @@ Partial Public Class Formpes
             a.userow_count = DataGridViewpes.SelectedRows.Count
             For j = 0 To Me.DataGridViewpes.SelectedRows.Count - 1
                 a.userow(j) = CType(DataGridViewpes.Item(0, DataGridViewpes.SelectedRows.Item(j).Index).Value, UInteger)
-                a.userow_count = DataGridViewpes.SelectedRows.Count
             Next
         End If
     End Sub

@@ -363,9 +363,7 @@ Public Class Formtenka5
 
         ' &H1F0FFF asks for full access, which includes the read, write and operation rights that
         ' ReadProcessMemory and WriteProcessMemory need. A zero handle means the open failed.
-        If a.phandle <> 0 Then
-            CloseHandle(a.phandle)
-        End If
+        If a.phandle <> 0 Then CloseHandle(a.phandle)
         a.phandle = OpenProcess(&H1F0FFF, 0, a.pid)
         If a.phandle = 0 Then
             MsgBox("Can Not Find Game!", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "pelvoria games editor")

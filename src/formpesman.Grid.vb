@@ -12,7 +12,6 @@ Partial Public Class formpesman
             ' Stores the first-cell value of each selected row, in SelectedRows order rather than
             ' grid order, for use by the ability dialogs.
             Formpes.a.userow2(i) = DataGridViewpesman.Rows(DataGridViewpesman.SelectedRows(i).Index).Cells(0).Value
-            Formpes.a.userow2_count = DataGridViewpesman.SelectedRows.Count
 
         Next
     End Sub
