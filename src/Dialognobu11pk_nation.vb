@@ -200,9 +200,9 @@ Public Class Dialognobu11pk_nation
   Private Sub ListView1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListView1.SelectedIndexChanged
     ' This guard is needed because the event also fires when the selection is cleared.
     If ListView1.SelectedItems.Count > 0 Then
-      TextBoxamity.Text = Formnobu11pk.a.modifiednation.amity(ListView1.SelectedItems(0).Index)
-      TextBoxleague.Text = Formnobu11pk.a.modifiednation.league(ListView1.SelectedItems(0).Index)
-      TextBoxmarriage.Text = Formnobu11pk.a.modifiednation.marriage1(ListView1.SelectedItems(0).Index)
+      TextBoxamity.Text = Formnobu11pk.a.modifiednation.amity(Val(ListView1.SelectedItems(0).Text) - 77)
+      TextBoxleague.Text = Formnobu11pk.a.modifiednation.league(Val(ListView1.SelectedItems(0).Text) - 77)
+      TextBoxmarriage.Text = Formnobu11pk.a.modifiednation.marriage1(Val(ListView1.SelectedItems(0).Text) - 77)
     End If
   End Sub
 
@@ -212,7 +212,7 @@ Public Class Dialognobu11pk_nation
       ' The typed value is applied to every selected row, in both the cell and the data.
       For I = 0 To ListView1.SelectedItems.Count - 1
         ListView1.SelectedItems(I).SubItems(2).Text = TextBoxamity.Text
-        Formnobu11pk.a.modifiednation.amity(ListView1.SelectedItems(I).Index) = Val(TextBoxamity.Text)
+        Formnobu11pk.a.modifiednation.amity(Val(ListView1.SelectedItems(I).Text) - 77) = Val(TextBoxamity.Text)
       Next
       Formnobu11pk.a.nation_b.amity_b = True
     End If
@@ -223,12 +223,12 @@ Public Class Dialognobu11pk_nation
     If ListView1.SelectedItems.Count > 0 Then
       For I = 0 To ListView1.SelectedItems.Count - 1
         ListView1.SelectedItems(I).SubItems(3).Text = TextBoxleague.Text
-        Formnobu11pk.a.modifiednation.league(ListView1.SelectedItems(I).Index) = Val(TextBoxleague.Text)
+        Formnobu11pk.a.modifiednation.league(Val(ListView1.SelectedItems(I).Text) - 77) = Val(TextBoxleague.Text)
         ' A league length of 0 clears flag_league, and any other value sets it to 1.
         If Val(TextBoxleague.Text) = 0 Then
-          Formnobu11pk.a.modifiednation.flag_league(ListView1.SelectedItems(I).Index) = 0
+          Formnobu11pk.a.modifiednation.flag_league(Val(ListView1.SelectedItems(I).Text) - 77) = 0
         Else
-          Formnobu11pk.a.modifiednation.flag_league(ListView1.SelectedItems(I).Index) = 1
+          Formnobu11pk.a.modifiednation.flag_league(Val(ListView1.SelectedItems(I).Text) - 77) = 1
         End If
       Next
       Formnobu11pk.a.nation_b.league_b = True
@@ -240,7 +240,7 @@ Public Class Dialognobu11pk_nation
     If ListView1.SelectedItems.Count > 0 Then
       For I = 0 To ListView1.SelectedItems.Count - 1
         ListView1.SelectedItems(I).SubItems(4).Text = TextBoxmarriage.Text
-        Formnobu11pk.a.modifiednation.marriage1(ListView1.SelectedItems(I).Index) = Val(TextBoxmarriage.Text)
+        Formnobu11pk.a.modifiednation.marriage1(Val(ListView1.SelectedItems(I).Text) - 77) = Val(TextBoxmarriage.Text)
       Next
       Formnobu11pk.a.nation_b.marriage_b = True
     End If

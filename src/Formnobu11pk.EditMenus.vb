@@ -3,7 +3,7 @@ Partial Public Class Formnobu11pk
 
     Private Sub 建筑修改ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 建筑修改ToolStripMenuItem.Click
         Dim g As Int16, c As Int16
-        ' With nothing selected, userow and userow_count keep their earlier values.
+        ' With nothing selected, the dialog does not open.
         If ListView1.SelectedItems.Count > 0 Then
             ReDim a.userow(CInt(ListView1.SelectedItems.Count - 1))
             a.userow_count = CUInt(ListView1.SelectedItems.Count)
@@ -13,9 +13,9 @@ Partial Public Class Formnobu11pk
                 ' 1 makes CUInt throw.
                 a.userow(g) = CUInt(Val(ListView1.SelectedItems(g).SubItems(0).Text) - 1)
             Next
+            Dialognobu11pk_building.Show()
+            Me.Enabled = False
         End If
-        Dialognobu11pk_building.Show()
-        Me.Enabled = False
     End Sub
 
     Private Sub 攻方最大ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 攻方最大ToolStripMenuItem.Click
@@ -34,9 +34,9 @@ Partial Public Class Formnobu11pk
                 ' Column 0 shows the officer ID; less 577 it is the index into a.man.
                 a.userow(i) = Val(ListView1.SelectedItems(i).SubItems(0).Text) - 577
             Next i
+            Dialognobu11pk_man.Show()
+            Me.Enabled = False
         End If
-        Dialognobu11pk_man.Show()
-        Me.Enabled = False
     End Sub
 
     ''' <summary>
@@ -50,9 +50,9 @@ Partial Public Class Formnobu11pk
             For i As Integer = 0 To (a.userow_count - 1)
                 a.userow(i) = Val(ListView1.SelectedItems(i).SubItems(0).Text) - 1
             Next i
+            Dialognobu11pk_treasure.Show()
+            Me.Enabled = False
         End If
-        Dialognobu11pk_treasure.Show()
-        Me.Enabled = False
     End Sub
 
     Private Sub 官位修改ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles 官位修改ToolStripMenuItem.Click
@@ -62,9 +62,9 @@ Partial Public Class Formnobu11pk
             For i As Integer = 0 To (a.userow_count - 1)
                 a.userow(i) = Val(ListView1.SelectedItems(i).SubItems(0).Text) - 1
             Next i
+            Dialognobu11pk_officialtitle.Show()
+            Me.Enabled = False
         End If
-        Dialognobu11pk_officialtitle.Show()
-        Me.Enabled = False
     End Sub
 
     Private Sub 役职修改ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles 役职修改ToolStripMenuItem.Click
@@ -74,9 +74,9 @@ Partial Public Class Formnobu11pk
             For i As Integer = 0 To (a.userow_count - 1)
                 a.userow(i) = Val(ListView1.SelectedItems(i).SubItems(0).Text) - 1
             Next i
+            Dialognobu11pk_militaryrank.Show()
+            Me.Enabled = False
         End If
-        Dialognobu11pk_militaryrank.Show()
-        Me.Enabled = False
     End Sub
 
     Private Sub 异名修改ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles 异名修改ToolStripMenuItem.Click
@@ -86,9 +86,9 @@ Partial Public Class Formnobu11pk
             For i As Integer = 0 To (a.userow_count - 1)
                 a.userow(i) = Val(ListView1.SelectedItems(i).SubItems(0).Text)
             Next i
+            Dialognobu11pk_byname.Show()
+            Me.Enabled = False
         End If
-        Dialognobu11pk_byname.Show()
-        Me.Enabled = False
     End Sub
 
     ''' <summary>

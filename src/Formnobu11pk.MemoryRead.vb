@@ -1192,7 +1192,7 @@ Partial Public Class Formnobu11pk
                 ReadProcessMemory(nobu.phandle, 5645512, nobu.bingzhong.time_datong, 2, 0) '爆发攻击时间
                 ReadProcessMemory(nobu.phandle, 5645731, nobu.bingzhong.distance_guobeng1, 2, 0) '国崩距离,爆发攻击移动
                 ReadProcessMemory(nobu.phandle, 5645745, nobu.bingzhong.distance_guobeng2, 2, 0)
-                ReadProcessMemory(nobu.phandle, 5645816, nobu.bingzhong.time_guobeng, 2, 0) '爆发攻击时间
+                ReadProcessMemory(nobu.phandle, 5645800, nobu.bingzhong.time_guobeng, 2, 0) '爆发攻击时间
 
                 ReadProcessMemory(nobu.phandle, 5645660, nobu.bingzhong.weather_bulla1, 1, 0) '布拉兵种受天气影响
                 ReadProcessMemory(nobu.phandle, 5645665, nobu.bingzhong.weather_bulla2, 1, 0)

@@ -266,8 +266,7 @@ Partial Public Class Formnobu11pk
 
     Private Sub 新武将修改ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 新武将修改ToolStripMenuItem.Click
         Dim i As Int16
-        ' With nothing selected, userow and userow_count keep their earlier values and the dialog
-        ' still opens.
+        ' With nothing selected, the dialog does not open.
         If ListView1.SelectedItems.Count > 0 Then
             ReDim a.userow(ListView1.SelectedItems.Count - 1)
             a.userow_count = ListView1.SelectedItems.Count
@@ -276,11 +275,11 @@ Partial Public Class Formnobu11pk
                 ' save_newmen indexes, not list positions.
                 a.userow(i) = Val(ListView1.SelectedItems(i).SubItems(0).Text)
             Next
+            ' Show returns at once, so disabling this form is what keeps it from taking input while
+            ' the dialog is open.
+            Dialognobu11pk_save_newmen.Show()
+            Me.Enabled = False
         End If
-        ' Show returns at once, so disabling this form is what keeps it from taking input while
-        ' the dialog is open.
-        Dialognobu11pk_save_newmen.Show()
-        Me.Enabled = False
 
     End Sub
 End Class

@@ -248,8 +248,7 @@ Partial Public Class Formnobu11pk
     End Sub
 
     Private Sub 势力修改ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles 势力修改ToolStripMenuItem.Click
-        ' With no rows selected, userow and userow_count keep their earlier values, and the dialog
-        ' still opens.
+        ' With nothing selected, the dialog does not open.
         If (ListView1.SelectedItems.Count > 0) Then
             ReDim a.userow(ListView1.SelectedItems.Count - 1)
             a.userow_count = ListView1.SelectedItems.Count
@@ -258,9 +257,9 @@ Partial Public Class Formnobu11pk
                 ' so rows map correctly in any display order.
                 a.userow(i) = Val(ListView1.SelectedItems(CInt(i)).SubItems(0).Text) - 77
             Next i
+            Dialognobu11pk_nation.Show()
+            Me.Enabled = False
         End If
-        Dialognobu11pk_nation.Show()
-        Me.Enabled = False
     End Sub
 
     Private Sub 城市信息ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles 城市信息ToolStripMenuItem.Click
@@ -320,9 +319,9 @@ Partial Public Class Formnobu11pk
                 ' Subtracting 277 turns the shown city ID into the index into a.city.
                 a.userow(i) = Val(ListView1.SelectedItems(CInt(i)).SubItems(0).Text) - 277
             Next i
+            Dialognobu11pk_city.Show()
+            Me.Enabled = False
         End If
-        Dialognobu11pk_city.Show()
-        Me.Enabled = False
     End Sub
 
     Private Sub 武将信息ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles 武将信息ToolStripMenuItem.Click

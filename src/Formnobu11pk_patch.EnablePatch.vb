@@ -614,7 +614,7 @@ Partial Public Class Formnobu11pk_patch
 
                 WriteProcessMemory(Formnobu11pk.a.phandle, &H5625A3, Formnobu11pk.a.bingzhong.distance_guobeng1, 2, 0)
                 WriteProcessMemory(Formnobu11pk.a.phandle, &H5625B1, Formnobu11pk.a.bingzhong.distance_guobeng2, 2, 0)
-                WriteProcessMemory(Formnobu11pk.a.phandle, &H5625F8, Formnobu11pk.a.bingzhong.time_guobeng, 2, 0)
+                WriteProcessMemory(Formnobu11pk.a.phandle, &H5625E8, Formnobu11pk.a.bingzhong.time_guobeng, 2, 0)
 
                 WriteProcessMemory(Formnobu11pk.a.phandle, &H56255C, Formnobu11pk.a.bingzhong.weather_bulla1, 1, 0)
                 WriteProcessMemory(Formnobu11pk.a.phandle, &H562561, Formnobu11pk.a.bingzhong.weather_bulla2, 1, 0)

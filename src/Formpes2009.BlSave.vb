@@ -325,6 +325,31 @@ Partial Public Class Formpes2009
         End If
 
 
+        ' The second checksum starts at offset 384 and is stored at 392–395 (slice indices 8–11).
+        ' The first checksum covers those bytes, so the second is taken before it.
+        ReDim a.savefile1_byte(a.savefile_byte.Length - 385)
+        For o2 = 0 To (a.savefile1_byte.Length - 1)
+            a.savefile1_byte(o2) = a.savefile_byte(o2 + 384)
+        Next
+        For p2 = 8 To 11
+            a.savefile1_byte(p2) = 0
+        Next
+        My.Computer.FileSystem.WriteAllBytes(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\PES2010_BL.bin", a.savefile1_byte, False)
+
+        crc32_int = CRC32.GetCrc32(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\PES2010_BL.bin")
+
+        crc32_str = Hex(crc32_int)
+        If crc32_str.Length < 8 Then
+            For q2 = 0 To (7 - crc32_str.Length)
+                crc32_str = "0" & crc32_str
+            Next
+        End If
+        a.savefile_byte(392) = "&h" & Mid(crc32_str, 7, 2)
+        a.savefile_byte(393) = "&h" & Mid(crc32_str, 5, 2)
+        a.savefile_byte(394) = "&h" & Mid(crc32_str, 3, 2)
+        a.savefile_byte(395) = "&h" & Mid(crc32_str, 1, 2)
+        My.Computer.FileSystem.DeleteFile(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\PES2010_BL.bin")
+
         ' The first checksum covers every byte from offset 256 to the end. ReDim takes an upper
         ' bound, so Length - 257 gives an array of Length - 256 bytes.
         ReDim a.savefile1_byte(a.savefile_byte.Length - 257)
@@ -356,31 +381,6 @@ Partial Public Class Formpes2009
         a.savefile_byte(265) = "&h" & Mid(crc32_str, 5, 2)
         a.savefile_byte(266) = "&h" & Mid(crc32_str, 3, 2)
         a.savefile_byte(267) = "&h" & Mid(crc32_str, 1, 2)
-        My.Computer.FileSystem.DeleteFile(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\PES2010_BL.bin")
-
-        ' The second checksum starts at offset 384 and is stored at 392–395, which are again slice
-        ' indices 8–11.
-        ReDim a.savefile1_byte(a.savefile_byte.Length - 385)
-        For o2 = 0 To (a.savefile1_byte.Length - 1)
-            a.savefile1_byte(o2) = a.savefile_byte(o2 + 384)
-        Next
-        For p2 = 8 To 11
-            a.savefile1_byte(p2) = 0
-        Next
-        My.Computer.FileSystem.WriteAllBytes(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\PES2010_BL.bin", a.savefile1_byte, False)
-
-        crc32_int = CRC32.GetCrc32(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\PES2010_BL.bin")
-
-        crc32_str = Hex(crc32_int)
-        If crc32_str.Length < 8 Then
-            For q2 = 0 To (7 - crc32_str.Length)
-                crc32_str = "0" & crc32_str
-            Next
-        End If
-        a.savefile_byte(392) = "&h" & Mid(crc32_str, 7, 2)
-        a.savefile_byte(393) = "&h" & Mid(crc32_str, 5, 2)
-        a.savefile_byte(394) = "&h" & Mid(crc32_str, 3, 2)
-        a.savefile_byte(395) = "&h" & Mid(crc32_str, 1, 2)
         My.Computer.FileSystem.DeleteFile(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\PES2010_BL.bin")
         savefiledialog.FileName = openfiledialog.FileName
         savefiledialog.Filter = "*.bin|*.bin"

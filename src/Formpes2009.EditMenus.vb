@@ -14,12 +14,10 @@ Partial Public Class Formpes2009
                                 a.userow0(i) = Val(ListView1.SelectedItems(i).Text)
                             Next i
                             a.userow0_count = ListView1.SelectedItems.Count
+                            a.modifytype = "ml team"
+                            Dialogpes2010.Show()
+                            Me.Enabled = False
                         End If
-                        ' This runs even when nothing is selected, so the mode switches to "ml
-                        ' team" and userow0 keeps whatever it held before.
-                        a.modifytype = "ml team"
-                        Dialogpes2010.Show()
-                        Me.Enabled = False
                 End Select
         End Select
     End Sub

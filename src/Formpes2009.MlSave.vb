@@ -284,7 +284,7 @@ Partial Public Class Formpes2009
 
     Private Sub 球队修改ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 球队修改ToolStripMenuItem.Click
         Dim listview1_selectrow As Short
-        ' When nothing is selected, userow and userow_count keep the previous selection.
+        ' With nothing selected, the dialog does not open.
         If ListView1.SelectedItems.Count > 0 Then
             ReDim userow(0 To ListView1.SelectedItems.Count - 1)
 
@@ -292,9 +292,9 @@ Partial Public Class Formpes2009
                 userow(listview1_selectrow) = Val(ListView1.SelectedItems(listview1_selectrow).Text)
             Next
             a.userow_count = ListView1.SelectedItems.Count
+            Dialogpes2009mlclub.Show()
+            Enabled = False
         End If
-        Dialogpes2009mlclub.Show()
-        Enabled = False
     End Sub
     Private Sub 成员修改ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 成员修改ToolStripMenuItem.Click
         Dim listview1_selectrow, i_ml As Short
@@ -363,9 +363,9 @@ Partial Public Class Formpes2009
                 a.userow1(listview2_selectrow) = Val(ListView2.SelectedItems(listview2_selectrow).Text)
             Next
             a.userow1_count = ListView2.SelectedItems.Count
+            Dialogpes2009mlclubplayer.Show()
+            Enabled = False
         End If
-        Dialogpes2009mlclubplayer.Show()
-        Enabled = False
     End Sub
 
     ''' <summary>

@@ -185,6 +185,36 @@ Partial Public Class Formpes2009
                     a.writetype.teameditman = 0
                     a.writetype.teameditman_add = 0
                 End If
+                '************************************************************************************************************
+                '*P10delete 384byte & new bin save
+                '************************************************************************************************************
+                ReDim a.savefile1_byte(a.savefile2_byte.Length - 384 - 1)
+                For save_i = 0 To a.savefile1_byte.Length - 1
+                    a.savefile1_byte(save_i) = a.savefile2_byte(save_i + 384)
+                Next save_i
+                ' After dropping 384 bytes, bytes 8-11 map to savefile2_byte 392-395, the second
+                ' checksum field, zeroed so the checksum leaves itself out. The first checksum
+                ' below covers these bytes, so the second is taken before it.
+                For i = 8 To 11
+                    a.savefile1_byte(i) = &H0
+                Next i
+                My.Computer.FileSystem.WriteAllBytes(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\PES2010_EDIT.bin", a.savefile1_byte, False)
+
+                '************************************************************************************************************
+                '*P10 crc32 save and write PES2010_EDIT.bin
+                crc32_int = CRC32.GetCrc32(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\PES2010_EDIT.bin")
+                crc32_str = Hex(crc32_int)
+                If crc32_str.Length < 8 Then
+                    For pad_i = 0 To 7 - crc32_str.Length
+                        crc32_str = "0" & crc32_str
+                    Next
+                End If
+                a.savefile2_byte(392) = "&h" & Mid(crc32_str, 7, 2)
+                a.savefile2_byte(393) = "&h" & Mid(crc32_str, 5, 2)
+                a.savefile2_byte(394) = "&h" & Mid(crc32_str, 3, 2)
+                a.savefile2_byte(395) = "&h" & Mid(crc32_str, 1, 2)
+                My.Computer.FileSystem.DeleteFile(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\PES2010_EDIT.bin")
+
                 '**********************************************************
                 '*P10delete 256byte & new bin save
                 ReDim a.savefile1_byte(a.savefile2_byte.Length - 256 - 1)
@@ -210,35 +240,6 @@ Partial Public Class Formpes2009
                 a.savefile2_byte(265) = "&h" & Mid(crc32_str, 5, 2)
                 a.savefile2_byte(266) = "&h" & Mid(crc32_str, 3, 2)
                 a.savefile2_byte(267) = "&h" & Mid(crc32_str, 1, 2)
-                My.Computer.FileSystem.DeleteFile(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\PES2010_EDIT.bin")
-
-                '************************************************************************************************************
-                '*P10delete 384byte & new bin save
-                '************************************************************************************************************
-                ReDim a.savefile1_byte(a.savefile2_byte.Length - 384 - 1)
-                For save_i = 0 To a.savefile1_byte.Length - 1
-                    a.savefile1_byte(save_i) = a.savefile2_byte(save_i + 384)
-                Next save_i
-                ' After dropping 384 bytes, bytes 8-11 map to savefile2_byte 392-395, the second
-                ' checksum field. That field is zeroed for the same reason.
-                For i = 8 To 11
-                    a.savefile1_byte(i) = &H0
-                Next i
-                My.Computer.FileSystem.WriteAllBytes(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\PES2010_EDIT.bin", a.savefile1_byte, False)
-
-                '************************************************************************************************************
-                '*P10 crc32 save and write PES2010_EDIT.bin
-                crc32_int = CRC32.GetCrc32(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\PES2010_EDIT.bin")
-                crc32_str = Hex(crc32_int)
-                If crc32_str.Length < 8 Then
-                    For pad_i = 0 To 7 - crc32_str.Length
-                        crc32_str = "0" & crc32_str
-                    Next
-                End If
-                a.savefile2_byte(392) = "&h" & Mid(crc32_str, 7, 2)
-                a.savefile2_byte(393) = "&h" & Mid(crc32_str, 5, 2)
-                a.savefile2_byte(394) = "&h" & Mid(crc32_str, 3, 2)
-                a.savefile2_byte(395) = "&h" & Mid(crc32_str, 1, 2)
                 My.Computer.FileSystem.DeleteFile(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\PES2010_EDIT.bin")
 
                 savefiledialog.FileName = openfiledialog.FileName

@@ -194,15 +194,15 @@ Partial Public Class Formpes2009
                 a.userow1_count = ListView2.SelectedItems.Count
                 a.userow2_count = ListView2.SelectedItems.Count
             Next i1
+            ' Show is modeless and returns at once. Disabling this form stops the selection
+            ' arrays in a from being overwritten while the dialog is open. The form stays
+            ' disabled until something sets Enabled back.
+            Dialogpes2009saveplayer.Show()
+            Dialogpes2009saveplayer.PropertyGrid1.Enabled = True
+            Dialogpes2009saveplayer.ComboBoxcountry.Enabled = True
+            Dialogpes2009saveplayer.PropertyGrid2.Enabled = False
+            Me.Enabled = False
         End If
-        ' Show is modeless and returns at once. Disabling this form stops the selection arrays in
-        ' a from being overwritten while the dialog is open. The form stays disabled until
-        ' something sets Enabled back.
-        Dialogpes2009saveplayer.Show()
-        Dialogpes2009saveplayer.PropertyGrid1.Enabled = True
-        Dialogpes2009saveplayer.ComboBoxcountry.Enabled = True
-        Dialogpes2009saveplayer.PropertyGrid2.Enabled = False
-        Me.Enabled = False
     End Sub
 
     Private Sub 集体加数ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 集体加数ToolStripMenuItem.Click
@@ -218,14 +218,14 @@ Partial Public Class Formpes2009
                 a.userow2_count = ListView2.SelectedItems.Count
             Next i1
 
+            ' This differs from the handler above only in which controls are enabled: here
+            ' PropertyGrid2 is on, while PropertyGrid1 and ComboBoxcountry are off.
+            Dialogpes2009saveplayer.Show()
+            Dialogpes2009saveplayer.PropertyGrid1.Enabled = False
+            Dialogpes2009saveplayer.ComboBoxcountry.Enabled = False
+            Dialogpes2009saveplayer.PropertyGrid2.Enabled = True
+            Me.Enabled = False
         End If
-        ' This differs from the handler above only in which controls are enabled: here
-        ' PropertyGrid2 is on, while PropertyGrid1 and ComboBoxcountry are off.
-        Dialogpes2009saveplayer.Show()
-        Dialogpes2009saveplayer.PropertyGrid1.Enabled = False
-        Dialogpes2009saveplayer.ComboBoxcountry.Enabled = False
-        Dialogpes2009saveplayer.PropertyGrid2.Enabled = True
-        Me.Enabled = False
     End Sub
 
     Private Sub 显示球队ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 显示球队ToolStripMenuItem.Click
@@ -339,9 +339,9 @@ Partial Public Class Formpes2009
                 a.userow1(i1) = Val(ListView2.SelectedItems(i1).SubItems(0).Text)
                 a.userow1_count = ListView2.SelectedItems.Count
             Next i1
+            Dialogpes2009teamname.Show()
+            Me.Enabled = False
         End If
-        Dialogpes2009teamname.Show()
-        Me.Enabled = False
     End Sub
 
     Private Sub 导出全体球员ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 导出全体球员ToolStripMenuItem.Click

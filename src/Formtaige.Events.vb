@@ -596,11 +596,9 @@ Public Class Formtaige
                 ' order.
                 a.userow(i) = Val(ListView1.SelectedItems(i).SubItems(0).Text)
             Next
+            Dialogtaigeman.Show()
+            Me.Enabled = False
         End If
-        ' The dialog is shown even with nothing selected. userow then keeps the previous
-        ' selection's indices.
-        Dialogtaigeman.Show()
-        Me.Enabled = False
     End Sub
 
     ''' <summary>

@@ -30,11 +30,10 @@ Public Class Formpes2009Tests
         Return Not c
     End Function
 
-    ''' <summary>pes2010 saves: the CRC at 392 (from 384 on) is written after the one at 264
-    ''' (from 256 on), which was taken with 392..395 as the file had them (zero here).</summary>
+    ''' <summary>pes2010 saves: both CRCs match the saved file, the one at 264 (from 256 on)
+    ''' covering the one at 392 (from 384 on).</summary>
     Private Shared Sub AssertCrcs2010(ByVal o As Byte())
         Assert.Equal(Crc(o, 384), BitConverter.ToUInt32(o, 392))
-        Array.Clear(o, 392, 4)
         Assert.Equal(Crc(o, 256), BitConverter.ToUInt32(o, 264))
     End Sub
 
@@ -390,6 +389,9 @@ Public Class Formpes2009Tests
                    Global.bellera.My.MyProject.Forms.Dialogpes2009teamname.OK_Button.PerformClick()
                    Ui.WaitFor(Function() Formpes2009.a.savetype.teamname = 1)
                    Assert.Equal("Team Z", Formpes2009.ListView2.Items(2).SubItems(1).Text)
+                   Formpes2009.ListView2.SelectedItems.Clear()
+                   Formpes2009.队名修改ToolStripMenuItem.PerformClick()
+                   Assert.True(Formpes2009.Enabled)   ' no team selected: no dialog on the last selection
                End Sub)
         Array.ForEach(Directory.GetFiles(dir), AddressOf File.Delete)  ' the folder stays: Mono's file dialog opens in the last one used
     End Sub

@@ -104,6 +104,7 @@ Public Class Nobu11pkPatchTests
                     Forms.Formnobu11pk.a.teji.effect_b_po_guobeng = 9
                     Forms.Formnobu11pk.a.teji.effect_a_po2 = 40
                     Forms.Formnobu11pk.a.teji.parameter_a_po3 = 300
+                    Forms.Formnobu11pk.a.bingzhong.time_guobeng = 33
                     p.启用补丁ToolStripMenuItem.PerformClick()
                     Forms.Formnobu11pk.a.teji.effect_b_po_duanqiang = 0
                     Forms.Formnobu11pk.内存读取ToolStripMenuItem.PerformClick()
@@ -112,6 +113,7 @@ Public Class Nobu11pkPatchTests
                     Assert.Equal({40UI, 300UI}, {Forms.Formnobu11pk.a.teji.effect_a_po2, Forms.Formnobu11pk.a.teji.parameter_a_po3})
                 End Sub)
             Assert.Equal(0UI, [Get](g, &H561E70, 1))
+            Assert.Equal(33UI, [Get](g, &H5625E8, 2))   ' 0xC40 below the first edition's, like its neighbours
         End Using
     End Sub
 

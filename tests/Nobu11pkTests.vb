@@ -360,7 +360,8 @@ Public Class Nobu11pkTests
                     Dim d = Forms.Dialognobu11pk_nation
                     d.TabControl1.SelectedTab = CType(d.ListView1.Parent, TabPage)
                     d.ListView1.SelectedItems.Clear()
-                    d.ListView1.Items(1).Selected = True
+                    Raise(d.ListView1, "OnColumnClick", New ColumnClickEventArgs(4))    ' sorted by marriage, clan 78 leaves row 1
+                    d.ListView1.Items.Cast(Of ListViewItem).First(Function(r) r.Text = "78").Selected = True
                     Assert.Equal("5", d.TextBoxmarriage.Text)
                     d.ComboBoxhost.SelectedIndex = 1                      ' officer 578
                     Apply(f, d.OK_Button, Function() f.a.writetype.nation = 1)
@@ -392,6 +393,9 @@ Public Class Nobu11pkTests
                     Apply(f, Forms.Dialognobu11pk_city.OK_Button, Function() f.a.writetype.city = 1)
                     Assert.Equal("999", f.ListView1.Items(2).SubItems(5).Text)
                     Assert.Equal("Edo", f.ListView1.Items(2).SubItems(1).Text)
+                    f.ListView1.SelectedItems.Clear()
+                    f.城市修改ToolStripMenuItem.PerformClick()
+                    Assert.True(f.Enabled)                              ' no city selected: no dialog on the last selection
                 End Sub)
             Assert.Equal(c.true2false_4byte_money(999), g.ReadUInt32(CITY + 1648 * 2 + 8))
         End Using

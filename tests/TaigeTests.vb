@@ -122,6 +122,9 @@ Public Class TaigeTests
                     Assert.Equal({"99", "大名", "IjKl"}, Row(r).Skip(3).Where(Function(s, k) k = 0 Or k = 6 Or k = 7))
                 Next
                 Assert.Equal("80", Row(20)(2))
+                Formtaige.ListView1.SelectedItems.Clear()
+                Formtaige.修改ToolStripMenuItem.PerformClick()
+                Assert.True(Formtaige.Enabled)         ' no row selected: no dialog on the last selection
                 Ui.ChooseFile(saved)
                 Formtaige.保存存档ToolStripMenuItem.PerformClick()
             End Sub)
